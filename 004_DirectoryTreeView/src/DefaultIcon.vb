@@ -1,0 +1,61 @@
+Friend Class DefaultIcon
+    Private _DefaultIcon As String
+
+    Private _size As Size
+
+    <System.Runtime.InteropServices.DllImport("shell32", EntryPoint:="ExtractIcon", CharSet:=System.Runtime.InteropServices.CharSet.Auto, SetLastError:=True)>
+    Private Shared Function ExtractIcon(ByVal hInst As IntPtr, ByVal lpszExeFileName As String, ByVal nIconIndex As Integer) As IntPtr : End Function
+
+    Public Property IconSize() As Size
+        Get
+            Return _size
+        End Get
+        Set(ByVal value As Size)
+            _size = value
+        End Set
+    End Property
+
+    Public Property DefaultIconPath() As String
+        Get
+            Return _DefaultIcon
+        End Get
+        Set(ByVal value As String)
+            _DefaultIcon = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Reads the DefaultIcon of the class registered for "." &amp; type under HKEY_CLASSES_ROOT;
+    ''' any exception falls back to DefaultIconPath.
+    ''' </summary>
+    Public Function GetIcon(ByVal type As String) As Icon
+        Try
+            'Get Soorce type
+            Dim regKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("." & type, False)
+
+            'Get application specific information
+            regKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(CStr(regKey.GetValue("")), False).OpenSubKey("DefaultIcon")
+            If Not regKey Is Nothing Then
+                ' The value is split at its first comma, for example "app.dll,3" gives file
+                ' "app.dll" and index 3; a value with no comma makes Mid throw, which leads to the
+                ' fallback.
+                Dim key As String = Mid(regKey.GetValue("").ToString, 1, InStr(regKey.GetValue("").ToString, ",") - 1)
+                Dim index As Integer = CInt(Mid(regKey.GetValue("").ToString(), InStr(regKey.GetValue("").ToString(), ",") + 1))
+                Dim hIcn As IntPtr = ExtractIcon(Diagnostics.Process.GetCurrentProcess().Handle, key, index)
+                Dim icn As Icon = Icon.FromHandle(hIcn)
+
+                ' The result is rescaled to IconSize, which is (0, 0) unless it was set.
+                Return New Icon(icn, _size)
+            Else
+                Dim icn As Icon = New Icon(_DefaultIcon)
+
+                Return New Icon(icn, _size)
+            End If
+        Catch ex As Exception
+            Dim icn As Icon = New Icon(_DefaultIcon)
+
+            Return New Icon(icn, _size)
+        End Try
+    End Function
+
+End Class

@@ -1,0 +1,610 @@
+namespace CalvoLio
+{
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+    
+    
+    /// <summary>
+    /// Bodies of a ComImport class are supplied by the runtime, which creates the COM object from
+    /// the Guid below; the Guid must match the registered class, or creating an instance fails.
+    /// TypeLibType 2 is the FCanCreate flag, so the class can be created with new.
+    /// ClassInterfaceType.None means no class interface is generated, so callers reach members only
+    /// through the interfaces listed.
+    /// </summary>
+    [ComImport()]
+    [GuidAttribute("69A825BF-36AD-4A29-85D6-B18EED0E5BC5")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ComSourceInterfacesAttribute("CalvoLio._INCTEqualizer2Events\0\0")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETOREqualizer2Class : INCTEqualizer2, VELRETOREqualizer2, _INCTEqualizer2Events_Event
+    {
+        
+        /// <summary>
+        /// DispIds must equal those of the matching interface, INCTEqualizer2, which numbers from
+        /// 1. Most other controls use 1610743808 (0x60020000) for _OnTimer instead, so DispIds must
+        /// never be copied between controls.
+        /// </summary>
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        /// <summary>
+        /// The strings are marshalled as BSTRs for the duration of the call. A null managed string
+        /// reaches the control as a null BSTR.
+        /// </summary>
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("F224A306-C7DD-46F1-871E-B98950DE3334")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ComSourceInterfacesAttribute("CalvoLio._INCTVolumeButtonB2Events\0\0")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORVolumeButtonB2Class : INCTVolumeButtonB2, VELRETORVolumeButtonB2, _INCTVolumeButtonB2Events_Event
+    {
+        
+        /// <summary>
+        /// 1610743808 is 0x60020000 in hex; Register then takes DispId 1. A late-bound call sent
+        /// with the wrong id reaches a different member or fails.
+        /// </summary>
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("0BFB9678-F1D6-4153-AA60-6E8CE2F15F09")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ComSourceInterfacesAttribute("CalvoLio._INCTSliderA2Events\0\0")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORSliderA2Class : INCTSliderA2, VELRETORSliderA2, _INCTSliderA2Events_Event
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("D0B41888-6FF4-4FF6-A751-FECDD9B09B4B")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ComSourceInterfacesAttribute("CalvoLio._INCTVolumeButtonA2Events\0\0")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORVolumeButtonA2Class : INCTVolumeButtonA2, VELRETORVolumeButtonA2, _INCTVolumeButtonA2Events_Event
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("EB6440CF-DF0D-4CBB-A2B2-25675A3B497F")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ComSourceInterfacesAttribute("CalvoLio._INCTPlayButton2Events\0\0")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORPlayButton2Class : INCTPlayButton2, VELRETORPlayButton2, _INCTPlayButton2Events_Event
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("8976D249-CDCD-4870-ACB3-2A46917794C5")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ComSourceInterfacesAttribute("CalvoLio._INCTPlayButtonB2Events\0\0")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORPlayButtonB2Class : INCTPlayButtonB2, VELRETORPlayButtonB2, _INCTPlayButtonB2Events_Event
+    {
+        
+        /// <summary>
+        /// This control numbers every member from 1 to 7 in declaration order. The DispIds must
+        /// stay identical to those in INCTPlayButtonB2.
+        /// </summary>
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        /// <summary>
+        /// The volume is passed as a plain 32-bit int. No range is checked on the managed side.
+        /// </summary>
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void ChangeVolume(int Volume);
+        
+        [DispIdAttribute(3)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Play();
+        
+        [DispIdAttribute(4)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Pause();
+        
+        [DispIdAttribute(5)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Stop();
+        
+        [DispIdAttribute(6)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Record();
+        
+        [DispIdAttribute(7)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("8340FFF3-CB8C-46F8-B990-EF96621FDD55")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ComSourceInterfacesAttribute("CalvoLio._INCTSliderB2Events\0\0")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORSliderB2Class : INCTSliderB2, VELRETORSliderB2, _INCTSliderB2Events_Event
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("CD8B89DA-BC6E-4302-9A96-FEA01D128D5F")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ComSourceInterfacesAttribute("CalvoLio._INCTFlatButton2Events\0\0")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORFlatButton2Class : INCTFlatButton2, VELRETORFlatButton2, _INCTFlatButton2Events_Event
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("9047A640-9538-4A19-984F-CA2051B2CA71")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ComSourceInterfacesAttribute("CalvoLio._INCTFlatSlider2Events\0\0")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORFlatSlider2Class : INCTFlatSlider2, VELRETORFlatSlider2, _INCTFlatSlider2Events_Event
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        /// <summary>
+        /// The value is passed unchanged as a 32-bit int; any range checking is up to the control.
+        /// </summary>
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void SetValue(int Value);
+        
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("CD84D26A-778B-4575-8EB1-9E6985BD6B85")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ComSourceInterfacesAttribute("CalvoLio._INCTStepButton2Events\0\0")]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORStepButton2Class : INCTStepButton2, VELRETORStepButton2, _INCTStepButton2Events_Event
+    {
+        
+        /// <summary>
+        /// The step control has no _OnTimer, so its DispIds start at 1 with ScrollMinus.
+        /// </summary>
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void ScrollMinus();
+        
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void ScrollPlus();
+        
+        [DispIdAttribute(3)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    /// <summary>
+    /// No ComSourceInterfaces attribute is declared, so this control raises no events to managed
+    /// handlers. The same holds for NCTCMU2Class and VELRETORAmpBar2Class.
+    /// </summary>
+    [ComImport()]
+    [GuidAttribute("569003F3-D8D3-41D5-9513-7CCCE93B4C88")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORTimeDisplay2Class : INCTTimeDisplay2, VELRETORTimeDisplay2
+    {
+        
+        /// <summary>
+        /// Time is given in milliseconds as a signed 32-bit int. The largest value, 2,147,483,647
+        /// ms, is about 596 hours (roughly 24.8 days).
+        /// </summary>
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void SetTime(int millisec);
+        
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("48E4246C-0DB9-437F-83CF-A53C230C3022")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class NCTCMU2Class : INCTCMU2, NCTCMU2
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("2B59C634-1711-4C5D-ABB3-79610E43EA72")]
+    [TypeLibTypeAttribute(((short)(2)))]
+    [ClassInterfaceAttribute(ClassInterfaceType.None)]
+    public class VELRETORAmpBar2Class : INCTAmpBar2, VELRETORAmpBar2
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void _OnTimer();
+        
+        /// <summary>
+        /// Arguments are passed in the order left, top, width, height. Swapping them changes the
+        /// control's bounds rather than failing.
+        /// </summary>
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Move(int left, int top, int width, int height);
+        
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        public virtual extern void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    /// <summary>
+    /// TypeLibType 4160 is 0x1040, i.e. FDual (0x40) plus FDispatchable (0x1000). With no
+    /// InterfaceType attribute, a ComImport interface defaults to dual. Early-bound calls go
+    /// through the vtable in declaration order, so methods must not be reordered, inserted or
+    /// removed.
+    /// </summary>
+    [ComImport()]
+    [GuidAttribute("51D462C9-E8CF-4B72-9422-E35810531AE0")]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    public interface INCTPlayButton2
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    /// <summary>
+    /// The members of this interface use DispIds 1 and 2, and the class VELRETOREqualizer2Class
+    /// repeats the same ids. Both must change together.
+    /// </summary>
+    [ComImport()]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    [GuidAttribute("9F26BCE7-51E8-4D72-A871-1171DC5AAD4C")]
+    public interface INCTEqualizer2
+    {
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    [GuidAttribute("C6F3C070-405A-4016-9562-DA05DB5BB8D4")]
+    public interface INCTSliderB2
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("4CE31C49-6A8B-49FA-9607-CEEBC79453DA")]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    public interface INCTSliderA2
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    [GuidAttribute("A637B522-09A6-4D2B-A291-975D23EFEE8B")]
+    public interface INCTVolumeButtonA2
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("A7ADC509-D796-4B13-9C1B-C8CA9CA4485F")]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    public interface INCTVolumeButtonB2
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    [GuidAttribute("95B873A1-0BF9-4123-BEA4-7A8848A72EE7")]
+    public interface INCTPlayButtonB2
+    {
+        
+        /// <summary>
+        /// The declaration order here fixes the vtable slots of the dual interface. Keep it in step
+        /// with VELRETORPlayButtonB2Class.
+        /// </summary>
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void ChangeVolume(int Volume);
+        
+        [DispIdAttribute(3)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Play();
+        
+        [DispIdAttribute(4)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Pause();
+        
+        [DispIdAttribute(5)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Stop();
+        
+        [DispIdAttribute(6)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Record();
+        
+        [DispIdAttribute(7)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    [GuidAttribute("C8FFF1DB-490A-4710-BC1A-CFEFC771CB53")]
+    public interface INCTFlatButton2
+    {
+        
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    /// <summary>
+    /// SetTime and Register are the only members; there is no _OnTimer in this interface.
+    /// </summary>
+    [ComImport()]
+    [GuidAttribute("4634D3E6-98DE-4490-AF63-9279F6BFD9B6")]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    public interface INCTTimeDisplay2
+    {
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void SetTime(int millisec);
+        
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("915924E4-2BF0-461C-B709-AE739EC35221")]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    public interface INCTStepButton2
+    {
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void ScrollMinus();
+        
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void ScrollPlus();
+        
+        [DispIdAttribute(3)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+    
+    [ComImport()]
+    [GuidAttribute("F7932D77-E98D-4BB7-A3A1-506049F6C791")]
+    [TypeLibTypeAttribute(((short)(4160)))]
+    public interface INCTFlatSlider2
+    {
+        
+        /// <summary>
+        /// _OnTimer uses 0x60020000 while SetValue and Register use 1 and 2. The slot order of the
+        /// interface is still _OnTimer, SetValue, Register.
+        /// </summary>
+        [DispIdAttribute(1610743808)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        
+        [DispIdAttribute(1)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void SetValue(int Value);
+        
+        [DispIdAttribute(2)]
+        [MethodImplAttribute(MethodImplOptions.InternalCall)]
+        void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
+    }
+
+    /// <summary>
+    /// Values must match the control's type library, because they cross to COM as plain ints. Each
+    /// steady colour is even, and the next odd value is its "Wink" form; for example icRed is 2 and
+    /// icWinkRed is 3.
+    /// </summary>
+    public enum IndColorEnum
+    {
+        
+        icLime = 0,
+        
+        icWinkLime = 1,
+        
+        icRed = 2,
+        
+        icWinkRed = 3,
+        
+        icYellow = 4,
+        
+        icWinkYellow = 5,
+        
+        icAqua = 6,
+        
+        icWinkAqua = 7,
+        
+        icBlue = 8,
+        
+        icWinkBlue = 9,
+        
+        icFuchsia = 10,
+        
+        icWinkFuchsia = 11,
+    }
+
+    /// <summary>
+    /// The numbers are passed to the control unchanged. Renumbering a member changes which pointer
+    /// the control shows.
+    /// </summary>
+    public enum MousePtrEnum
+    {
+        
+        mpDefault = 0,
+        
+        mpSpecial = 1,
+    }
+
+    /// <summary>
+    /// The member name oHorisontal is part of the public surface as spelled. Renaming it breaks
+    /// callers, though the value 0 is what reaches the control.
+    /// </summary>
+    public enum OrientationEnum
+    {
+        
+        oHorisontal = 0,
+        
+        oVertical = 1,
+    }
+
+    /// <summary>
+    /// Sizes run 0 to 2 from small to large. Values outside this range are not rejected by the enum
+    /// type itself.
+    /// </summary>
+    public enum SliderSizeEnum
+    {
+        
+        ssSmall = 0,
+        
+        ssNormal = 1,
+        
+        ssLarge = 2,
+    }
+
+    /// <summary>
+    /// Each direction is even, and the next odd value is its mirrored form: Right 0/1, Left 2/3,
+    /// Top 4/5, Down 6/7.
+    /// </summary>
+    public enum VBStyleEnum
+    {
+        
+        vbsRight = 0,
+        
+        vbsMirrorRight = 1,
+        
+        vbsLeft = 2,
+        
+        vbsMirrorLeft = 3,
+        
+        vbsTop = 4,
+        
+        vbsMirrorTop = 5,
+        
+        vbsDown = 6,
+        
+        vbsMirrorDown = 7,
+    }
+}

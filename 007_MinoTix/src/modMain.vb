@@ -1,0 +1,110 @@
+Imports System.Drawing.Imaging
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Printing
+Imports System.IO
+Imports Microsoft.Win32
+
+Module modMain
+    Public gCompanyName As String
+    Public gbRegStatus As Boolean
+    Public [Continue] As Boolean
+    Public LastFolderLocation As String
+
+    Private mbWaitOver As Boolean
+    Private miWaitCount As Integer
+    Declare Sub Sleep Lib "Kernel32" (ByVal dwMilliseconds As Long)
+    Public Function GetRegistrySetting(ByVal SoftName As String, ByVal Subkey As String, ByVal SettingName As String, ByVal DefualtValue As Object) As Object
+        On Error Resume Next
+        Dim sKey As RegistryKey
+        Dim mSubKey As Microsoft.Win32.RegistryKey
+        Dim tmp As String
+        ' This always reads HKLM\Software\MinoTix. The value comes back as a String, so callers
+        ' convert it.
+        mSubKey = Registry.LocalMachine.OpenSubKey("Software")
+        sKey = mSubKey.OpenSubKey("MinoTix")
+        tmp = sKey.GetValue(SettingName, DefualtValue)
+        Return tmp
+    End Function
+    Public Sub SaveRegistrySetting(ByVal SoftName As String, ByVal Subkey As String, ByVal SettingName As String, ByVal Value As Object)
+        On Error Resume Next
+        Dim sKey As RegistryKey
+        Dim mSubKey As Microsoft.Win32.RegistryKey
+        ' Software is opened writable so the MinoTix key can be created. If this fails, the error
+        ' is swallowed and nothing is stored.
+        mSubKey = Registry.LocalMachine.OpenSubKey("Software", True)
+        sKey = mSubKey.CreateSubKey("MinoTix")
+        sKey.SetValue(SettingName, Value)
+    End Sub
+    Public Function GetFileSize(ByVal FileName As String) As String
+        On Error Resume Next
+        Dim sSize As String
+        Dim sExtention As String
+        Dim FSize As FileInfo
+        FSize = New FileInfo(FileName)
+        sExtention = " B"
+        Dim FileSize As Double = FSize.Length
+        ' Strict > keeps exactly 1024 bytes as "1024.0 B", while 1536 bytes becomes "1.5 KB". GB
+        ' is the largest unit.
+        If FileSize / 1024 > 1 Then
+            FileSize = FileSize / 1024
+            sExtention = " KB"
+            If FileSize / 1024 > 1 Then
+                FileSize = FileSize / 1024
+                sExtention = " MB"
+                If FileSize / 1024 > 1 Then
+                    FileSize = FileSize / 1024
+                    sExtention = " GB"
+                End If
+            End If
+        End If
+        sSize = Format(FileSize, "###0.0") & sExtention
+        Return sSize
+    End Function
+    Public Function GetAudioFileDuraion(ByVal FileName As String) As String
+        On Error Resume Next
+        Dim Duration As Long
+        Dim sExt As String
+        Dim wf() As String
+        Dim AudInfo As NCTAUDIOINFORMATION2Lib.AudioInformation2Class
+        Dim WmaInfo As NCTWMAFILE2Lib.WMAFileInformation2Class
+        AudInfo = New NCTAUDIOINFORMATION2Lib.AudioInformation2Class
+        WmaInfo = New NCTWMAFILE2Lib.WMAFileInformation2Class
+        AudInfo.Register("Registered User", "YOUR-LICENSE-KEY")
+        ' The extension is the text after the last dot, lowercased. A name with no dot goes to the
+        ' general reader.
+        wf = Split(FileName.ToLower, ".", -1, CompareMethod.Text)
+        sExt = wf(wf.Length - 1)
+        Select Case sExt
+            Case "wma"
+                WmaInfo.GetAudioInformation(FileName)
+                Duration = WmaInfo.Duration
+            Case Else
+                AudInfo.GetAudioInformation(FileName)
+                Duration = AudInfo.Duration
+        End Select
+        Return MilesecondsToTime(Duration)
+    End Function
+    Public Function MilesecondsToTime(ByVal ms) As String
+        On Error Resume Next
+        Dim TotalSeconds As Long
+        Dim Hours As Long
+        Dim Minutes As Long
+        Dim Seconds As Long
+        ' Fractions of a second are dropped. For example, 3725000 ms is 3725 s and 62 min, giving
+        ' "01:02:05".
+        TotalSeconds = Int(ms / 1000)
+        Minutes = Int(TotalSeconds / 60)
+        Hours = Fix(Minutes / 60)
+        If Minutes > 59 Then Minutes = Minutes Mod 60
+        Seconds = TotalSeconds Mod 60
+        Dim shh As String = Hours.ToString
+        Dim smm As String = Minutes.ToString
+        Dim sSS As String = Seconds.ToString
+        ' Hours are not wrapped, so 100 hours or more shows three digits.
+        If shh.Length = 1 Then shh = "0" & shh
+        If smm.Length = 1 Then smm = "0" & smm
+        If sSS.Length = 1 Then sSS = "0" & sSS
+        Return shh & ":" & smm & ":" & sSS
+    End Function
+
+End Module
