@@ -775,7 +775,7 @@ Partial Public Class frmMain
 
                         WeekEnd = Now
 
-                        WeekEnd = WeekEnd.AddDays(Val(sTasks(3)) + 2)
+                        WeekEnd = WeekEnd.AddDays(-(Now.DayOfWeek - Val(sTasks(3))))
 
                         task.EndRec = WeekEnd.ToShortDateString & " " & sTasks(4)
 
