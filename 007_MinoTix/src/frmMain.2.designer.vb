@@ -1350,7 +1350,7 @@ Partial Class frmMain
     Me.AxAudioVisualization21.Enabled = True
     Me.AxAudioVisualization21.Location = New System.Drawing.Point(184, 16)
     Me.AxAudioVisualization21.Name = "AxAudioVisualization21"
-    Me.AxAudioVisualization21.OcxState = CType(resources.GetObject("AxAudioVisualization21.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.AxAudioVisualization21.OcxState = CType(resources.GetObject("AxAudioVisualization21.OcxState"), AxNCTAUDIOVISUALIZATION2Lib.AxAudioVisualization2.State)
     Me.AxAudioVisualization21.Size = New System.Drawing.Size(464, 176)
     Me.AxAudioVisualization21.TabIndex = 25
     '
@@ -1387,7 +1387,7 @@ Partial Class frmMain
     Me.Equalizer.Enabled = True
     Me.Equalizer.Location = New System.Drawing.Point(16, 40)
     Me.Equalizer.Name = "Equalizer"
-    Me.Equalizer.OcxState = CType(resources.GetObject("Equalizer.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.Equalizer.OcxState = CType(resources.GetObject("Equalizer.OcxState"), AxCalvoLio.AxNCTEqualizer2.State)
     Me.Equalizer.Size = New System.Drawing.Size(632, 152)
     Me.Equalizer.TabIndex = 30
     '
@@ -1785,7 +1785,7 @@ Partial Class frmMain
     Me.NCTSliderB1.Enabled = True
     Me.NCTSliderB1.Location = New System.Drawing.Point(8, 72)
     Me.NCTSliderB1.Name = "NCTSliderB1"
-    Me.NCTSliderB1.OcxState = CType(resources.GetObject("NCTSliderB1.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.NCTSliderB1.OcxState = CType(resources.GetObject("NCTSliderB1.OcxState"), AxCalvoLio.AxNCTSliderB2.State)
     Me.NCTSliderB1.Size = New System.Drawing.Size(408, 15)
     Me.NCTSliderB1.TabIndex = 47
     '
@@ -1794,7 +1794,7 @@ Partial Class frmMain
     Me.AxNCTTimeDisplay1.Enabled = True
     Me.AxNCTTimeDisplay1.Location = New System.Drawing.Point(296, 24)
     Me.AxNCTTimeDisplay1.Name = "AxNCTTimeDisplay1"
-    Me.AxNCTTimeDisplay1.OcxState = CType(resources.GetObject("AxNCTTimeDisplay1.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.AxNCTTimeDisplay1.OcxState = CType(resources.GetObject("AxNCTTimeDisplay1.OcxState"), AxCalvoLio.AxNCTTimeDisplay2.State)
     Me.AxNCTTimeDisplay1.Size = New System.Drawing.Size(120, 40)
     Me.AxNCTTimeDisplay1.TabIndex = 44
     '
@@ -1803,7 +1803,7 @@ Partial Class frmMain
     Me.AudioDisplayStereo.Enabled = True
     Me.AudioDisplayStereo.Location = New System.Drawing.Point(424, 16)
     Me.AudioDisplayStereo.Name = "AudioDisplayStereo"
-    Me.AudioDisplayStereo.OcxState = CType(resources.GetObject("AudioDisplayStereo.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.AudioDisplayStereo.OcxState = CType(resources.GetObject("AudioDisplayStereo.OcxState"), AxNCTAUDIODISPLAY2Lib.AxAudioDisplay2.State)
     Me.AudioDisplayStereo.Size = New System.Drawing.Size(240, 72)
     Me.AudioDisplayStereo.TabIndex = 45
     '
@@ -1812,7 +1812,7 @@ Partial Class frmMain
     Me.NCTPlayButtonB1.Enabled = True
     Me.NCTPlayButtonB1.Location = New System.Drawing.Point(8, 32)
     Me.NCTPlayButtonB1.Name = "NCTPlayButtonB1"
-    Me.NCTPlayButtonB1.OcxState = CType(resources.GetObject("NCTPlayButtonB1.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.NCTPlayButtonB1.OcxState = CType(resources.GetObject("NCTPlayButtonB1.OcxState"), AxCalvoLio.AxNCTPlayButtonB2.State)
     Me.NCTPlayButtonB1.Size = New System.Drawing.Size(280, 27)
     Me.NCTPlayButtonB1.TabIndex = 46
     '

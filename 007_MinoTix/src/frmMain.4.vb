@@ -556,15 +556,15 @@ Partial Public Class frmMain
         arrCheckBoxsSelect.Clear()
     End Sub
 
-    Private Sub AudioPlayer_EndArrayPlay()
+    Private Sub AudioPlayer_EndArrayPlay() Handles AudioPlayer.EndArrayPlay
         LoadPlayBuffer() 'load another chunk from the stream
     End Sub
 
-    Private Sub AudioPlayer_RequestOnLoadArray()
+    Private Sub AudioPlayer_RequestOnLoadArray() Handles AudioPlayer.RequestOnLoadArray
         LoadPlayBuffer()
     End Sub
 
-    Private Sub AudioPlayer_Timer(ByVal CurrentSamples As Integer, ByVal LevelLeft As Integer, ByVal LevelRight As Integer)
+    Private Sub AudioPlayer_Timer(ByVal CurrentSamples As Integer, ByVal LevelLeft As Integer, ByVal LevelRight As Integer) Handles AudioPlayer.Timer
         On Error Resume Next
 
         Dim newValue As Long 'display what has/is currently being played
@@ -589,11 +589,11 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub AudioPlayer_EndPlay()
+    Private Sub AudioPlayer_EndPlay() Handles AudioPlayer.EndPlay
         StopPlay()
     End Sub
 
-    Private Sub AudioRecord_EndArrayRecord(ByVal nArray As Integer)
+    Private Sub AudioRecord_EndArrayRecord(ByVal nArray As Integer) Handles AudioRecord.EndArrayRecord
         On Error Resume Next
         ' While paused, buffers are neither received nor written.
         If flgPause = True Then Exit Sub
@@ -606,7 +606,7 @@ Partial Public Class frmMain
         AudioFile.WriteFile(ar) ' write data from record to file (current buffer)
     End Sub
 
-    Private Sub AudioRecord_Timer(ByVal CurrentSamples As Integer, ByVal LevelLeft As Integer, ByVal LevelRight As Integer)
+    Private Sub AudioRecord_Timer(ByVal CurrentSamples As Integer, ByVal LevelLeft As Integer, ByVal LevelRight As Integer) Handles AudioRecord.Timer
         On Error Resume Next
 
         ' LevelLeft and LevelRight are ByVal, so this offset only affects this handler. For
@@ -633,7 +633,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub AudioRecord_GainChange(ByVal newVolume As Integer)
+    Private Sub AudioRecord_GainChange(ByVal newVolume As Integer) Handles AudioRecord.GainChange
         NCTPlayButtonB1.ChangeVolume(newVolume)
     End Sub
 

@@ -5,7 +5,7 @@ Imports AxCalvoLio
 Imports DevExpress.XtraBars
 Imports AxNCTAUDIODISPLAY2Lib
 Imports NCTAUDIOVISUALIZATION2Lib
-Imports IrisSkin
+Imports Sunisoft.IrisSkin
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -126,7 +126,7 @@ Partial Public Class frmMain
         ' Checked states of chSelect1 to chSelect8.
         LoadAudioDeviceSources()
     End Sub
-    Private Sub tbVolume6_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbVolume6_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume6.Scroll
         On Error Resume Next
         ' srcInput picks which source the next srcVolume write applies to, so it must be set
         ' first. tbVolumeN drives source N-1; for example, tbVolume6 drives source 5.
@@ -137,56 +137,56 @@ Partial Public Class frmMain
         tbVolume6.Value = CInt(AudioRecord.srcVolume)
     End Sub
 
-    Private Sub tbVolume1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbVolume1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume1.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 0
         AudioRecord.srcVolume = tbVolume1.Value
         tbVolume1.Value = CInt(AudioRecord.srcVolume)
     End Sub
 
-    Private Sub tbVolume7_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbVolume7_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume7.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 6
         AudioRecord.srcVolume = tbVolume7.Value
         tbVolume7.Value = CInt(AudioRecord.srcVolume)
     End Sub
 
-    Private Sub tbVolume3_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbVolume3_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume3.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 2
         AudioRecord.srcVolume = tbVolume3.Value
         tbVolume3.Value = CInt(AudioRecord.srcVolume)
     End Sub
 
-    Private Sub tbVolume4_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbVolume4_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume4.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 3
         AudioRecord.srcVolume = tbVolume4.Value
         tbVolume4.Value = CInt(AudioRecord.srcVolume)
     End Sub
 
-    Private Sub tbVolume8_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbVolume8_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume8.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 7
         AudioRecord.srcVolume = tbVolume8.Value
         tbVolume8.Value = CInt(AudioRecord.srcVolume)
     End Sub
 
-    Private Sub tbVolume5_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbVolume5_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume5.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 4
         AudioRecord.srcVolume = tbVolume5.Value
         tbVolume5.Value = CInt(AudioRecord.srcVolume)
     End Sub
 
-    Private Sub tbVolume2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbVolume2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume2.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 1
         AudioRecord.srcVolume = tbVolume2.Value
         tbVolume2.Value = CInt(AudioRecord.srcVolume)
     End Sub
 
-    Private Sub tbBalance2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbBalance2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbBalance2.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 1
         ' CShort raises an overflow if the slider value is outside the Short range. On Error
@@ -196,56 +196,56 @@ Partial Public Class frmMain
         tbBalance2.Value = AudioRecord.srcVolumeBalance
     End Sub
 
-    Private Sub tbBalance1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbBalance1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbBalance1.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 0
         AudioRecord.srcVolumeBalance = CShort(tbBalance1.Value)
         tbBalance1.Value = AudioRecord.srcVolumeBalance
     End Sub
 
-    Private Sub tbBalance8_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbBalance8_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbBalance8.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 7
         AudioRecord.srcVolumeBalance = CShort(tbBalance8.Value)
         tbBalance8.Value = AudioRecord.srcVolumeBalance
     End Sub
 
-    Private Sub tbBalance6_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbBalance6_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbBalance6.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 5
         AudioRecord.srcVolumeBalance = CShort(tbBalance6.Value)
         tbBalance6.Value = AudioRecord.srcVolumeBalance
     End Sub
 
-    Private Sub tbBalance4_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbBalance4_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbBalance4.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 3
         AudioRecord.srcVolumeBalance = CShort(tbBalance4.Value)
         tbBalance4.Value = AudioRecord.srcVolumeBalance
     End Sub
 
-    Private Sub tbBalance5_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbBalance5_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbBalance5.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 4
         AudioRecord.srcVolumeBalance = CShort(tbBalance5.Value)
         tbBalance5.Value = AudioRecord.srcVolumeBalance
     End Sub
 
-    Private Sub tbBalance3_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbBalance3_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbBalance3.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 2
         AudioRecord.srcVolumeBalance = CShort(tbBalance3.Value)
         tbBalance3.Value = AudioRecord.srcVolumeBalance
     End Sub
 
-    Private Sub tbBalance7_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbBalance7_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbBalance7.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 6
         AudioRecord.srcVolumeBalance = CShort(tbBalance7.Value)
         tbBalance7.Value = AudioRecord.srcVolumeBalance
     End Sub
 
-    Private Sub chSelect3_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub chSelect3_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chSelect3.MouseUp
         On Error Resume Next
         Dim InputUsed As Integer
         ' The current source is saved and put back afterwards, so changing one source's selection
@@ -258,7 +258,7 @@ Partial Public Class frmMain
         AudioRecord.srcInput = CShort(InputUsed)
     End Sub
 
-    Private Sub chSelect8_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub chSelect8_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chSelect8.MouseUp
         On Error Resume Next
         Dim InputUsed As Integer
         InputUsed = AudioRecord.srcInput
@@ -269,7 +269,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub chSelect7_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub chSelect7_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chSelect7.MouseUp
         On Error Resume Next
         Dim InputUsed As Integer
         InputUsed = AudioRecord.srcInput
@@ -280,7 +280,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub chSelect4_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub chSelect4_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chSelect4.MouseUp
         On Error Resume Next
         Dim InputUsed As Integer
         InputUsed = AudioRecord.srcInput
@@ -291,7 +291,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub chSelect1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub chSelect1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chSelect1.MouseUp
         On Error Resume Next
         Dim InputUsed As Integer
         InputUsed = AudioRecord.srcInput
@@ -302,7 +302,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub chSelect6_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub chSelect6_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chSelect6.MouseUp
         On Error Resume Next
         Dim InputUsed As Integer
         InputUsed = AudioRecord.srcInput
@@ -313,7 +313,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub chSelect5_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub chSelect5_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chSelect5.MouseUp
         On Error Resume Next
         Dim InputUsed As Integer
         InputUsed = AudioRecord.srcInput
@@ -324,7 +324,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub chSelect2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub chSelect2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chSelect2.MouseUp
         On Error Resume Next
         Dim InputUsed As Integer
         InputUsed = AudioRecord.srcInput
@@ -335,46 +335,46 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub btnAdvanced2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdvanced2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvanced2.Click
         On Error Resume Next
         ' srcInput is set before the modal dialog opens and stays at this source after it closes.
         AudioRecord.srcInput = 1
         formAdvanced.ShowDialog()
     End Sub
 
-    Private Sub btnAdvanced3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdvanced3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvanced3.Click
         On Error Resume Next
         AudioRecord.srcInput = 2
         formAdvanced.ShowDialog()
     End Sub
 
-    Private Sub btnAdvanced7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdvanced7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvanced7.Click
         On Error Resume Next
         AudioRecord.srcInput = 6
         formAdvanced.ShowDialog()
     End Sub
 
-    Private Sub btnAdvanced1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdvanced1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvanced1.Click
         On Error Resume Next
         AudioRecord.srcInput = 0
         formAdvanced.ShowDialog()
     End Sub
-    Private Sub btnAdvanced4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdvanced4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvanced4.Click
         On Error Resume Next
         AudioRecord.srcInput = 3
         formAdvanced.ShowDialog()
     End Sub
-    Private Sub btnAdvanced6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdvanced6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvanced6.Click
         On Error Resume Next
         AudioRecord.srcInput = 5
         formAdvanced.ShowDialog()
     End Sub
-    Private Sub btnAdvanced8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdvanced8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvanced8.Click
         On Error Resume Next
         AudioRecord.srcInput = 7
         formAdvanced.ShowDialog()
     End Sub
-    Private Sub btnAdvanced5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdvanced5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdvanced5.Click
         On Error Resume Next
         AudioRecord.srcInput = 4
         formAdvanced.ShowDialog()

@@ -1,7 +1,7 @@
 Option Explicit On
 
 Imports DevExpress.XtraBars
-Imports NCTDirectoryTreeView.NCTDirectoryTreeView
+Imports DirectoryTreeView.DirectoryTreeView
 Imports System.IO
 Imports DevExpress.XtraEditors
 Imports DevExpress.Utils
