@@ -1,5 +1,5 @@
 Friend Class DefaultIcon
-    Private _DefaultIcon As String
+    Private _DefaultIcon As String = "default.ico"
 
     Private _size As Size
 
@@ -15,7 +15,7 @@ Friend Class DefaultIcon
         End Set
     End Property
 
-    Public Property DefaultIconPath() As String
+    Public Property DefaultIconFileName() As String
         Get
             Return _DefaultIcon
         End Get
@@ -26,7 +26,8 @@ Friend Class DefaultIcon
 
     ''' <summary>
     ''' Reads the DefaultIcon of the class registered for "." &amp; type under HKEY_CLASSES_ROOT;
-    ''' any exception falls back to DefaultIconPath.
+    ''' any exception falls back to DefaultIconFileName, an icon built into this library
+    ''' (a blank placeholder).
     ''' </summary>
     Public Function GetIcon(ByVal type As String) As Icon
         Try
@@ -47,12 +48,12 @@ Friend Class DefaultIcon
                 ' The result is rescaled to IconSize, which is (0, 0) unless it was set.
                 Return New Icon(icn, _size)
             Else
-                Dim icn As Icon = New Icon(_DefaultIcon)
+                Dim icn As Icon = New Icon(GetType(DefaultIcon), _DefaultIcon)
 
                 Return New Icon(icn, _size)
             End If
         Catch ex As Exception
-            Dim icn As Icon = New Icon(_DefaultIcon)
+            Dim icn As Icon = New Icon(GetType(DefaultIcon), _DefaultIcon)
 
             Return New Icon(icn, _size)
         End Try

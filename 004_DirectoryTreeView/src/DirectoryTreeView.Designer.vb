@@ -37,6 +37,10 @@ Partial Class DirectoryTreeView
         '
         Me.ilImages.ImageStream = CType(resources.GetObject("ilImages.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ilImages.TransparentColor = System.Drawing.Color.Transparent
+        'The resources hold no image stream: blank placeholders stand in the order of IconIndex
+        For Each idx As IconIndex In [Enum].GetValues(GetType(IconIndex))
+            Me.ilImages.Images.Add(New DefaultIcon().GetIcon(idx.ToString()))
+        Next
         Me.ilImages.Images.SetKeyName(0, "")
         Me.ilImages.Images.SetKeyName(1, "")
         Me.ilImages.Images.SetKeyName(2, "")
