@@ -279,6 +279,10 @@ namespace CalvoLio
             m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
         
+        event _INCTEqualizer2Events_MouseDownEventHandler _INCTEqualizer2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+        event _INCTEqualizer2Events_MouseUpEventHandler _INCTEqualizer2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+        event _INCTEqualizer2Events_ValueChangeEventHandler _INCTEqualizer2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
+        
         /// <summary>
         /// Leaves advised sinks and the connection point as they are. Only the remove methods
         /// detach them, one handler per call.
@@ -534,6 +538,10 @@ namespace CalvoLio
             m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
         
+        event _INCTFlatButton2Events_MouseDownEventHandler _INCTFlatButton2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+        event _INCTFlatButton2Events_MouseUpEventHandler _INCTFlatButton2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+        event _INCTFlatButton2Events_MouseClickEventHandler _INCTFlatButton2Events_Event.MouseClick { add { add_MouseClick(value); } remove { remove_MouseClick(value); } }
+        
         /// <summary>
         /// Sinks still subscribed stay advised after this call.
         /// </summary>
@@ -787,6 +795,10 @@ namespace CalvoLio
             m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
         
+        event _INCTSliderB2Events_ValueChangeEventHandler _INCTSliderB2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
+        event _INCTSliderB2Events_MouseUpEventHandler _INCTSliderB2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+        event _INCTSliderB2Events_MouseDownEventHandler _INCTSliderB2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+        
         /// <summary>
         /// Neither unadvises sinks nor releases the connection point.
         /// </summary>
@@ -1037,6 +1049,10 @@ namespace CalvoLio
         {
             m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
+        
+        event _INCTPlayButton2Events_MouseDownEventHandler _INCTPlayButton2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+        event _INCTPlayButton2Events_MouseClickEventHandler _INCTPlayButton2Events_Event.MouseClick { add { add_MouseClick(value); } remove { remove_MouseClick(value); } }
+        event _INCTPlayButton2Events_MouseUpEventHandler _INCTPlayButton2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
         
         /// <summary>
         /// Subscribed sinks remain advised after this call.

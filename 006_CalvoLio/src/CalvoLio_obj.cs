@@ -309,13 +309,18 @@ internal sealed partial class _INCTStepButton2Events_EventProvider : _INCTStepBu
         // IConnectionPointContainer. No connection is made here; that waits for the first add.
         m_ConnectionPointContainer = ((IConnectionPointContainer)container) ;
     }
+    event _INCTStepButton2Events_MouseClickEventHandler _INCTStepButton2Events_Event.MouseClick { add { add_MouseClick(value); } remove { remove_MouseClick(value); } }
+    event _INCTStepButton2Events_MouseDownEventHandler _INCTStepButton2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+    event _INCTStepButton2Events_MouseUpEventHandler _INCTStepButton2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+    event _INCTStepButton2Events_ValueChangeEventHandler _INCTStepButton2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
+    
     /// <summary>
     /// Calls Finalize directly, then SuppressFinalize keeps the garbage collector from calling it
     /// again for this object.
     /// </summary>
     public void Dispose ()
     {
-        Finalize () ;
+        typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null) ;
         System.GC.SuppressFinalize (this) ;
     }
 }
@@ -542,12 +547,16 @@ internal sealed partial class _INCTVolumeButtonB2Events_EventProvider : _INCTVol
         // the first add.
         m_ConnectionPointContainer = ((IConnectionPointContainer)container) ;
     }
+    event _INCTVolumeButtonB2Events_MouseUpEventHandler _INCTVolumeButtonB2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+    event _INCTVolumeButtonB2Events_MouseDownEventHandler _INCTVolumeButtonB2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+    event _INCTVolumeButtonB2Events_ValueChangeEventHandler _INCTVolumeButtonB2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
+    
     /// <summary>
     /// Finalize runs here once; SuppressFinalize stops the collector from repeating it.
     /// </summary>
     public void Dispose ()
     {
-        Finalize () ;
+        typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null) ;
         System.GC.SuppressFinalize (this) ;
     }
 }
@@ -832,12 +841,17 @@ internal sealed partial class _INCTVolumeButtonA2Events_EventProvider : _INCTVol
         // the first add.
         m_ConnectionPointContainer = ((IConnectionPointContainer)container) ;
     }
+    event _INCTVolumeButtonA2Events_MouseClickEventHandler _INCTVolumeButtonA2Events_Event.MouseClick { add { add_MouseClick(value); } remove { remove_MouseClick(value); } }
+    event _INCTVolumeButtonA2Events_MouseDownEventHandler _INCTVolumeButtonA2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+    event _INCTVolumeButtonA2Events_MouseUpEventHandler _INCTVolumeButtonA2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+    event _INCTVolumeButtonA2Events_ValueChangeEventHandler _INCTVolumeButtonA2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
+    
     /// <summary>
     /// Finalize runs here once; SuppressFinalize stops the collector from repeating it.
     /// </summary>
     public void Dispose ()
     {
-        Finalize () ;
+        typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null) ;
         System.GC.SuppressFinalize (this) ;
     }
 }

@@ -19,6 +19,93 @@ namespace CalvoLio
     public class VELRETOREqualizer2Class : INCTEqualizer2, VELRETOREqualizer2, _INCTEqualizer2Events_Event
     {
         
+        [DispIdAttribute(12)]
+        public virtual extern BorderEnum BorderStyle { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        public virtual extern bool HorizontalInscriptions { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        public virtual extern bool ScaleYVisible { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        public virtual extern short Max { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        public virtual extern short Min { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        public virtual extern float Band1 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        public virtual extern float Band2 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(19)]
+        public virtual extern float Band3 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(20)]
+        public virtual extern float Band4 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(21)]
+        public virtual extern float Band5 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(22)]
+        public virtual extern float Band6 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(23)]
+        public virtual extern float Band7 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(24)]
+        public virtual extern float Band8 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(25)]
+        public virtual extern float Band9 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(26)]
+        public virtual extern float Band10 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(27)]
+        public virtual extern float Band11 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(28)]
+        public virtual extern float Band12 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(29)]
+        public virtual extern EqualizerSliderEnum SliderType { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(30)]
+        public virtual extern uint InscriptionsColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(31)]
+        public virtual extern uint BorderColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(32)]
+        public virtual extern uint TickColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(33)]
+        public virtual extern bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(34)]
+        public virtual extern uint BackColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(35)]
+        public virtual extern uint SliderColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(36)]
+        public virtual extern uint Slider2BackColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(38)]
+        public virtual extern short TicksFrequency { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(39)]
+        public virtual extern bool ShowTicks { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        public virtual extern event _INCTEqualizer2Events_MouseDownEventHandler MouseDown;
+        
+        public virtual extern event _INCTEqualizer2Events_MouseUpEventHandler MouseUp;
+        
+        public virtual extern event _INCTEqualizer2Events_ValueChangeEventHandler ValueChange;
+        
         /// <summary>
         /// DispIds must equal those of the matching interface, INCTEqualizer2, which numbers from
         /// 1. Most other controls use 1610743808 (0x60020000) for _OnTimer instead, so DispIds must
@@ -45,6 +132,45 @@ namespace CalvoLio
     public class VELRETORVolumeButtonB2Class : INCTVolumeButtonB2, VELRETORVolumeButtonB2, _INCTVolumeButtonB2Events_Event
     {
         
+        [DispIdAttribute(10)]
+        public virtual extern int Value { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(11)]
+        public virtual extern int Max { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        public virtual extern int Min { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        public virtual extern double Speed { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        public virtual extern VBStyleEnum Style { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        public virtual extern MousePtrEnum MousePointer { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        public virtual extern bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        public virtual extern bool Flat { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        public virtual extern uint FaceColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(19)]
+        public virtual extern uint HighlidhtColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(20)]
+        public virtual extern uint ShadowColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        public virtual extern event _INCTVolumeButtonB2Events_MouseUpEventHandler MouseUp;
+        
+        public virtual extern event _INCTVolumeButtonB2Events_MouseDownEventHandler MouseDown;
+        
+        public virtual extern event _INCTVolumeButtonB2Events_ValueChangeEventHandler ValueChange;
+        
         /// <summary>
         /// 1610743808 is 0x60020000 in hex; Register then takes DispId 1. A late-bound call sent
         /// with the wrong id reaches a different member or fails.
@@ -66,6 +192,12 @@ namespace CalvoLio
     public class VELRETORSliderA2Class : INCTSliderA2, VELRETORSliderA2, _INCTSliderA2Events_Event
     {
         
+        public virtual extern event _INCTSliderA2Events_ValueChangeEventHandler ValueChange;
+        
+        public virtual extern event _INCTSliderA2Events_MouseUpEventHandler MouseUp;
+        
+        public virtual extern event _INCTSliderA2Events_MouseDownEventHandler MouseDown;
+        
         [DispIdAttribute(1610743808)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         public virtual extern void _OnTimer();
@@ -82,6 +214,47 @@ namespace CalvoLio
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORVolumeButtonA2Class : INCTVolumeButtonA2, VELRETORVolumeButtonA2, _INCTVolumeButtonA2Events_Event
     {
+        
+        [DispIdAttribute(10)]
+        public virtual extern IndColorEnum IndColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(11)]
+        public virtual extern int Max { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        public virtual extern int Min { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        public virtual extern int Value { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        public virtual extern double Speed { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        public virtual extern double StartPos { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        public virtual extern MousePtrEnum MousePointer { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        public virtual extern bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        public virtual extern uint Color { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(19)]
+        public virtual extern bool Flat { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(20)]
+        public virtual extern bool BorderVisible { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        public virtual extern event _INCTVolumeButtonA2Events_MouseClickEventHandler MouseClick;
+        
+        public virtual extern event _INCTVolumeButtonA2Events_MouseDownEventHandler MouseDown;
+        
+        public virtual extern event _INCTVolumeButtonA2Events_MouseUpEventHandler MouseUp;
+        
+        public virtual extern event _INCTVolumeButtonA2Events_ValueChangeEventHandler ValueChange;
         
         [DispIdAttribute(1610743808)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
@@ -100,6 +273,42 @@ namespace CalvoLio
     public class VELRETORPlayButton2Class : INCTPlayButton2, VELRETORPlayButton2, _INCTPlayButton2Events_Event
     {
         
+        [DispIdAttribute(10)]
+        public virtual extern bool Flat { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(11)]
+        public virtual extern bool Pause { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        public virtual extern bool BorderVisible { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        public virtual extern MousePtrEnum MousePointer { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        public virtual extern bool PlayBtnEnabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        public virtual extern bool StopBtnEnabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        public virtual extern bool NextBtnEnabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        public virtual extern bool PreviousBtnEnabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        public virtual extern bool RecordBtnEnabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(19)]
+        public virtual extern uint Color { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        public virtual extern event _INCTPlayButton2Events_MouseDownEventHandler MouseDown;
+        
+        public virtual extern event _INCTPlayButton2Events_MouseClickEventHandler MouseClick;
+        
+        public virtual extern event _INCTPlayButton2Events_MouseUpEventHandler MouseUp;
+        
         [DispIdAttribute(1610743808)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         public virtual extern void _OnTimer();
@@ -117,6 +326,38 @@ namespace CalvoLio
     public class VELRETORPlayButtonB2Class : INCTPlayButtonB2, VELRETORPlayButtonB2, _INCTPlayButtonB2Events_Event
     {
         
+        [DispIdAttribute(11)]
+        public virtual extern BorderEnum BorderStyle { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        public virtual extern bool ShowButtonRecord { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        public virtual extern bool ShowPositionControls { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        public virtual extern bool ShowVolumeControls { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        public virtual extern uint BorderColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        public virtual extern bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        public virtual extern byte EnableButtons { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        public virtual extern bool Mute { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        public virtual extern event _INCTPlayButtonB2Events_MouseDownEventHandler MouseDown;
+        
+        public virtual extern event _INCTPlayButtonB2Events_MouseClickEventHandler MouseClick;
+        
+        public virtual extern event _INCTPlayButtonB2Events_MouseUpEventHandler MouseUp;
+        
+        public virtual extern event _INCTPlayButtonB2Events_ChangeVolumeEventHandler ChangeVolume;
+        
         /// <summary>
         /// This control numbers every member from 1 to 7 in declaration order. The DispIds must
         /// stay identical to those in INCTPlayButtonB2.
@@ -130,7 +371,7 @@ namespace CalvoLio
         /// </summary>
         [DispIdAttribute(2)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        public virtual extern void ChangeVolume(int Volume);
+        extern void INCTPlayButtonB2.ChangeVolume(int Volume);
         
         [DispIdAttribute(3)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
@@ -161,6 +402,30 @@ namespace CalvoLio
     public class VELRETORSliderB2Class : INCTSliderB2, VELRETORSliderB2, _INCTSliderB2Events_Event
     {
         
+        [DispIdAttribute(10)]
+        public virtual extern int Value { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(11)]
+        public virtual extern int Min { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        public virtual extern int Max { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        public virtual extern bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        public virtual extern uint StripColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        public virtual extern uint BackColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        public virtual extern event _INCTSliderB2Events_ValueChangeEventHandler ValueChange;
+        
+        public virtual extern event _INCTSliderB2Events_MouseUpEventHandler MouseUp;
+        
+        public virtual extern event _INCTSliderB2Events_MouseDownEventHandler MouseDown;
+        
         [DispIdAttribute(1610743808)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         public virtual extern void _OnTimer();
@@ -178,6 +443,12 @@ namespace CalvoLio
     public class VELRETORFlatButton2Class : INCTFlatButton2, VELRETORFlatButton2, _INCTFlatButton2Events_Event
     {
         
+        public virtual extern event _INCTFlatButton2Events_MouseDownEventHandler MouseDown;
+        
+        public virtual extern event _INCTFlatButton2Events_MouseUpEventHandler MouseUp;
+        
+        public virtual extern event _INCTFlatButton2Events_MouseClickEventHandler MouseClick;
+        
         [DispIdAttribute(1610743808)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         public virtual extern void _OnTimer();
@@ -194,6 +465,12 @@ namespace CalvoLio
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORFlatSlider2Class : INCTFlatSlider2, VELRETORFlatSlider2, _INCTFlatSlider2Events_Event
     {
+        
+        public virtual extern event _INCTFlatSlider2Events_MouseDownEventHandler MouseDown;
+        
+        public virtual extern event _INCTFlatSlider2Events_MouseUpEventHandler MouseUp;
+        
+        public virtual extern event _INCTFlatSlider2Events_ValueChangeEventHandler ValueChange;
         
         [DispIdAttribute(1610743808)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
@@ -218,6 +495,35 @@ namespace CalvoLio
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORStepButton2Class : INCTStepButton2, VELRETORStepButton2, _INCTStepButton2Events_Event
     {
+        
+        [DispIdAttribute(11)]
+        public virtual extern int Value { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        public virtual extern int Max { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        public virtual extern int Min { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        public virtual extern double Speed { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        public virtual extern bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        public virtual extern MousePtrEnum MousePointer { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        public virtual extern uint Color { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        public virtual extern event _INCTStepButton2Events_MouseClickEventHandler MouseClick;
+        
+        public virtual extern event _INCTStepButton2Events_MouseDownEventHandler MouseDown;
+        
+        public virtual extern event _INCTStepButton2Events_MouseUpEventHandler MouseUp;
+        
+        public virtual extern event _INCTStepButton2Events_ValueChangeEventHandler ValueChange;
         
         /// <summary>
         /// The step control has no _OnTimer, so its DispIds start at 1 with ScrollMinus.
@@ -246,9 +552,53 @@ namespace CalvoLio
     public class VELRETORTimeDisplay2Class : INCTTimeDisplay2, VELRETORTimeDisplay2
     {
         
+        [DispIdAttribute(11)]
+        public virtual extern BorderEnum BorderStyle { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        public virtual extern DigitEnum DigitStyle { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        public virtual extern bool ShowHours { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        public virtual extern bool ShowMinutes { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        public virtual extern bool ShowSeconds { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        public virtual extern bool ShowMilliseconds { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        public virtual extern bool ShowInscriptions { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(19)]
+        public virtual extern int Hours { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(20)]
+        public virtual extern int Minutes { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(21)]
+        public virtual extern int Seconds { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(22)]
+        public virtual extern int Milliseconds { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(23)]
+        public virtual extern uint DisplayColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(24)]
+        public virtual extern uint DigitColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(25)]
+        public virtual extern uint BorderColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(26)]
+        public virtual extern uint InscriptionsColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
         /// <summary>
-        /// Time is given in milliseconds as a signed 32-bit int. The largest value, 2,147,483,647
-        /// ms, is about 596 hours (roughly 24.8 days).
+        /// Time is given in seconds as a signed 32-bit int, whatever the parameter's name.
         /// </summary>
         [DispIdAttribute(1)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
@@ -311,6 +661,36 @@ namespace CalvoLio
     public interface INCTPlayButton2
     {
         
+        [DispIdAttribute(10)]
+        bool Flat { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(11)]
+        bool Pause { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        bool BorderVisible { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        MousePtrEnum MousePointer { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        bool PlayBtnEnabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        bool StopBtnEnabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        bool NextBtnEnabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        bool PreviousBtnEnabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        bool RecordBtnEnabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(19)]
+        uint Color { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
         [DispIdAttribute(1610743808)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         void _OnTimer();
@@ -330,6 +710,87 @@ namespace CalvoLio
     public interface INCTEqualizer2
     {
         
+        [DispIdAttribute(12)]
+        BorderEnum BorderStyle { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        bool HorizontalInscriptions { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        bool ScaleYVisible { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        short Max { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        short Min { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        float Band1 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        float Band2 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(19)]
+        float Band3 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(20)]
+        float Band4 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(21)]
+        float Band5 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(22)]
+        float Band6 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(23)]
+        float Band7 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(24)]
+        float Band8 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(25)]
+        float Band9 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(26)]
+        float Band10 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(27)]
+        float Band11 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(28)]
+        float Band12 { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(29)]
+        EqualizerSliderEnum SliderType { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(30)]
+        uint InscriptionsColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(31)]
+        uint BorderColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(32)]
+        uint TickColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(33)]
+        bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(34)]
+        uint BackColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(35)]
+        uint SliderColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(36)]
+        uint Slider2BackColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(38)]
+        short TicksFrequency { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(39)]
+        bool ShowTicks { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
         [DispIdAttribute(1)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         void _OnTimer();
@@ -344,6 +805,24 @@ namespace CalvoLio
     [GuidAttribute("C6F3C070-405A-4016-9562-DA05DB5BB8D4")]
     public interface INCTSliderB2
     {
+        
+        [DispIdAttribute(10)]
+        int Value { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(11)]
+        int Min { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        int Max { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        uint StripColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        uint BackColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
         
         [DispIdAttribute(1610743808)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
@@ -375,6 +854,39 @@ namespace CalvoLio
     public interface INCTVolumeButtonA2
     {
         
+        [DispIdAttribute(10)]
+        IndColorEnum IndColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(11)]
+        int Max { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        int Min { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        int Value { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        double Speed { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        double StartPos { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        MousePtrEnum MousePointer { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        uint Color { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(19)]
+        bool Flat { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(20)]
+        bool BorderVisible { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
         [DispIdAttribute(1610743808)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         void _OnTimer();
@@ -390,6 +902,39 @@ namespace CalvoLio
     public interface INCTVolumeButtonB2
     {
         
+        [DispIdAttribute(10)]
+        int Value { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(11)]
+        int Max { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        int Min { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        double Speed { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        VBStyleEnum Style { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        MousePtrEnum MousePointer { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        bool Flat { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        uint FaceColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(19)]
+        uint HighlidhtColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(20)]
+        uint ShadowColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
         [DispIdAttribute(1610743808)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         void _OnTimer();
@@ -404,6 +949,30 @@ namespace CalvoLio
     [GuidAttribute("95B873A1-0BF9-4123-BEA4-7A8848A72EE7")]
     public interface INCTPlayButtonB2
     {
+        
+        [DispIdAttribute(11)]
+        BorderEnum BorderStyle { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        bool ShowButtonRecord { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        bool ShowPositionControls { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        bool ShowVolumeControls { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        uint BorderColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        byte EnableButtons { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        bool Mute { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
         
         /// <summary>
         /// The declaration order here fixes the vtable slots of the dual interface. Keep it in step
@@ -462,6 +1031,51 @@ namespace CalvoLio
     public interface INCTTimeDisplay2
     {
         
+        [DispIdAttribute(11)]
+        BorderEnum BorderStyle { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        DigitEnum DigitStyle { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        bool ShowHours { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        bool ShowMinutes { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        bool ShowSeconds { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        bool ShowMilliseconds { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(18)]
+        bool ShowInscriptions { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(19)]
+        int Hours { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(20)]
+        int Minutes { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(21)]
+        int Seconds { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(22)]
+        int Milliseconds { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(23)]
+        uint DisplayColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(24)]
+        uint DigitColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(25)]
+        uint BorderColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(26)]
+        uint InscriptionsColor { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
         [DispIdAttribute(1)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         void SetTime(int millisec);
@@ -476,6 +1090,27 @@ namespace CalvoLio
     [TypeLibTypeAttribute(((short)(4160)))]
     public interface INCTStepButton2
     {
+        
+        [DispIdAttribute(11)]
+        int Value { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(12)]
+        int Max { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(13)]
+        int Min { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(14)]
+        double Speed { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(15)]
+        bool Enabled { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(16)]
+        MousePtrEnum MousePointer { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
+        
+        [DispIdAttribute(17)]
+        uint Color { [MethodImplAttribute(MethodImplOptions.InternalCall)] get; [MethodImplAttribute(MethodImplOptions.InternalCall)] set; }
         
         [DispIdAttribute(1)]
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
@@ -513,6 +1148,222 @@ namespace CalvoLio
         void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
     }
 
+    [ComImport()]
+    [GuidAttribute("9F26BCE7-51E8-4D72-A871-1171DC5AAD4C")]
+    [CoClassAttribute(typeof(VELRETOREqualizer2Class))]
+    public interface VELRETOREqualizer2 : INCTEqualizer2, _INCTEqualizer2Events_Event
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("A7ADC509-D796-4B13-9C1B-C8CA9CA4485F")]
+    [CoClassAttribute(typeof(VELRETORVolumeButtonB2Class))]
+    public interface VELRETORVolumeButtonB2 : INCTVolumeButtonB2, _INCTVolumeButtonB2Events_Event
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("4CE31C49-6A8B-49FA-9607-CEEBC79453DA")]
+    [CoClassAttribute(typeof(VELRETORSliderA2Class))]
+    public interface VELRETORSliderA2 : INCTSliderA2, _INCTSliderA2Events_Event
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("A637B522-09A6-4D2B-A291-975D23EFEE8B")]
+    [CoClassAttribute(typeof(VELRETORVolumeButtonA2Class))]
+    public interface VELRETORVolumeButtonA2 : INCTVolumeButtonA2, _INCTVolumeButtonA2Events_Event
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("51D462C9-E8CF-4B72-9422-E35810531AE0")]
+    [CoClassAttribute(typeof(VELRETORPlayButton2Class))]
+    public interface VELRETORPlayButton2 : INCTPlayButton2, _INCTPlayButton2Events_Event
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("95B873A1-0BF9-4123-BEA4-7A8848A72EE7")]
+    [CoClassAttribute(typeof(VELRETORPlayButtonB2Class))]
+    public interface VELRETORPlayButtonB2 : INCTPlayButtonB2, _INCTPlayButtonB2Events_Event
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("C6F3C070-405A-4016-9562-DA05DB5BB8D4")]
+    [CoClassAttribute(typeof(VELRETORSliderB2Class))]
+    public interface VELRETORSliderB2 : INCTSliderB2, _INCTSliderB2Events_Event
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("C8FFF1DB-490A-4710-BC1A-CFEFC771CB53")]
+    [CoClassAttribute(typeof(VELRETORFlatButton2Class))]
+    public interface VELRETORFlatButton2 : INCTFlatButton2, _INCTFlatButton2Events_Event
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("F7932D77-E98D-4BB7-A3A1-506049F6C791")]
+    [CoClassAttribute(typeof(VELRETORFlatSlider2Class))]
+    public interface VELRETORFlatSlider2 : INCTFlatSlider2, _INCTFlatSlider2Events_Event
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("915924E4-2BF0-461C-B709-AE739EC35221")]
+    [CoClassAttribute(typeof(VELRETORStepButton2Class))]
+    public interface VELRETORStepButton2 : INCTStepButton2, _INCTStepButton2Events_Event
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("4634D3E6-98DE-4490-AF63-9279F6BFD9B6")]
+    [CoClassAttribute(typeof(VELRETORTimeDisplay2Class))]
+    public interface VELRETORTimeDisplay2 : INCTTimeDisplay2
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("AC90AC0E-14C8-43E8-9096-F7B1425A08F6")]
+    [CoClassAttribute(typeof(NCTCMU2Class))]
+    public interface NCTCMU2 : INCTCMU2
+    {
+    }
+    
+    [ComImport()]
+    [GuidAttribute("DDBB8C98-5847-4EDC-8B4D-DD2218D7AC29")]
+    [CoClassAttribute(typeof(VELRETORAmpBar2Class))]
+    public interface VELRETORAmpBar2 : INCTAmpBar2
+    {
+    }
+    
+    [ComEventInterfaceAttribute(typeof(_INCTEqualizer2Events), typeof(_INCTEqualizer2Events_EventProvider))]
+    [TypeLibTypeAttribute(((short)(16)))]
+    [ComVisibleAttribute(false)]
+    public interface _INCTEqualizer2Events_Event
+    {
+        event _INCTEqualizer2Events_MouseDownEventHandler MouseDown;
+        
+        event _INCTEqualizer2Events_MouseUpEventHandler MouseUp;
+        
+        event _INCTEqualizer2Events_ValueChangeEventHandler ValueChange;
+    }
+    
+    [ComEventInterfaceAttribute(typeof(_INCTVolumeButtonB2Events), typeof(_INCTVolumeButtonB2Events_EventProvider))]
+    [TypeLibTypeAttribute(((short)(16)))]
+    [ComVisibleAttribute(false)]
+    public interface _INCTVolumeButtonB2Events_Event
+    {
+        event _INCTVolumeButtonB2Events_MouseUpEventHandler MouseUp;
+        
+        event _INCTVolumeButtonB2Events_MouseDownEventHandler MouseDown;
+        
+        event _INCTVolumeButtonB2Events_ValueChangeEventHandler ValueChange;
+    }
+    
+    [ComEventInterfaceAttribute(typeof(_INCTSliderA2Events), typeof(_INCTSliderA2Events_EventProvider))]
+    [TypeLibTypeAttribute(((short)(16)))]
+    [ComVisibleAttribute(false)]
+    public interface _INCTSliderA2Events_Event
+    {
+        event _INCTSliderA2Events_ValueChangeEventHandler ValueChange;
+        
+        event _INCTSliderA2Events_MouseUpEventHandler MouseUp;
+        
+        event _INCTSliderA2Events_MouseDownEventHandler MouseDown;
+    }
+    
+    [ComEventInterfaceAttribute(typeof(_INCTVolumeButtonA2Events), typeof(_INCTVolumeButtonA2Events_EventProvider))]
+    [TypeLibTypeAttribute(((short)(16)))]
+    [ComVisibleAttribute(false)]
+    public interface _INCTVolumeButtonA2Events_Event
+    {
+        event _INCTVolumeButtonA2Events_MouseClickEventHandler MouseClick;
+        
+        event _INCTVolumeButtonA2Events_MouseDownEventHandler MouseDown;
+        
+        event _INCTVolumeButtonA2Events_MouseUpEventHandler MouseUp;
+        
+        event _INCTVolumeButtonA2Events_ValueChangeEventHandler ValueChange;
+    }
+    
+    [ComEventInterfaceAttribute(typeof(_INCTPlayButton2Events), typeof(_INCTPlayButton2Events_EventProvider))]
+    [TypeLibTypeAttribute(((short)(16)))]
+    [ComVisibleAttribute(false)]
+    public interface _INCTPlayButton2Events_Event
+    {
+        event _INCTPlayButton2Events_MouseDownEventHandler MouseDown;
+        
+        event _INCTPlayButton2Events_MouseClickEventHandler MouseClick;
+        
+        event _INCTPlayButton2Events_MouseUpEventHandler MouseUp;
+    }
+    
+    [ComEventInterfaceAttribute(typeof(_INCTPlayButtonB2Events), typeof(_INCTPlayButtonB2Events_EventProvider))]
+    [TypeLibTypeAttribute(((short)(16)))]
+    [ComVisibleAttribute(false)]
+    public interface _INCTPlayButtonB2Events_Event
+    {
+        event _INCTPlayButtonB2Events_MouseDownEventHandler MouseDown;
+        
+        event _INCTPlayButtonB2Events_MouseClickEventHandler MouseClick;
+        
+        event _INCTPlayButtonB2Events_MouseUpEventHandler MouseUp;
+        
+        event _INCTPlayButtonB2Events_ChangeVolumeEventHandler ChangeVolume;
+    }
+    
+    [ComEventInterfaceAttribute(typeof(_INCTSliderB2Events), typeof(_INCTSliderB2Events_EventProvider))]
+    [TypeLibTypeAttribute(((short)(16)))]
+    [ComVisibleAttribute(false)]
+    public interface _INCTSliderB2Events_Event
+    {
+        event _INCTSliderB2Events_ValueChangeEventHandler ValueChange;
+        
+        event _INCTSliderB2Events_MouseUpEventHandler MouseUp;
+        
+        event _INCTSliderB2Events_MouseDownEventHandler MouseDown;
+    }
+    
+    [ComEventInterfaceAttribute(typeof(_INCTFlatButton2Events), typeof(_INCTFlatButton2Events_EventProvider))]
+    [TypeLibTypeAttribute(((short)(16)))]
+    [ComVisibleAttribute(false)]
+    public interface _INCTFlatButton2Events_Event
+    {
+        event _INCTFlatButton2Events_MouseDownEventHandler MouseDown;
+        
+        event _INCTFlatButton2Events_MouseUpEventHandler MouseUp;
+        
+        event _INCTFlatButton2Events_MouseClickEventHandler MouseClick;
+    }
+    
+    [ComEventInterfaceAttribute(typeof(_INCTFlatSlider2Events), typeof(_INCTFlatSlider2Events_EventProvider))]
+    [TypeLibTypeAttribute(((short)(16)))]
+    [ComVisibleAttribute(false)]
+    public interface _INCTFlatSlider2Events_Event
+    {
+        event _INCTFlatSlider2Events_MouseDownEventHandler MouseDown;
+        
+        event _INCTFlatSlider2Events_MouseUpEventHandler MouseUp;
+        
+        event _INCTFlatSlider2Events_ValueChangeEventHandler ValueChange;
+    }
+    
+    [ComEventInterfaceAttribute(typeof(_INCTStepButton2Events), typeof(_INCTStepButton2Events_EventProvider))]
+    [TypeLibTypeAttribute(((short)(16)))]
+    [ComVisibleAttribute(false)]
+    public interface _INCTStepButton2Events_Event
+    {
+        event _INCTStepButton2Events_MouseClickEventHandler MouseClick;
+        
+        event _INCTStepButton2Events_MouseDownEventHandler MouseDown;
+        
+        event _INCTStepButton2Events_MouseUpEventHandler MouseUp;
+        
+        event _INCTStepButton2Events_ValueChangeEventHandler ValueChange;
+    }
     /// <summary>
     /// Values must match the control's type library, because they cross to COM as plain ints. Each
     /// steady colour is even, and the next odd value is its "Wink" form; for example icRed is 2 and

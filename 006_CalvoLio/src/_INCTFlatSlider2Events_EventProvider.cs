@@ -182,11 +182,15 @@ namespace CalvoLio {
 		public _INCTFlatSlider2Events_EventProvider(object pContainer) : base() {
 			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)pContainer;
 		}
+		event _INCTFlatSlider2Events_MouseDownEventHandler _INCTFlatSlider2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+		event _INCTFlatSlider2Events_MouseUpEventHandler _INCTFlatSlider2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+		event _INCTFlatSlider2Events_ValueChangeEventHandler _INCTFlatSlider2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
+		
 		/// <summary>
 		/// Finalize is invoked directly, then suppressed so it does not run twice.
 		/// </summary>
 		public void Dispose() {
-			 Finalize();
+			 typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
 			 System.GC.SuppressFinalize(this);
 		}
 	}

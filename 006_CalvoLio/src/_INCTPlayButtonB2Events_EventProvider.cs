@@ -232,12 +232,17 @@ namespace CalvoLio {
 		public _INCTPlayButtonB2Events_EventProvider(object pContainer) : base() {
 			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)pContainer;
 		}
+		event _INCTPlayButtonB2Events_MouseDownEventHandler _INCTPlayButtonB2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+		event _INCTPlayButtonB2Events_MouseClickEventHandler _INCTPlayButtonB2Events_Event.MouseClick { add { add_MouseClick(value); } remove { remove_MouseClick(value); } }
+		event _INCTPlayButtonB2Events_MouseUpEventHandler _INCTPlayButtonB2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+		event _INCTPlayButtonB2Events_ChangeVolumeEventHandler _INCTPlayButtonB2Events_Event.ChangeVolume { add { add_ChangeVolume(value); } remove { remove_ChangeVolume(value); } }
+		
 		/// <summary>
 		/// Finalize is called directly, and SuppressFinalize keeps the runtime from calling it
 		/// again.
 		/// </summary>
 		public void Dispose() {
-			 Finalize();
+			 typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
 			 System.GC.SuppressFinalize(this);
 		}
 	}

@@ -180,12 +180,16 @@ namespace CalvoLio {
 		public _INCTSliderA2Events_EventProvider(object pContainer) : base() {
 			m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)pContainer;
 		}
+		event _INCTSliderA2Events_ValueChangeEventHandler _INCTSliderA2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
+		event _INCTSliderA2Events_MouseUpEventHandler _INCTSliderA2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
+		event _INCTSliderA2Events_MouseDownEventHandler _INCTSliderA2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
+		
 		/// <summary>
 		/// Finalize is called directly, then suppressed so the runtime does not run it a second
 		/// time.
 		/// </summary>
 		public void Dispose() {
-			 Finalize();
+			 typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
 			 System.GC.SuppressFinalize(this);
 		}
 	}
