@@ -699,8 +699,8 @@ namespace AxCalvoLio
         }
         
         /// <summary>
-        /// Takes the whole time as one count of milliseconds; for example 3723004 would be 1 hour,
-        /// 2 minutes, 3 seconds and 4 ms. Any split into fields is done by the control.
+        /// Takes the whole time as one count of seconds, whatever the parameter's name; for example
+        /// 3725 is 1 hour, 2 minutes and 5 seconds. The split into fields is done by the control.
         /// </summary>
         public virtual void SetTime(int millisec) {
             if ((this.ocx == null)) {

@@ -36,11 +36,11 @@ namespace AxCalvoLio
 	/// ClassInterfaceType.None exposes only the event interface to COM.
 	/// </summary>
 	[ClassInterface(ClassInterfaceType.None)]
-	public class AxVELRETOREqualizer2EventMulticaster : CalvoLio._INCTEqualizer2Events
+	public class AxNCTEqualizer2EventMulticaster : CalvoLio._INCTEqualizer2Events
 	{
-		private AxVELRETOREqualizer2 parent;
+		private AxNCTEqualizer2 parent;
 	
-		public AxVELRETOREqualizer2EventMulticaster(AxVELRETOREqualizer2 parent) 
+		public AxNCTEqualizer2EventMulticaster(AxNCTEqualizer2 parent) 
 		{
 			this.parent = parent;
 		}
@@ -82,18 +82,18 @@ namespace AxCalvoLio
 	[DefaultEvent("MouseDownEvent")]
 	[AxHost.ClsidAttribute("{69a825bf-36ad-4a29-85d6-b18eed0e5bc5}")]
 	[DesignTimeVisible(true)]
-	public class AxVELRETOREqualizer2 : System.Windows.Forms.AxHost
+	public class AxNCTEqualizer2 : System.Windows.Forms.AxHost
 	{
 		/// <summary>
 		/// Stays null until AttachInterfaces succeeds. Each member checks it first, so using the
 		/// wrapper before the underlying control is created throws instead of dereferencing null.
 		/// </summary>
 		private CalvoLio.INCTEqualizer2 ocx = null;
-		private AxVELRETOREqualizer2EventMulticaster eventMulticaster = null;
+		private AxNCTEqualizer2EventMulticaster eventMulticaster = null;
 		private AxHost.ConnectionPointCookie cookie = null;
 		
 
-		public AxVELRETOREqualizer2() : 
+		public AxNCTEqualizer2() : 
 				base("69a825bf-36ad-4a29-85d6-b18eed0e5bc5")
 		{
 
@@ -828,7 +828,7 @@ namespace AxCalvoLio
 		{ 
 		   try 
 		   {
-			   eventMulticaster = new AxVELRETOREqualizer2EventMulticaster(this);
+			   eventMulticaster = new AxNCTEqualizer2EventMulticaster(this);
 			   // The cookie is what DetachSink later disconnects. It stays null if this line
 			   // throws.
 			   cookie = new AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(CalvoLio._INCTEqualizer2Events));
