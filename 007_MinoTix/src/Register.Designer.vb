@@ -38,30 +38,30 @@ Partial Class Register
         '
         Me.Label1.Location = New System.Drawing.Point(16, 19)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(88, 16)
+        Me.Label1.Size = New System.Drawing.Size(100, 16)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Name:"
         '
         'txtName
         '
-        Me.txtName.Location = New System.Drawing.Point(112, 16)
+        Me.txtName.Location = New System.Drawing.Point(120, 16)
         Me.txtName.Name = "txtName"
-        Me.txtName.Size = New System.Drawing.Size(232, 20)
+        Me.txtName.Size = New System.Drawing.Size(224, 20)
         Me.txtName.TabIndex = 1
         '
         'Label2
         '
         Me.Label2.Location = New System.Drawing.Point(16, 51)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(88, 16)
+        Me.Label2.Size = New System.Drawing.Size(100, 16)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "Registration key:"
         '
         'txtKey
         '
-        Me.txtKey.Location = New System.Drawing.Point(112, 48)
+        Me.txtKey.Location = New System.Drawing.Point(120, 48)
         Me.txtKey.Name = "txtKey"
-        Me.txtKey.Size = New System.Drawing.Size(232, 20)
+        Me.txtKey.Size = New System.Drawing.Size(224, 20)
         Me.txtKey.TabIndex = 3
         '
         'cmdRegister
