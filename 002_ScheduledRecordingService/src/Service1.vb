@@ -154,11 +154,12 @@ Public Class Service1
                 TempTask = Tasks.Item(x)
                 ' The first task whose window contains now ends the loop. The recorder starts only
                 ' when no process with that name is running, so later ticks do not launch a second
-                ' copy.
+                ' copy. Path.Combine joins its path, since under mono-service the folder has no
+                ' trailing separator and the started program would take a "\" as part of its name.
                 If TempTask.StartRec < Now And TempTask.EndRec > Now Then
 
                     Dim procs() As Process = Process.GetProcessesByName("TEC Sound Recorder Prog")
-                    If procs.Length = 0 Then Shell(AppPath() & "\TEC Sound Recorder Prog.exe", vbNormalFocus)
+                    If procs.Length = 0 AndAlso RecorderRunsUnderMono() = False Then Shell(IO.Path.Combine(AppPath(), "TEC Sound Recorder Prog.exe"), vbNormalFocus)
 
                     Exit Sub
                 End If
@@ -168,6 +169,21 @@ Public Class Service1
             MsgBox(Err.Description)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Under Mono every managed program's process bears the runtime's name (mono-sgen), so there
+    ''' the recorder is found by its exe among the command lines in /proc.
+    ''' </summary>
+    Private Function RecorderRunsUnderMono() As Boolean
+        If IO.Directory.Exists("/proc") = False Then Return False
+        For Each proc As Process In Process.GetProcesses()
+            Try
+                If IO.File.ReadAllText("/proc/" & proc.Id & "/cmdline").Contains("TEC Sound Recorder Prog.exe" & vbNullChar) Then Return True
+            Catch
+            End Try
+        Next
+        Return False
+    End Function
 
     Private Function AppPath() As String
         'returns the path to the folder that the EXE is in (with backslash '\')
