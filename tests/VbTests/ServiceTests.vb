@@ -1,0 +1,75 @@
+Imports System.Reflection
+Imports Microsoft.Win32
+
+' The scheduled recording service (002): its reader of tasks.txt and its 15 second tick, run
+' from this folder, where the service looks for tasks.txt and the recorder.
+Public Class ServiceTests
+    Implements IDisposable
+
+    Private ReadOnly _dir As String = AppDomain.CurrentDomain.BaseDirectory
+    Private ReadOnly _svc As New Scheduled_Recording_Service.Service1
+    Private ReadOnly _key As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\MinoTix")
+    Private ReadOnly _enabled As Object = _key.GetValue("ScheduleEnabled")
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If _enabled Is Nothing Then _key.DeleteValue("ScheduleEnabled", False) Else _key.SetValue("ScheduleEnabled", _enabled)
+        For Each f In {"tasks.txt", "TEC Sound Recorder Prog.exe", "started.log"}
+            File.Delete(Path.Combine(_dir, f))
+        Next
+    End Sub
+
+    Private Function CallService(ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return GetType(Scheduled_Recording_Service.Service1).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(_svc, args)
+    End Function
+
+    ' A line as frmEditTask writes it: name, start day or date, time, end day or date, time,
+    ' type (0 weekly, 1 once), shutdown, source type, source.
+    Private Sub WriteTasks(ByVal ParamArray lines() As String)
+        File.WriteAllLines(Path.Combine(_dir, "tasks.txt"), lines)
+    End Sub
+
+    <Fact>
+    Public Sub ReaderGivesTheWindowsOfTheEditorsTasks()
+        Dim start As Date = Today.AddHours(10), stopAt As Date = Today.AddHours(11.5)
+        Dim onceStart As Date = Today.AddDays(3).AddHours(9), onceEnd As Date = Today.AddDays(4).AddHours(8)
+        WriteTasks("Week|0|" & start.ToLongTimeString & "|6|" & stopAt.ToLongTimeString & "|0|False|0|",
+                   "Once|" & onceStart.ToShortDateString & "|" & onceStart.ToLongTimeString & "|" & onceEnd.ToShortDateString & "|" & onceEnd.ToLongTimeString & "|1|True|2|/bin/true")
+        CallService("LoadScheduledTasks")
+
+        Dim tasks As ArrayList = GetType(Scheduled_Recording_Service.Service1).GetField("Tasks", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(_svc)
+        Dim week As Scheduled_Recording_Service.RecordingSchedule = tasks(0), once As Scheduled_Recording_Service.RecordingSchedule = tasks(1)
+        ' Sunday and Saturday of this week; the start is taken a minute early.
+        Assert.Equal(start.AddDays(-Today.DayOfWeek).AddMinutes(-1), week.StartRec)
+        Assert.Equal(stopAt.AddDays(6 - Today.DayOfWeek), week.EndRec)
+        Assert.True(week.RecurringTask And Not week.ShutDownPC)
+        Assert.Equal(onceStart.AddMinutes(-1), once.StartRec)
+        Assert.Equal(onceEnd, once.EndRec)
+        Assert.True(once.ShutDownPC And Not once.RecurringTask)
+        Assert.Equal("/bin/true", once.Source)
+    End Sub
+
+    <Fact>
+    Public Sub StartsTheRecorderOnlyWhenATaskIsDueSchedulingIsOnAndNoneRuns()
+        ' The recorder's stand-in notes each start and runs for three seconds.
+        Dim recorder As String = Path.Combine(_dir, "TEC Sound Recorder Prog.exe")
+        File.WriteAllText(recorder, "#!/bin/sh" & vbLf & "echo started >> """ & Path.Combine(_dir, "started.log") & """" & vbLf & "sleep 3" & vbLf)
+        Process.Start("chmod", "+x """ & recorder & """").WaitForExit()
+        Dim starts = Function()
+                         CallService("oTimer_Elapsed", Nothing, Nothing)
+                         Threading.Thread.Sleep(1000)
+                         Return If(File.Exists(Path.Combine(_dir, "started.log")), File.ReadAllLines(Path.Combine(_dir, "started.log")).Length, 0)
+                     End Function
+        Dim due As String = "Due|" & Today.ToShortDateString & "|" & Now.AddMinutes(-5).ToLongTimeString & "|" & Today.ToShortDateString & "|" & Now.AddMinutes(5).ToLongTimeString & "|1|False|0|"
+
+        WriteTasks(due)
+        _key.SetValue("ScheduleEnabled", False)
+        Assert.Equal(0, starts())
+        _key.SetValue("ScheduleEnabled", True)
+        WriteTasks("Later|" & Today.AddDays(1).ToShortDateString & "|" & Now.ToLongTimeString & "|" & Today.AddDays(1).ToShortDateString & "|" & Now.AddMinutes(5).ToLongTimeString & "|1|False|0|")
+        Assert.Equal(0, starts())
+        WriteTasks(due)
+        Assert.Equal(1, starts())
+        ' The recorder still runs: no second copy.
+        Assert.Equal(1, starts())
+    End Sub
+End Class
