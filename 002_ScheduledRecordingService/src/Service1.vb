@@ -3,6 +3,14 @@ Imports System.Timers
 Public Class Service1
     Inherits System.ServiceProcess.ServiceBase
 
+    Public Sub New()
+        MyBase.New()
+
+        ' This call is required by the Component Designer.
+        InitializeComponent()
+
+    End Sub
+
     'UserService overrides dispose to clean up the component list.
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
