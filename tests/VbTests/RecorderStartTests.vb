@@ -81,7 +81,9 @@ Public Class RecorderStartTests
     <Fact>
     Public Sub MainWindowLoadsDevicesSavedFormatAndMenu()
         SS_SetTrialDates(Date.Now, Date.Now)
-        Registry.LocalMachine.CreateSubKey("Software\MinoTix").SetValue("OutputFormat", 3)
+        Dim settings As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\MinoTix")
+        Dim saved As Object() = {settings.GetValue("OutputFormat", 0), settings.GetValue("CurrentSkin", "NoSkin")}
+        settings.SetValue("OutputFormat", 3)
         Using main As New MinoTix.frmMain
             ShowMainContinuing(main)
             Dim devices As ComboBox = main.Controls.Find("ComboBox1", True)(0)
@@ -92,8 +94,10 @@ Public Class RecorderStartTests
             Dim item As ToolStripMenuItem = MenuItem(main, "MP 10")
             item.PerformClick()
             Assert.True(item.Checked)
-            Assert.Equal("MP10", Registry.LocalMachine.OpenSubKey("Software\MinoTix").GetValue("CurrentSkin"))
+            Assert.Equal("MP10", settings.GetValue("CurrentSkin"))
         End Using
+        settings.SetValue("OutputFormat", saved(0))
+        settings.SetValue("CurrentSkin", saved(1))
     End Sub
 
     ' The menu item with this text in the menus that the bar manager built on the form.
