@@ -1,6 +1,9 @@
 Imports System.Reflection
 Imports Microsoft.Win32
 
+' The recorder's tests open its windows and the service looks for a running recorder: one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' The scheduled recording service (002): its reader of tasks.txt and its 15 second tick, run
 ' from this folder, where the service looks for tasks.txt and the recorder.
 Public Class ServiceTests
@@ -10,12 +13,19 @@ Public Class ServiceTests
     Private ReadOnly _svc As New Scheduled_Recording_Service.Service1
     Private ReadOnly _key As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\MinoTix")
     Private ReadOnly _enabled As Object = _key.GetValue("ScheduleEnabled")
+    Private ReadOnly _recorder As String = Path.Combine(_dir, "TEC Sound Recorder Prog.exe")
+
+    Public Sub New()
+        ' The real recorder built beside the tests stands aside for the stand-in below.
+        If File.Exists(_recorder) Then File.Move(_recorder, _recorder & ".real")
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If _enabled Is Nothing Then _key.DeleteValue("ScheduleEnabled", False) Else _key.SetValue("ScheduleEnabled", _enabled)
         For Each f In {"tasks.txt", "TEC Sound Recorder Prog.exe", "started.log"}
             File.Delete(Path.Combine(_dir, f))
         Next
+        If File.Exists(_recorder & ".real") Then File.Move(_recorder & ".real", _recorder)
     End Sub
 
     Private Function CallService(ByVal name As String, ByVal ParamArray args() As Object) As Object
@@ -51,7 +61,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub StartsTheRecorderOnlyWhenATaskIsDueSchedulingIsOnAndNoneRuns()
         ' The recorder's stand-in notes each start and runs for three seconds.
-        Dim recorder As String = Path.Combine(_dir, "TEC Sound Recorder Prog.exe")
+        Dim recorder As String = _recorder
         File.WriteAllText(recorder, "#!/bin/sh" & vbLf & "echo started >> """ & Path.Combine(_dir, "started.log") & """" & vbLf & "sleep 3" & vbLf)
         Process.Start("chmod", "+x """ & recorder & """").WaitForExit()
         Dim starts = Function()
