@@ -51,8 +51,8 @@ namespace NCTAUDIOINFORMATION2Lib
             Dictionary<string, string> p = Media.Probe(FileName);
             string temp = FileName + ".tags" + Path.GetExtension(FileName);
             bool ok = Media.Int(p, "channels") > 0 && Media.Run("ffmpeg", "-v error -y -i " + Media.Q(FileName) + " -map 0 -c copy"
-                + " -metadata " + Media.Q("title=" + Title) + " -metadata " + Media.Q("artist=" + Artist) + " -metadata " + Media.Q("album=" + Album)
-                + " -metadata " + Media.Q("date=" + Year) + " -metadata " + Media.Q("genre=" + Genre) + " -metadata " + Media.Q("comment=" + Comment)
+                + " -metadata " + Media.V("title=" + Title) + " -metadata " + Media.V("artist=" + Artist) + " -metadata " + Media.V("album=" + Album)
+                + " -metadata " + Media.V("date=" + Year) + " -metadata " + Media.V("genre=" + Genre) + " -metadata " + Media.V("comment=" + Comment)
                 + " -f " + Tag(p, "format_name").Split(',')[0] + " " + Media.Q(temp));
             if (ok)
             {

@@ -37,9 +37,15 @@ namespace NCTAudio
             }
         }
 
+        /// <summary>A path quoted for a tool's command line, its Windows separators made this system's.</summary>
         internal static string Q(string path)
         {
-            return "\"" + path.Replace("\"", "\\\"") + "\"";
+            return V(path.Replace('\\', Path.DirectorySeparatorChar));
+        }
+
+        internal static string V(string value)
+        {
+            return "\"" + value.Replace("\"", "\\\"") + "\"";
         }
 
         /// <summary>ffprobe's key=value lines for the first audio stream and the container.</summary>
