@@ -2613,7 +2613,7 @@ Partial Public Class frmMain
         End Select
 
         ' Tasks are only reloaded and the timer only runs while scheduling is enabled.
-        If GetRegistrySetting("MinoTix", "Settings", "EnableSchedule", False) = True Then
+        If GetRegistrySetting("MinoTix", "Settings", "ScheduleEnabled", False) = True Then
             LoadScheduledTasks()
             ScheduleTimer.Enabled = True
         Else : ScheduleTimer.Enabled = False
