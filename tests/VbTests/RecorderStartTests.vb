@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Public Class RecorderStartTests
 
     ' Shows frmMain, pressing Continue on the trial reminder when it appears; gives whether it did.
-    Private Shared Function ShowMainContinuing(ByVal main As Form) As Boolean
+    Friend Shared Function ShowMainContinuing(ByVal main As Form) As Boolean
         Dim reminderSeen As Boolean
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
