@@ -1844,7 +1844,7 @@ Partial Public Class frmMain
         ' A changed SelectedIndex raises SelectedIndexChanged, which loads the codec settings for
         ' the stored format.
         cboOutputFormat.SelectedIndex = GetRegistrySetting("MinoTix", "Settings", "OutputFormat", 0)
-        Dim sDefPath As String = System.AppDomain.CurrentDomain.BaseDirectory & "SoundFiles"
+        Dim sDefPath As String = System.AppDomain.CurrentDomain.BaseDirectory & "SoundFiles\"
         txtFileName.Text = GetRegistrySetting("MinoTix", "Settings", "OutputPath", sDefPath)
 
 
