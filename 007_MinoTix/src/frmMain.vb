@@ -512,6 +512,7 @@ Partial Public Class frmMain
 
         RecordingTimer.Enabled = False  ' disable recording timer
         Do While Buf.Length >= 1 ' write any samples left in the buffer
+            If chkUseEqualizer.Checked = True Then Buf = GetEqualizerArray(Buf)
             AudioFile.WriteFile(Buf)
             Buf = AudioRecord.ReceiveArray()
         Loop
@@ -2755,7 +2756,7 @@ Partial Public Class frmMain
             AudioTransform.ArrayFrequency = AudioFile.ArrayFrequency
 
             ' Mono input is doubled to stereo so that both channels go through the same split and
-            ' equalize path. The result is therefore always stereo, even for mono input.
+            ' equalize path; a mono file takes back one channel.
             If AudioFile.nChannels = 1 Then
                 AudioTransform.ArrayChannels = 1
                 WAV = AudioTransform.MakeStereoFromMono(WAV)
@@ -2768,6 +2769,7 @@ Partial Public Class frmMain
 
             Call AudioTransform.Equalizer(sgLeft, dbGain, tmFreq)
             Call AudioTransform.Equalizer(sgRight, dbGain, tmFreq)
+            If AudioFile.nChannels = 1 Then Return sgLeft
 
             WavDynamic = AudioTransform.MakeStereoFromArrays(sgLeft, sgRight)
 
