@@ -83,9 +83,9 @@ Inherits System.Windows.Forms.Form
   Private Sub frmG721_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     On Error Resume Next
     frm.btnAdvanced1.Enabled = True
-    ' The default 0, or any value not listed below, leaves the designer's 44100 button checked.
-    ' Checking a button here raises its handler, which writes the same value back to freq.
-    freq = GetRegistrySetting("MinoTix", "Settings", "G721Freq", 0)
+    ' The default is the designer's checked 44100 button. Checking a button here raises its
+    ' handler, which writes the same value back to freq.
+    freq = GetRegistrySetting("MinoTix", "Settings", "G721Freq", 44100)
     Select Case freq
       Case 6000
         rbFQ6000.Checked = True

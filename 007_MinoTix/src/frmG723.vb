@@ -102,8 +102,8 @@ Public Class frmG723
         On Error Resume Next
 
         Me.frm.btnAdvanced1.Enabled = True
-        ' A missing key reads as 0, which matches no case below, so no rate button changes.
-        freq = CInt(GetRegistrySetting("MinoTix", "Settings", "G723Freq", 0))
+        ' A missing key reads as the designer's checked 44100 button.
+        freq = CInt(GetRegistrySetting("MinoTix", "Settings", "G723Freq", 44100))
         bits = CInt(GetRegistrySetting("MinoTix", "Settings", "G723Bits", 0))
 
         ' Checking a different button raises both buttons' CheckedChanged handlers, which rewrite

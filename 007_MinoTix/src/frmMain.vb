@@ -2192,7 +2192,7 @@ Partial Public Class frmMain
 
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 4
-                nFreq = GetRegistrySetting("MinoTix", "Settings", "G721Freq", 0)
+                nFreq = GetRegistrySetting("MinoTix", "Settings", "G721Freq", 44100)
                 AudioFile.SetFormatG721(nFreq)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 5
@@ -2217,8 +2217,8 @@ Partial Public Class frmMain
                 AudioFile.SetFormatRAW(nType, nFreq, nChannel, nBit)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 9
-                nFreq = GetRegistrySetting("MinoTix", "Settings", "PCMFreq", 0)
-                nBit = GetRegistrySetting("MinoTix", "Settings", "PCMBits", 0)
+                nFreq = GetRegistrySetting("MinoTix", "Settings", "PCMFreq", 44100)
+                nBit = GetRegistrySetting("MinoTix", "Settings", "PCMBits", 16)
                 nChannel = GetRegistrySetting("MinoTix", "Settings", "PCMChannels", 2)
                 AudioFile.SetFormatPCM(nFreq, nChannel, nBit)
                 txtSelOutputFormat.Text = AudioFile.FormatString

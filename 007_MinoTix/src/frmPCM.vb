@@ -130,9 +130,9 @@ Partial Public Class frmPCM
     Private Sub frmPCM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         frm.btnAdvanced1.Enabled = True
-        ' A stored value that matches no case below leaves the designer's default button checked.
-        freq = GetRegistrySetting("MinoTix", "Settings", "PCMFreq", 0)
-        bits = GetRegistrySetting("MinoTix", "Settings", "PCMBits", 0)
+        ' The defaults are the designer's checked buttons, 44100 Hz and 16 bits.
+        freq = GetRegistrySetting("MinoTix", "Settings", "PCMFreq", 44100)
+        bits = GetRegistrySetting("MinoTix", "Settings", "PCMBits", 16)
         channels = GetRegistrySetting("MinoTix", "Settings", "PCMChannels", 2)
 
         ' Setting Checked or SelectedIndex below raises the change handlers, which write these

@@ -33,6 +33,8 @@ Module modMain
         ' is swallowed and nothing is stored.
         mSubKey = Registry.LocalMachine.OpenSubKey("Software", True)
         sKey = mSubKey.CreateSubKey("MinoTix")
+        ' An enum is stored as its number, the form every reader converts back.
+        If TypeOf Value Is [Enum] Then Value = CInt(Value)
         sKey.SetValue(SettingName, Value)
     End Sub
     Public Function GetFileSize(ByVal FileName As String) As String
