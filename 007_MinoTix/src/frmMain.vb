@@ -2301,10 +2301,10 @@ Partial Public Class frmMain
         ' The device is restarted and the file is repositioned before any buffer is loaded, so
         ' playback resumes from the new position.
         AudioPlayer.RestartDevice()
-        ' NCTSliderB1.Value is read as a percentage of the file's length. For example, a value of
-        ' 25 in a file of 4,000,000 samples seeks to sample 1,000,000. CInt rounds a fractional
+        ' NCTSliderB1.Value runs 0 to 1000 over the file's length. For example, a value of 250
+        ' in a file of 4,000,000 samples seeks to sample 1,000,000. CInt rounds a fractional
         ' result to the nearest sample.
-        StartSamples = AudioFile.SeekFile(CInt(NCTSliderB1.Value / 100 * AudioFile.nSamples), FileSeekConstants.FILE_SEEK_SAMPLES)
+        StartSamples = AudioFile.SeekFile(CInt(NCTSliderB1.Value / 1000 * AudioFile.nSamples), FileSeekConstants.FILE_SEEK_SAMPLES)
         LoadPlayBuffer()
         LoadPlayBuffer()
         ' SliderBusy is cleared last, so a later mouse-up without a matching mouse-down does
