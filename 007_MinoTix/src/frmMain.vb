@@ -2783,7 +2783,7 @@ Partial Public Class frmMain
 
     End Function
 
-    Private Sub chNotch_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chNotch.CheckedChanged
+    Private Sub chNotch_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chNotch.CheckedChanged, udFilterNotch.ValueChanged
         On Error Resume Next
         AudioRecord.NotchFilterEnabled = chNotch.Checked
         ' Each filter checkbox also enables its value box, and the current value is sent to the
@@ -2792,14 +2792,14 @@ Partial Public Class frmMain
         AudioRecord.NotchFilterFrequency = Val(udFilterNotch.Value)
     End Sub
 
-    Private Sub chHighPass_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chHighPass.CheckedChanged
+    Private Sub chHighPass_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chHighPass.CheckedChanged, udFilterHigh.ValueChanged
         On Error Resume Next
         AudioRecord.HighPassFilterEnabled = chHighPass.Checked
         udFilterHigh.Enabled = chHighPass.Checked
         AudioRecord.HighPassFilterFrequency = Val(udFilterHigh.Value)
     End Sub
 
-    Private Sub chLowPass_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chLowPass.CheckedChanged
+    Private Sub chLowPass_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chLowPass.CheckedChanged, udFilterLow.ValueChanged
         On Error Resume Next
 
         AudioRecord.LowPassFilterEnabled = chLowPass.Checked
@@ -2808,7 +2808,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub chAGCEnabled_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chAGCEnabled.CheckedChanged
+    Private Sub chAGCEnabled_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chAGCEnabled.CheckedChanged, udAGCHighLevel.ValueChanged, udAGCLowLevel.ValueChanged, udAGCAttackTime.ValueChanged
         On Error Resume Next
         AudioRecord.AGCEnabled = chAGCEnabled.Checked
         udAGCHighLevel.Enabled = chAGCEnabled.Checked
