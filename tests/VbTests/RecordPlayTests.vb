@@ -164,6 +164,18 @@ Public Class RecordPlayTests
         End Using
     End Sub
 
+    ' A filter's or the AGC's value typed after its box is checked reaches the recorder.
+    <Fact>
+    Public Sub FilterAndAgcValuesReachTheRecorder()
+        Using main As New MinoTix.frmMain
+            RecorderStartTests.ShowMainContinuing(main)
+            Ctl(main, "chHighPass").Checked = True
+            Ctl(main, "udFilterHigh").Value = 1000
+            Ctl(main, "udAGCLowLevel").Value = -30
+            Assert.Equal({1000, -30}, {main.AudioRecord.HighPassFilterFrequency, main.AudioRecord.AGCLowLevel})
+        End Using
+    End Sub
+
     <Fact>
     Public Sub NewFileNameTakesTheFormatsExtension()
         Dim ext As String() = {".mp3", ".mp2", ".wma", ".ogg", ".g721", ".g723", ".g726", ".vox", ".raw", ".wav", ".wav", ".wav", ".wav", ".wav"}
