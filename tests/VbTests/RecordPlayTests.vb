@@ -22,6 +22,7 @@ Public Class RecordPlayTests
         For Each n In _key.GetValueNames()
             If _saved.ContainsKey(n) Then _key.SetValue(n, _saved(n)) Else _key.DeleteValue(n)
         Next
+        _key.Flush()
         Directory.Delete(_dir, True)
         Environment.SetEnvironmentVariable("STANDIN_INPUT_WAV", Nothing)
         Environment.SetEnvironmentVariable("STANDIN_OUTPUT_WAV", Nothing)
