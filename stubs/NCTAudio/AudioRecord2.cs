@@ -163,10 +163,11 @@ namespace NCTAUDIORECORD2Lib
         {
             lock (queue)
             {
+                // A live input goes on where it was: the position carries over to the new rate.
+                signalPos = signalPos * Frequency / freq;
                 freq = Frequency;
                 channels = Channels;
                 signal = null;
-                signalPos = 0;
                 notch = highPass = lowPass = null;
             }
         }
