@@ -343,21 +343,9 @@ Public Class DirectoryTreeView
                 pc = Mid(pc, 1, InStr(pc, "\"))
 
             Case Else
-                Me.SelectedNode = Me.Nodes(0).Nodes(dir.Root.ToString)
+                ' FindNode expands the drive and each folder of the path below My Computer.
+                Me.SelectedNode = FindNode(path)
         End Select
-        Dim i As Integer
-        ' The part of path beyond the selected node's FullPath is split on "\"; the loop below
-        ' starts at index 1.
-        Dim dirs As String() = Split(path.Remove(0, Me.SelectedNode.FullPath.Length - 1), "\")
-        For i = 1 To dirs.Length - 1
-            For Each DirDirectory In System.IO.Directory.GetDirectories(Me.SelectedNode.FullPath)
-                ' InStr matches any subdirectory whose full path contains the segment, not only
-                ' one with an exactly equal name.
-                If InStr(DirDirectory, dirs(i)) Then
-                    Me.SelectedNode = NodeFind(Me.SelectedNode, dirs(i))
-                End If
-            Next
-        Next
     End Sub
 #End Region
 
@@ -573,12 +561,12 @@ Public Shadows ReadOnly Property LabelEdit() As Boolean
         End Get
     End Property
 
-    Private Sub DirectoryTreeView_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub DirectoryTreeView_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         If e.Button = MouseButtons.Right Then
-            Dim clickedpt, scrpt As Point
+            Dim clickedpt As Point
             Dim nd As TreeNode
-            scrpt = New Point(e.X, e.Y)
-            clickedpt = PointToClient(scrpt)
+            ' The click is in client coordinates already.
+            clickedpt = New Point(e.X, e.Y)
             nd = GetNodeAt(clickedpt)
             If nd Is Nothing Then Exit Sub
             If nd.ImageIndex <> IconIndex.FolderClosed And nd.ImageIndex <> IconIndex.FolderOpen And nd.ImageIndex <> IconIndex.FixedDrive Then Exit Sub
@@ -589,8 +577,22 @@ Public Shadows ReadOnly Property LabelEdit() As Boolean
                 miExpand.Visible = True : miCollaspe.Visible = False
             End If
 
+            ' The menu's items act on the selected node.
+            Me.SelectedNode = nd
             Me.cMenu.Show(Me, clickedpt)
         End If
+    End Sub
+
+    Private Sub miRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miRefresh.Click
+        Me.LoadDrives()
+    End Sub
+
+    Private Sub miExpand_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miExpand.Click
+        Me.SelectedNode.Expand()
+    End Sub
+
+    Private Sub miCollaspe_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miCollaspe.Click
+        Me.SelectedNode.Collapse()
     End Sub
 
     ''' <summary>
@@ -627,7 +629,7 @@ Public Shadows ReadOnly Property LabelEdit() As Boolean
 
         While Dirs.MoveNext
             'strip out folder name path
-            s = Mid(Dirs.Current, InStrRev(Dirs.Current, "\") + 1)
+            s = Mid(Dirs.Current, InStrRev(Dirs.Current, Path.DirectorySeparatorChar) + 1)
 
             tn = New TreeNode(s, IconIndex.FolderClosed, IconIndex.FolderClosed)
             tn.Tag = Dirs.Current

@@ -53,6 +53,50 @@ Public Class DirectoryTreeViewTests
     End Sub
 
     <Fact>
+    Public Sub ExpandPathSelectsTheFolder()
+        Dim tv = Shown(New DirectoryTreeView.DirectoryTreeView)
+        tv.ExpandPath(Path.Combine(_dir, "sub"))
+        Assert.Equal(Path.Combine(_dir, "sub"), tv.SelectedPath)
+    End Sub
+
+    ' Right-clicks the node with the mouse and picks the menu's nth shown item with the keyboard.
+    Private Shared Sub Pick(ByVal tv As DirectoryTreeView.DirectoryTreeView, ByVal node As TreeNode, ByVal nth As Integer)
+        node.EnsureVisible()
+        Dim p As Drawing.Point = tv.PointToScreen(New Drawing.Point(node.Bounds.X + 2, node.Bounds.Y + node.Bounds.Height \ 2))
+        Using x As Process = Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 3 sleep 0.5" & String.Concat(Enumerable.Repeat(" key Down", nth)) & " key Return")
+            Do Until x.HasExited
+                Application.DoEvents()
+            Loop
+        End Using
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub MenuExpandsCollapsesAndRefreshesTheRightClickedNode()
+        Dim tv = Shown(New DirectoryTreeView.DirectoryTreeView With {.Dock = DockStyle.Fill})
+        Dim folder As TreeNode = Open(tv, Path.GetDirectoryName(_dir)).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = Path.GetFileName(_dir))
+        Pick(tv, folder, 2)
+        Assert.True(folder.IsExpanded)
+        Assert.Equal({"sub"}, Names(folder))
+        Pick(tv, folder, 2)
+        Assert.False(folder.IsExpanded)
+        Pick(tv, folder, 1)
+        Assert.Null(folder.TreeView)
+        Assert.False(tv.Nodes(0).Nodes(0).Nodes(0).IsExpanded)
+    End Sub
+
+    <Fact>
+    Public Sub DesktopFoldersShowTheirNames()
+        Directory.CreateDirectory(Path.Combine(_dir, "sub", "alpha"))
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Path.Combine(_dir, "sub"))
+        Try
+            Assert.Equal("alpha", Shown(New DirectoryTreeView.DirectoryTreeView).Nodes(0).Nodes(1).Text)
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ExpandingListsSubfoldersAndMatchingFiles()
         Assert.Equal({"sub"}, Names(Open(Shown(New DirectoryTreeView.DirectoryTreeView), _dir)))
         Dim tv As New DirectoryTreeView.DirectoryTreeView With {.ShowFiles = True, .SearchPattern = "*.txt"}
