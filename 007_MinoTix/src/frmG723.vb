@@ -102,9 +102,9 @@ Public Class frmG723
         On Error Resume Next
 
         Me.frm.btnAdvanced1.Enabled = True
-        ' A missing key reads as the designer's checked 44100 button.
-        freq = CInt(GetRegistrySetting("MinoTix", "Settings", "G723Freq", 44100))
-        bits = CInt(GetRegistrySetting("MinoTix", "Settings", "G723Bits", 0))
+        ' A missing key reads as 8000 Hz and 3 kbps, which G.723 can store.
+        freq = CInt(GetRegistrySetting("MinoTix", "Settings", "G723Freq", 8000))
+        bits = CInt(GetRegistrySetting("MinoTix", "Settings", "G723Bits", 3))
 
         ' Checking a different button raises both buttons' CheckedChanged handlers, which rewrite
         ' freq; checking 44100, already checked by the designer, raises nothing.

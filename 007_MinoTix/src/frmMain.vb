@@ -2196,13 +2196,13 @@ Partial Public Class frmMain
                 AudioFile.SetFormatG721(nFreq)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 5
-                nFreq = GetRegistrySetting("MinoTix", "Settings", "G723Freq", 0)
-                nBit = GetRegistrySetting("MinoTix", "Settings", "G723Bits", 0)
+                nFreq = GetRegistrySetting("MinoTix", "Settings", "G723Freq", 8000)
+                nBit = GetRegistrySetting("MinoTix", "Settings", "G723Bits", 3)
                 AudioFile.SetFormatG723(nFreq, nBit)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 6
-                nFreq = GetRegistrySetting("MinoTix", "Settings", "G726Freq", 0)
-                nBit = GetRegistrySetting("MinoTix", "Settings", "G726Bits", 0)
+                nFreq = GetRegistrySetting("MinoTix", "Settings", "G726Freq", 8000)
+                nBit = GetRegistrySetting("MinoTix", "Settings", "G726Bits", 3)
                 AudioFile.SetFormatG726(nFreq, nBit)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 7
@@ -2210,10 +2210,10 @@ Partial Public Class frmMain
                 AudioFile.SetFormatVOX(nFreq)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 8
-                nFreq = GetRegistrySetting("MinoTix", "Settings", "RAWFreq", 44100)
+                nFreq = GetRegistrySetting("MinoTix", "Settings", "RAWFreq", 8000)
                 nChannel = GetRegistrySetting("MinoTix", "Settings", "RAWChannels", 2)
-                nType = GetRegistrySetting("MinoTix", "Settings", "RAWType", 1)
-                nBit = GetRegistrySetting("MinoTix", "Settings", "RAWBits", 2)
+                nType = GetRegistrySetting("MinoTix", "Settings", "RAWType", 2)
+                nBit = GetRegistrySetting("MinoTix", "Settings", "RAWBits", 16)
                 AudioFile.SetFormatRAW(nType, nFreq, nChannel, nBit)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 9

@@ -122,7 +122,7 @@ Public Class frmRaw
         On Error Resume Next
         frm.btnAdvanced1.Enabled = True
         freq = CInt(GetRegistrySetting( _
-        "MinoTix", "Settings", "RAWFreq", 44100))
+        "MinoTix", "Settings", "RAWFreq", 8000))
         channels = CInt(GetRegistrySetting( _
     "MinoTix", "Settings", "RAWChannels", 2))
         compressiontype = CInt(GetRegistrySetting( _

@@ -120,6 +120,26 @@ Public Class InputFormatStateTests
         Assert.Equal("32000", _settings.GetValue("MP2Freq").ToString()) ' stored as the number it is read as
     End Sub
 
+    ' With nothing stored, G.723, G.726 and RAW show a format the file can take, and their dialogs open on it.
+    <Fact>
+    Public Sub FirstUseFormatsAreSetAndTheirDialogsOpenOnThem()
+        For Each n In {"G723Freq", "G723Bits", "G726Freq", "G726Bits", "RAWType", "RAWFreq", "RAWChannels", "RAWBits", "RAWChannelIndex"}
+            _settings.DeleteValue(n, False)
+        Next
+        Using main As New MinoTix.frmMain
+            RecorderStartTests.ShowMainContinuing(main)
+            Dim formats As ComboBox = Ctl(main, "cboOutputFormat"), line As TextBox = Ctl(main, "txtSelOutputFormat")
+            For Each i In {5, 6, 8}
+                formats.SelectedIndex = i - 1
+                formats.SelectedIndex = i
+                Dim first As String = line.Text
+                Assert.NotEqual("", first)
+                Assert.True(WithDialog(Of Form)(AddressOf CType(Ctl(main, "cmdCodecConfig"), Button).PerformClick, Sub(f) CType(Ctl(f, "btnApply"), Button).PerformClick()))
+                Assert.Equal(first, line.Text)
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub WindowStateIsThereAgainAfterARestart()
         Dim names As String() = {"cboOutputFormat", "txtFileName", "rbVTFire", "chkUseEqualizer", "chNotch", "udFilterNotch", "chHighPass", "udFilterHigh", "chLowPass", "udFilterLow", "chAGCEnabled", "udAGCLowLevel", "udAGCHighLevel", "udAGCAttackTime"}
