@@ -2970,10 +2970,9 @@ Partial Public Class frmMain
 
             TotalLimitSec = (LimitHours * 3600) + (LimitMin * 60) + LimitSec
 
-            ' The comparison is strictly greater, so a limit of 0 h 1 min 30 s (90) stops on the
-            ' 91st tick. The limit check runs before the split check and exits, so it wins when
-            ' both are due on the same tick.
-            If TotalLimitSec < TimeLimitCurSec Then
+            ' A limit of 0 h 1 min 30 s (90) stops on the 90th tick. The limit check runs before
+            ' the split check and exits, so it wins when both are due on the same tick.
+            If TotalLimitSec <= TimeLimitCurSec Then
                 RecordingTimer.Enabled = False
                 StopRecord()
                 Exit Sub
@@ -2987,8 +2986,8 @@ Partial Public Class frmMain
 
             TotalLimitSec = (SplitMin * 60) + SplitSec
 
-            ' A split of 2 min 0 s (120) starts the new file on the 121st tick.
-            If TotalLimitSec < AutoSplitCurSec Then
+            ' A split of 2 min 0 s (120) starts the new file on the 120th tick.
+            If TotalLimitSec <= AutoSplitCurSec Then
                 'Record new file!
                 SplittingUpRecording = True
                 RecordingTimer.Enabled = False

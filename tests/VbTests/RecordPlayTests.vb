@@ -149,20 +149,25 @@ Public Class RecordPlayTests
         Assert.InRange(Stat(out, "Rough   frequency", "trim -0.3"), 1900, 2100)
     End Sub
 
-    ' A limit of 2 s with a split every 0 s: a new file at each of the first two ticks, the third
-    ' stops; the limit counts on across the files.
+    ' A limit of 2 s with a split every second: the first tick starts a new file, the second
+    ' stops; each file is a second long and the second follows on where the first ended.
     <Fact>
     Public Sub TimeLimitStopsAndSplitStartsNewFiles()
-        Input("synth 10 sine 440 vol 0.5")
-        Use("UseLimit", True, "LimitHours", 0, "LimitMin", 0, "LimitSec", 2, "PerformSplit", True, "SplitMin", 0, "SplitSec", 0)
+        Input("synth 1 sine 300 vol 0.5 : synth 2 sine 2000 vol 0.5")
+        Use("UseLimit", True, "LimitHours", 0, "LimitMin", 0, "LimitSec", 2, "PerformSplit", True, "SplitMin", 0, "SplitSec", 1)
         Using main As New MinoTix.frmMain
             RecorderStartTests.ShowMainContinuing(main)
-            Press(main, 4) : Wait(4.5)
+            Press(main, 4) : Wait(3.5)
             Assert.False(CBool(Field(main, "flgRecord")))
-            Assert.Equal(3, Recorded().Length)
-            Assert.Equal(3, CType(Ctl(main, "lvRecordedFiles"), ListView).Items.Count)
-            Assert.InRange(Recorded().Sum(Function(f) (f.Length - 44) / 176400.0), 2.7, 3.6)
+            Assert.Equal(2, CType(Ctl(main, "lvRecordedFiles"), ListView).Items.Count)
         End Using
+        Dim files As FileInfo() = Recorded()
+        Assert.Equal(2, files.Length)
+        For Each f In files
+            Assert.InRange((f.Length - 44) / 176400.0, 0.85, 1.3)
+        Next
+        Assert.InRange(Stat(files(0).FullName, "Rough   frequency", "trim 0.1 0.7"), 290, 310)
+        Assert.InRange(Stat(files(1).FullName, "Rough   frequency", "trim 0.3"), 1900, 2100)
     End Sub
 
     ' A filter's or the AGC's value typed after its box is checked reaches the recorder.
