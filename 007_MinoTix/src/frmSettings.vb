@@ -106,6 +106,12 @@ Public Class frmSettings
     Private Sub SaveSettings()
         On Error Resume Next
 
+        ' Mono takes a number typed into a box into Value only when the box validates it, as
+        ' leaving the box does on Windows: take it here, within the box's range.
+        For Each nud As NumericUpDown In {nudLimitHours, nudLimitMin, nudLimitSec, nudSplitMin, nudSplitSec}
+            nud.Value = Math.Min(nud.Maximum, Math.Max(nud.Minimum, CDec(nud.Text)))
+        Next
+
         'file output
         If txtFileName.Text <> "" Then
             SaveRegistrySetting("MinoTix", "Settings", "OutputPath", txtFileName.Text)

@@ -77,6 +77,8 @@ Public Class ScheduleTests
                                            Ctl(f, "cboOutputFormat").SelectedIndex = 3
                                            Ctl(f, "txtFileName").Text = "/tmp/"
                                            Ctl(f, "optFire").Checked = True
+                                           Ctl(f, "optUseLimit").Checked = True
+                                           Ctl(f, "nudLimitSec").Text = "9"
                                            CType(Ctl(f, "cmdSave"), Button).PerformClick()
                                        End If
                                    Next
@@ -88,6 +90,8 @@ Public Class ScheduleTests
             Assert.Equal(3, Ctl(main, "cboOutputFormat").SelectedIndex)
             Assert.Equal("/tmp/", Ctl(main, "txtFileName").Text)
             Assert.Equal(NCTAUDIODISPLAY2Lib.TypeDisplay.dtFire, Member(main, "AudioDisplayStereo").TypeDisplay)
+            ' A number typed into a box is what is stored.
+            Assert.Equal({"True", "9"}, {_key.GetValue("UseLimit").ToString(), _key.GetValue("LimitSec").ToString()})
         End Using
     End Sub
 
