@@ -11,5 +11,8 @@ Module Settings
         Dim AppSettings As RegistryKey = SettingsReg.OpenSubKey("MinoTix")
 
         ScheduleEnabled = AppSettings.GetValue("ScheduleEnabled", False)
+        ' Closed, so the next tick reads what the recorder has written since.
+        AppSettings.Close()
+        SettingsReg.Close()
     End Sub
 End Module

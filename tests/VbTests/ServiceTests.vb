@@ -22,7 +22,7 @@ Public Class ServiceTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If _enabled Is Nothing Then _key.DeleteValue("ScheduleEnabled", False) Else _key.SetValue("ScheduleEnabled", _enabled)
-        For Each f In {"tasks.txt", "TEC Sound Recorder Prog.exe", "started.log"}
+        For Each f In {"tasks.txt", "TEC Sound Recorder Prog.exe", "started.log", "service.lock"}
             File.Delete(Path.Combine(_dir, f))
         Next
         If File.Exists(_recorder & ".real") Then File.Move(_recorder & ".real", _recorder)
@@ -58,18 +58,29 @@ Public Class ServiceTests
         Assert.Equal("/bin/true", once.Source)
     End Sub
 
+    ' A recorder in the recorder's place that notes each start and runs for three seconds.
+    Private Sub RecorderStandIn()
+        File.WriteAllText(_recorder, "#!/bin/sh" & vbLf & "echo started >> """ & Path.Combine(_dir, "started.log") & """" & vbLf & "sleep 3" & vbLf)
+        Process.Start("chmod", "+x """ & _recorder & """").WaitForExit()
+    End Sub
+
+    Private Function Started() As Integer
+        Return If(File.Exists(Path.Combine(_dir, "started.log")), File.ReadAllLines(Path.Combine(_dir, "started.log")).Length, 0)
+    End Function
+
+    Private Shared Function Due() As String
+        Return "Due|" & Today.ToShortDateString & "|" & Now.AddMinutes(-5).ToLongTimeString & "|" & Today.ToShortDateString & "|" & Now.AddMinutes(5).ToLongTimeString & "|1|False|0|"
+    End Function
+
     <Fact>
     Public Sub StartsTheRecorderOnlyWhenATaskIsDueSchedulingIsOnAndNoneRuns()
-        ' The recorder's stand-in notes each start and runs for three seconds.
-        Dim recorder As String = _recorder
-        File.WriteAllText(recorder, "#!/bin/sh" & vbLf & "echo started >> """ & Path.Combine(_dir, "started.log") & """" & vbLf & "sleep 3" & vbLf)
-        Process.Start("chmod", "+x """ & recorder & """").WaitForExit()
+        RecorderStandIn()
         Dim starts = Function()
                          CallService("oTimer_Elapsed", Nothing, Nothing)
                          Threading.Thread.Sleep(1000)
-                         Return If(File.Exists(Path.Combine(_dir, "started.log")), File.ReadAllLines(Path.Combine(_dir, "started.log")).Length, 0)
+                         Return Started()
                      End Function
-        Dim due As String = "Due|" & Today.ToShortDateString & "|" & Now.AddMinutes(-5).ToLongTimeString & "|" & Today.ToShortDateString & "|" & Now.AddMinutes(5).ToLongTimeString & "|1|False|0|"
+        Dim due As String = ServiceTests.Due()
 
         WriteTasks(due)
         _key.SetValue("ScheduleEnabled", False)
@@ -81,5 +92,27 @@ Public Class ServiceTests
         Assert.Equal(1, starts())
         ' The recorder still runs: no second copy.
         Assert.Equal(1, starts())
+    End Sub
+
+    ' The service in its own process, as mono-service runs it: the switch turned on by another
+    ' process while it runs is acted on at its next tick.
+    <Fact>
+    Public Sub RunningServiceSeesTheSwitchTurnedOn()
+        RecorderStandIn()
+        WriteTasks(Due())
+        _key.SetValue("ScheduleEnabled", False)
+        _key.Flush()
+        Using svc As Process = Process.Start("mono-service", "--no-daemon -d:""" & _dir & """ -l:""" & Path.Combine(_dir, "service.lock") & """ ScheduledRecordingService.exe")
+            Try
+                Threading.Thread.Sleep(17000)
+                Assert.Equal(0, Started())
+                _key.SetValue("ScheduleEnabled", True)
+                _key.Flush()
+                Threading.Thread.Sleep(16000)
+                Assert.Equal(1, Started())
+            Finally
+                svc.Kill()
+            End Try
+        End Using
     End Sub
 End Class
