@@ -11,7 +11,7 @@ namespace CsTests
 	public class AxCalvoLioTests
 	{
 		// Hosts the wrapper the way the recorder's designer does: added to a form between BeginInit and EndInit.
-		static T Host<T>(T wrapper, int width, int height) where T : Control
+		internal static T Host<T>(T wrapper, int width, int height) where T : Control
 		{
 			Form form = new Form();
 			((ISupportInitialize)wrapper).BeginInit();
