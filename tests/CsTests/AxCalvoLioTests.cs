@@ -6,6 +6,9 @@ using System.Windows.Forms;
 using AxCalvoLio;
 using Xunit;
 
+// Forms are made on the test threads, and Mono's text measuring is not safe across threads.
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
+
 namespace CsTests
 {
 	public class AxCalvoLioTests
