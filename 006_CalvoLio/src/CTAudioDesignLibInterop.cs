@@ -284,8 +284,38 @@ namespace CalvoLio
         event _INCTEqualizer2Events_ValueChangeEventHandler _INCTEqualizer2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
         
         /// <summary>
-        /// Leaves advised sinks and the connection point as they are. Only the remove methods
-        /// detach them, one handler per call.
+        /// Unadvises every sink still subscribed and releases the connection point. Dispose runs
+        /// it at once; otherwise the collector does.
+        /// </summary>
+        ~_INCTEqualizer2Events_EventProvider()
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if ((m_ConnectionPoint != null))
+                {
+                    int tempCount = this.m_aEventSinkHelpers.Count;
+                    int i = 0;
+                    for (; (i < tempCount); i = (i + 1))
+                    {
+                        _INCTEqualizer2Events_SinkHelper tempSinkHelper = ((_INCTEqualizer2Events_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                        m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                }
+            }
+            catch (System.Exception)
+            {
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        /// Runs the finalizer now, which unadvises every sink still subscribed and releases the
+        /// connection point, and keeps the collector from running it again.
         /// </summary>
         public void Dispose()
         {
@@ -543,7 +573,38 @@ namespace CalvoLio
         event _INCTFlatButton2Events_MouseClickEventHandler _INCTFlatButton2Events_Event.MouseClick { add { add_MouseClick(value); } remove { remove_MouseClick(value); } }
         
         /// <summary>
-        /// Sinks still subscribed stay advised after this call.
+        /// Unadvises every sink still subscribed and releases the connection point. Dispose runs
+        /// it at once; otherwise the collector does.
+        /// </summary>
+        ~_INCTFlatButton2Events_EventProvider()
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if ((m_ConnectionPoint != null))
+                {
+                    int tempCount = this.m_aEventSinkHelpers.Count;
+                    int i = 0;
+                    for (; (i < tempCount); i = (i + 1))
+                    {
+                        _INCTFlatButton2Events_SinkHelper tempSinkHelper = ((_INCTFlatButton2Events_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                        m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                }
+            }
+            catch (System.Exception)
+            {
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        /// Runs the finalizer now, which unadvises every sink still subscribed and releases the
+        /// connection point, and keeps the collector from running it again.
         /// </summary>
         public void Dispose()
         {
@@ -800,7 +861,38 @@ namespace CalvoLio
         event _INCTSliderB2Events_MouseDownEventHandler _INCTSliderB2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
         
         /// <summary>
-        /// Neither unadvises sinks nor releases the connection point.
+        /// Unadvises every sink still subscribed and releases the connection point. Dispose runs
+        /// it at once; otherwise the collector does.
+        /// </summary>
+        ~_INCTSliderB2Events_EventProvider()
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if ((m_ConnectionPoint != null))
+                {
+                    int tempCount = this.m_aEventSinkHelpers.Count;
+                    int i = 0;
+                    for (; (i < tempCount); i = (i + 1))
+                    {
+                        _INCTSliderB2Events_SinkHelper tempSinkHelper = ((_INCTSliderB2Events_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                        m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                }
+            }
+            catch (System.Exception)
+            {
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        /// Runs the finalizer now, which unadvises every sink still subscribed and releases the
+        /// connection point, and keeps the collector from running it again.
         /// </summary>
         public void Dispose()
         {
@@ -1055,7 +1147,38 @@ namespace CalvoLio
         event _INCTPlayButton2Events_MouseUpEventHandler _INCTPlayButton2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
         
         /// <summary>
-        /// Subscribed sinks remain advised after this call.
+        /// Unadvises every sink still subscribed and releases the connection point. Dispose runs
+        /// it at once; otherwise the collector does.
+        /// </summary>
+        ~_INCTPlayButton2Events_EventProvider()
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if ((m_ConnectionPoint != null))
+                {
+                    int tempCount = this.m_aEventSinkHelpers.Count;
+                    int i = 0;
+                    for (; (i < tempCount); i = (i + 1))
+                    {
+                        _INCTPlayButton2Events_SinkHelper tempSinkHelper = ((_INCTPlayButton2Events_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                        m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                }
+            }
+            catch (System.Exception)
+            {
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+        
+        /// <summary>
+        /// Runs the finalizer now, which unadvises every sink still subscribed and releases the
+        /// connection point, and keeps the collector from running it again.
         /// </summary>
         public void Dispose()
         {

@@ -314,6 +314,38 @@ internal sealed partial class _INCTStepButton2Events_EventProvider : _INCTStepBu
     event _INCTStepButton2Events_MouseUpEventHandler _INCTStepButton2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
     event _INCTStepButton2Events_ValueChangeEventHandler _INCTStepButton2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
     
+    ~_INCTStepButton2Events_EventProvider ()
+    {
+        // Unadvises every sink still subscribed and releases the connection point. Dispose runs
+        // this at once; otherwise the collector does.
+        System.Threading.Monitor.Enter (this) ;
+        try
+        {
+            int count ;
+            int i ;
+            if (m_ConnectionPoint != null)
+            {
+                count = (m_aEventSinkHelpers.Count) ;
+                for (i = (0) ; i < count ; i++)
+                {
+                    _INCTStepButton2Events_SinkHelper helper ;
+                    helper = (((_INCTStepButton2Events_SinkHelper)(m_aEventSinkHelpers[i]))) ;
+                    m_ConnectionPoint.Unadvise (helper.m_dwCookie) ;
+                }
+                System.Runtime.InteropServices.Marshal.ReleaseComObject (m_ConnectionPoint) ;
+            }
+        }
+        catch (System.Exception)
+        {
+        }
+        finally
+        {
+            {
+                System.Threading.Monitor.Exit (this) ;
+            }
+        }
+    }
+    
     /// <summary>
     /// Calls Finalize directly, then SuppressFinalize keeps the garbage collector from calling it
     /// again for this object.
@@ -550,6 +582,38 @@ internal sealed partial class _INCTVolumeButtonB2Events_EventProvider : _INCTVol
     event _INCTVolumeButtonB2Events_MouseUpEventHandler _INCTVolumeButtonB2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
     event _INCTVolumeButtonB2Events_MouseDownEventHandler _INCTVolumeButtonB2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
     event _INCTVolumeButtonB2Events_ValueChangeEventHandler _INCTVolumeButtonB2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
+    
+    ~_INCTVolumeButtonB2Events_EventProvider ()
+    {
+        // Unadvises every sink still subscribed and releases the connection point. Dispose runs
+        // this at once; otherwise the collector does.
+        System.Threading.Monitor.Enter (this) ;
+        try
+        {
+            int count ;
+            int i ;
+            if (m_ConnectionPoint != null)
+            {
+                count = (m_aEventSinkHelpers.Count) ;
+                for (i = (0) ; i < count ; i++)
+                {
+                    _INCTVolumeButtonB2Events_SinkHelper helper ;
+                    helper = (((_INCTVolumeButtonB2Events_SinkHelper)(m_aEventSinkHelpers[i]))) ;
+                    m_ConnectionPoint.Unadvise (helper.m_dwCookie) ;
+                }
+                System.Runtime.InteropServices.Marshal.ReleaseComObject (m_ConnectionPoint) ;
+            }
+        }
+        catch (System.Exception)
+        {
+        }
+        finally
+        {
+            {
+                System.Threading.Monitor.Exit (this) ;
+            }
+        }
+    }
     
     /// <summary>
     /// Finalize runs here once; SuppressFinalize stops the collector from repeating it.
@@ -845,6 +909,38 @@ internal sealed partial class _INCTVolumeButtonA2Events_EventProvider : _INCTVol
     event _INCTVolumeButtonA2Events_MouseDownEventHandler _INCTVolumeButtonA2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
     event _INCTVolumeButtonA2Events_MouseUpEventHandler _INCTVolumeButtonA2Events_Event.MouseUp { add { add_MouseUp(value); } remove { remove_MouseUp(value); } }
     event _INCTVolumeButtonA2Events_ValueChangeEventHandler _INCTVolumeButtonA2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
+    
+    ~_INCTVolumeButtonA2Events_EventProvider ()
+    {
+        // Unadvises every sink still subscribed and releases the connection point. Dispose runs
+        // this at once; otherwise the collector does.
+        System.Threading.Monitor.Enter (this) ;
+        try
+        {
+            int count ;
+            int i ;
+            if (m_ConnectionPoint != null)
+            {
+                count = (m_aEventSinkHelpers.Count) ;
+                for (i = (0) ; i < count ; i++)
+                {
+                    _INCTVolumeButtonA2Events_SinkHelper helper ;
+                    helper = (((_INCTVolumeButtonA2Events_SinkHelper)(m_aEventSinkHelpers[i]))) ;
+                    m_ConnectionPoint.Unadvise (helper.m_dwCookie) ;
+                }
+                System.Runtime.InteropServices.Marshal.ReleaseComObject (m_ConnectionPoint) ;
+            }
+        }
+        catch (System.Exception)
+        {
+        }
+        finally
+        {
+            {
+                System.Threading.Monitor.Exit (this) ;
+            }
+        }
+    }
     
     /// <summary>
     /// Finalize runs here once; SuppressFinalize stops the collector from repeating it.

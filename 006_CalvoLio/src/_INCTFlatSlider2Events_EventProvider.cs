@@ -187,6 +187,33 @@ namespace CalvoLio {
 		event _INCTFlatSlider2Events_ValueChangeEventHandler _INCTFlatSlider2Events_Event.ValueChange { add { add_ValueChange(value); } remove { remove_ValueChange(value); } }
 		
 		/// <summary>
+		/// Unadvises every sink still subscribed and releases the connection point. Dispose runs
+		/// it at once; otherwise the collector does.
+		/// </summary>
+		~_INCTFlatSlider2Events_EventProvider() {
+			Monitor.Enter(this);
+			try {
+				if (m_ConnectionPoint != null) {
+					int cnt = m_aEventSinkHelpers.Count;
+					int index = 0;
+					if (index < cnt) {
+						do {
+							_INCTFlatSlider2Events_SinkHelper helper = (_INCTFlatSlider2Events_SinkHelper)m_aEventSinkHelpers[index];
+							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+							index++;
+						} while (index < cnt);
+					}
+					Marshal.ReleaseComObject(m_ConnectionPoint);
+				}
+			}
+			catch (Exception) {
+			}
+			finally {
+				 Monitor.Exit(this);
+			}
+		}
+		
+		/// <summary>
 		/// Finalize is invoked directly, then suppressed so it does not run twice.
 		/// </summary>
 		public void Dispose() {

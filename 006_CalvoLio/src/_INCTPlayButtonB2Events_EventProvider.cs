@@ -238,6 +238,33 @@ namespace CalvoLio {
 		event _INCTPlayButtonB2Events_ChangeVolumeEventHandler _INCTPlayButtonB2Events_Event.ChangeVolume { add { add_ChangeVolume(value); } remove { remove_ChangeVolume(value); } }
 		
 		/// <summary>
+		/// Unadvises every sink still subscribed and releases the connection point. Dispose runs
+		/// it at once; otherwise the collector does.
+		/// </summary>
+		~_INCTPlayButtonB2Events_EventProvider() {
+			Monitor.Enter(this);
+			try {
+				if (m_ConnectionPoint != null) {
+					int cnt = m_aEventSinkHelpers.Count;
+					int index = 0;
+					if (index < cnt) {
+						do {
+							_INCTPlayButtonB2Events_SinkHelper helper = (_INCTPlayButtonB2Events_SinkHelper)m_aEventSinkHelpers[index];
+							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+							index++;
+						} while (index < cnt);
+					}
+					Marshal.ReleaseComObject(m_ConnectionPoint);
+				}
+			}
+			catch (Exception) {
+			}
+			finally {
+				 Monitor.Exit(this);
+			}
+		}
+		
+		/// <summary>
 		/// Finalize is called directly, and SuppressFinalize keeps the runtime from calling it
 		/// again.
 		/// </summary>

@@ -185,6 +185,33 @@ namespace CalvoLio {
 		event _INCTSliderA2Events_MouseDownEventHandler _INCTSliderA2Events_Event.MouseDown { add { add_MouseDown(value); } remove { remove_MouseDown(value); } }
 		
 		/// <summary>
+		/// Unadvises every sink still subscribed and releases the connection point. Dispose runs
+		/// it at once; otherwise the collector does.
+		/// </summary>
+		~_INCTSliderA2Events_EventProvider() {
+			Monitor.Enter(this);
+			try {
+				if (m_ConnectionPoint != null) {
+					int cnt = m_aEventSinkHelpers.Count;
+					int index = 0;
+					if (index < cnt) {
+						do {
+							_INCTSliderA2Events_SinkHelper helper = (_INCTSliderA2Events_SinkHelper)m_aEventSinkHelpers[index];
+							m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+							index++;
+						} while (index < cnt);
+					}
+					Marshal.ReleaseComObject(m_ConnectionPoint);
+				}
+			}
+			catch (Exception) {
+			}
+			finally {
+				 Monitor.Exit(this);
+			}
+		}
+		
+		/// <summary>
 		/// Finalize is called directly, then suppressed so the runtime does not run it a second
 		/// time.
 		/// </summary>
