@@ -259,18 +259,14 @@ Public Class DirectoryTreeView
         If NumberOfThreads < 100 AndAlso _multiThread Then
             Return Drive.SystemFolder.ToSystemFileType(path, isOpen)
         End If
-        ' The cache key is the path alone, so the first icon stored for a path is returned for
-        ' both the open and the closed state.
-        Dim icon As Icon = CType(_folderIconHash(path), Icon)
+        ' The cache key is the path with the open state, so each state keeps its own icon.
+        Dim icon As Icon = CType(_folderIconHash(path & "|" & isOpen), Icon)
         If icon Is Nothing Then
             If GetNumberOfDirectorys(path) Then
                 icon = Drive.SystemFolder.ToSystemFileType(path, isOpen)
-                _folderIconHash(path) = icon
+                _folderIconHash(path & "|" & isOpen) = icon
             Else
-                ' Folders without subfolders get the stock folder icons, rebuilt on every call and
-                ' never cached.
-                FolderIcon = New Icon(New DefaultIcon().GetIcon("Folder"), New Size(16, 16))
-                FolderOpenIcon = New Icon(New DefaultIcon().GetIcon("OpenFolderClosed"), New Size(16, 16))
+                ' Folders without subfolders get the stock folder icons built in the constructor.
                 If isOpen Then
                     icon = FolderOpenIcon
                 Else
@@ -378,9 +374,10 @@ Public Class DirectoryTreeView
     Private Sub ShowFile(ByVal dir As String)
         Dim i As Integer
         Dim pathandfile() As String
-        ' The first segment is skipped, for example "C:\Users\Docs" appends "Users>Docs"; the
-        ' result is added to fileDirectory, which is never cleared.
+        ' The first segment is skipped, for example "C:\Users\Docs" gives "Users>Docs"; the
+        ' result replaces what fileDirectory held before.
         pathandfile = Split(dir, "\")
+        fileDirectory = ""
         For i = 1 To pathandfile.Length - 2
             fileDirectory = fileDirectory & pathandfile(i) & ">"
         Next

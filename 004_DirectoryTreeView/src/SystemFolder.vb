@@ -5,7 +5,9 @@ Namespace Drive
     ''' </summary>
     Friend Class SystemFolder
         Public Shared Function ToSystemFileType(ByVal path As String, ByVal isOpen As Boolean) As Icon
-            Return New Icon(New DefaultIcon().GetIcon(If(isOpen, "OpenFolderClosed", "Folder")), 16, 16)
+            Using icn As Icon = New DefaultIcon().GetIcon(If(isOpen, "OpenFolderClosed", "Folder"))
+                Return New Icon(icn, 16, 16)
+            End Using
         End Function
     End Class
 End Namespace
