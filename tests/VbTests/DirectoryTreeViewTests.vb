@@ -39,6 +39,8 @@ Public Class DirectoryTreeViewTests
     <Fact>
     Public Sub SelectingANodeGivesItsFolder()
         Dim tv = Shown(New DirectoryTreeView.DirectoryTreeView)
+        tv.ShowPlusMinus = True
+        Assert.Equal(1, tv.Nodes.Count)
         tv.SelectedNode = Open(tv, _dir).Nodes(0)
         Assert.Equal(Path.Combine(_dir, "sub"), tv.SelectedPath)
     End Sub
