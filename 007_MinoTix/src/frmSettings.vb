@@ -75,6 +75,8 @@ Public Class frmSettings
 
         Dim ScheduleEnabled As Boolean = hklmsoftwaresetting.GetValue("ScheduleEnabled", False)
         cboEnableSchedule.Checked = ScheduleEnabled
+        hklmsoftwaresetting.Close()
+        hklmsoftwarekey.Close()
 
         'display type
         Dim DisplayType As NCTAUDIODISPLAY2Lib.TypeDisplay
@@ -138,6 +140,8 @@ Public Class frmSettings
         hklmsoftwaresetting = hklmsoftwarekey.CreateSubKey("MinoTix")
 
         hklmsoftwaresetting.SetValue("ScheduleEnabled", cboEnableSchedule.Checked)
+        hklmsoftwaresetting.Close()
+        hklmsoftwarekey.Close()
 
         'display type
         Dim DisplayType As NCTAUDIODISPLAY2Lib.TypeDisplay
@@ -245,11 +249,10 @@ Public Class frmSettings
     ''' <summary>
     ''' Each line of tasks.txt is pipe-separated, and fields 0, 2 and 4 fill the name, start and end
     ''' columns. A line with fewer than five fields raises an error that ends loading and is shown
-    ''' in a message box.
+    ''' in a message box; the file is closed all the same.
     ''' </summary>
     Private Sub LoadTaskList()
         Try
-            Dim fStream As IO.StreamReader
             Dim lvItem As ListViewItem
             Dim Line() As String
             lvSchedule.Items.Clear()
@@ -259,17 +262,17 @@ Public Class frmSettings
                 cmdDelete.Enabled = False
                 Exit Sub
             End If
-            fStream = New IO.StreamReader(Application.StartupPath & "\tasks.txt", False)
+            Using fStream As New IO.StreamReader(Application.StartupPath & "\tasks.txt", False)
 
-            While fStream.Peek <> -1
-                lvItem = New ListViewItem
-                Line = Split(fStream.ReadLine, "|", -1, CompareMethod.Text)
-                lvItem.Text = Line(0)
-                lvItem.SubItems.Add(Line(2))
-                lvItem.SubItems.Add(Line(4))
-                lvSchedule.Items.Add(lvItem)
-            End While
-            fStream.Close()
+                While fStream.Peek <> -1
+                    lvItem = New ListViewItem
+                    Line = Split(fStream.ReadLine, "|", -1, CompareMethod.Text)
+                    lvItem.Text = Line(0)
+                    lvItem.SubItems.Add(Line(2))
+                    lvItem.SubItems.Add(Line(4))
+                    lvSchedule.Items.Add(lvItem)
+                End While
+            End Using
 
             If lvSchedule.Items.Count = 0 Then
                 cmdEdit.Enabled = False

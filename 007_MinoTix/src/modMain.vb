@@ -17,12 +17,14 @@ Module modMain
         On Error Resume Next
         Dim sKey As RegistryKey
         Dim mSubKey As Microsoft.Win32.RegistryKey
-        Dim tmp As String
-        ' This always reads HKLM\Software\MinoTix. The value comes back as a String, so callers
-        ' convert it.
+        Dim tmp As String = DefualtValue
+        ' This always reads HKLM\Software\MinoTix; with no such key yet, the default comes back.
+        ' The value comes back as a String, so callers convert it.
         mSubKey = Registry.LocalMachine.OpenSubKey("Software")
         sKey = mSubKey.OpenSubKey("MinoTix")
         tmp = sKey.GetValue(SettingName, DefualtValue)
+        sKey.Close()
+        mSubKey.Close()
         Return tmp
     End Function
     Public Sub SaveRegistrySetting(ByVal SoftName As String, ByVal Subkey As String, ByVal SettingName As String, ByVal Value As Object)
@@ -36,6 +38,8 @@ Module modMain
         ' An enum is stored as its number, the form every reader converts back.
         If TypeOf Value Is [Enum] Then Value = CInt(Value)
         sKey.SetValue(SettingName, Value)
+        sKey.Close()
+        mSubKey.Close()
     End Sub
     Public Function GetFileSize(ByVal FileName As String) As String
         On Error Resume Next

@@ -7,7 +7,9 @@ Public Class RecordPlayTests
     Implements IDisposable
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-    Private ReadOnly _key As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\MinoTix")
+    Private Shared Function _key() As RegistryKey
+        Return RecorderStartTests.Settings()
+    End Function
     Private ReadOnly _saved As Dictionary(Of String, Object) = _key.GetValueNames().ToDictionary(Function(n) n, Function(n) _key.GetValue(n))
     Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "RecordPlayTests" & Process.GetCurrentProcess().Id) & "/"
 

@@ -78,10 +78,15 @@ Public Class RecorderStartTests
         End Try
     End Sub
 
+    ' Opened at each use: the recorder closes the key after each read and write, which under Mono ends
+    ' every other handle to it.
+    Friend Shared Function Settings() As RegistryKey
+        Return Registry.LocalMachine.CreateSubKey("Software\MinoTix")
+    End Function
+
     <Fact>
     Public Sub MainWindowLoadsDevicesSavedFormatAndMenu()
         SS_SetTrialDates(Date.Now, Date.Now)
-        Dim settings As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\MinoTix")
         Dim saved As Object() = {settings.GetValue("OutputFormat", 0), settings.GetValue("CurrentSkin", "NoSkin")}
         settings.SetValue("OutputFormat", 3)
         Using main As New MinoTix.frmMain
