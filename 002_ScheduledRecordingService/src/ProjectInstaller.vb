@@ -74,6 +74,7 @@ Imports Microsoft.Win32
         If RegisterKeyToInstallAllUsers.GetValue("Type") <> Nothing Then
             RegisterKeyToInstallAllUsers.SetValue("Type", RegisterKeyToInstallAllUsers.GetValue("Type") Or &H100)
         End If
+        RegisterKeyToInstallAllUsers.Close()
 
         ' The same change is repeated under ControlSet001.
         RegisterKeyToInstallAllUsers = Registry.LocalMachine.OpenSubKey("SYSTEM\ControlSet001\Services\ScheduledRecording", True)
@@ -81,6 +82,7 @@ Imports Microsoft.Win32
         If RegisterKeyToInstallAllUsers.GetValue("Type") <> Nothing Then
             RegisterKeyToInstallAllUsers.SetValue("Type", RegisterKeyToInstallAllUsers.GetValue("Type") Or &H100)
         End If
+        RegisterKeyToInstallAllUsers.Close()
 
     End Sub
 

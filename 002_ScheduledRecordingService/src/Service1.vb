@@ -67,7 +67,8 @@ Public Class Service1
     ''' <summary>
     ''' Each line holds nine "|" fields: name, start day or date, start time, end day or date, end
     ''' time, "0" if recurring, shutdown flag, source type, source. A line with fewer fields throws,
-    ''' and reading stops with only the tasks loaded so far.
+    ''' and reading stops with only the tasks loaded so far; the file is closed and the error goes
+    ''' to the service's event log, since a service shows no message box.
     ''' </summary>
     Private Sub LoadScheduledTasks()
         Try
@@ -77,71 +78,71 @@ Public Class Service1
 
             Tasks.Clear()
 
-            Dim sr As New System.IO.StreamReader(AppPath() & "\tasks.txt", False)
-            While sr.Peek <> -1
-                DetailsString = sr.ReadLine
-                DetailsArr = Split(DetailsString, "|", -1, CompareMethod.Text)
-                TempTask = New RecordingSchedule
-                TempTask.TaskName = DetailsArr(0)
-                If DetailsArr(5) = "0" Then
-                    'recurring
-                    TempTask.RecurringTask = True
-                    Dim TempDate As Date
+            Using sr As New System.IO.StreamReader(AppPath() & "\tasks.txt", False)
+                While sr.Peek <> -1
+                    DetailsString = sr.ReadLine
+                    DetailsArr = Split(DetailsString, "|", -1, CompareMethod.Text)
+                    TempTask = New RecordingSchedule
+                    TempTask.TaskName = DetailsArr(0)
+                    If DetailsArr(5) = "0" Then
+                        'recurring
+                        TempTask.RecurringTask = True
+                        Dim TempDate As Date
 
-                    ' Day numbers follow DayOfWeek, where 0 is Sunday, and are placed in the
-                    ' current Sunday-to-Saturday week. For example, on Wednesday (3), day 1 gives
-                    ' two days back and day 5 gives two days ahead.
-                    If Val(DetailsArr(1)) = Now.DayOfWeek Then
-                        ' The joined text is converted to a Date in the current culture, so the
-                        ' time field must parse there.
-                        TempTask.StartRec = Now.ToShortDateString & " " & DetailsArr(2)
-                    ElseIf Val(DetailsArr(1)) < Now.DayOfWeek Then
-                        TempDate = Now
-                        TempDate = TempDate.AddDays(-(Now.DayOfWeek - Val(DetailsArr(1))))
-                        TempTask.StartRec = TempDate.ToShortDateString & " " & DetailsArr(2)
+                        ' Day numbers follow DayOfWeek, where 0 is Sunday, and are placed in the
+                        ' current Sunday-to-Saturday week. For example, on Wednesday (3), day 1 gives
+                        ' two days back and day 5 gives two days ahead.
+                        If Val(DetailsArr(1)) = Now.DayOfWeek Then
+                            ' The joined text is converted to a Date in the current culture, so the
+                            ' time field must parse there.
+                            TempTask.StartRec = Now.ToShortDateString & " " & DetailsArr(2)
+                        ElseIf Val(DetailsArr(1)) < Now.DayOfWeek Then
+                            TempDate = Now
+                            TempDate = TempDate.AddDays(-(Now.DayOfWeek - Val(DetailsArr(1))))
+                            TempTask.StartRec = TempDate.ToShortDateString & " " & DetailsArr(2)
+                        Else
+                            TempDate = Now
+                            TempDate = TempDate.AddDays(Val(DetailsArr(1)) - Now.DayOfWeek)
+                            TempTask.StartRec = TempDate.ToShortDateString & " " & DetailsArr(2)
+                        End If
+                        ' The end is placed in the week on its own, so an end day before the start day
+                        ' gives an end earlier than the start, and that window never matches.
+                        If Val(DetailsArr(3)) = Now.DayOfWeek Then
+                            TempTask.EndRec = Now.ToShortDateString & " " & DetailsArr(4)
+                        ElseIf Val(DetailsArr(3)) < Now.DayOfWeek Then
+                            TempDate = Now
+                            TempDate = TempDate.AddDays(-(Now.DayOfWeek - Val(DetailsArr(3))))
+                            TempTask.EndRec = TempDate.ToShortDateString & " " & DetailsArr(4)
+                        Else
+                            TempDate = Now
+                            TempDate = TempDate.AddDays(Val(DetailsArr(3)) - Now.DayOfWeek)
+                            TempTask.EndRec = TempDate.ToShortDateString & " " & DetailsArr(4)
+                        End If
+
+
                     Else
-                        TempDate = Now
-                        TempDate = TempDate.AddDays(Val(DetailsArr(1)) - Now.DayOfWeek)
-                        TempTask.StartRec = TempDate.ToShortDateString & " " & DetailsArr(2)
+                        TempTask.RecurringTask = False
+                        TempTask.StartRec = DetailsArr(1) & " " & DetailsArr(2)
+                        TempTask.EndRec = DetailsArr(3) & " " & DetailsArr(4)
                     End If
-                    ' The end is placed in the week on its own, so an end day before the start day
-                    ' gives an end earlier than the start, and that window never matches.
-                    If Val(DetailsArr(3)) = Now.DayOfWeek Then
-                        TempTask.EndRec = Now.ToShortDateString & " " & DetailsArr(4)
-                    ElseIf Val(DetailsArr(3)) < Now.DayOfWeek Then
-                        TempDate = Now
-                        TempDate = TempDate.AddDays(-(Now.DayOfWeek - Val(DetailsArr(3))))
-                        TempTask.EndRec = TempDate.ToShortDateString & " " & DetailsArr(4)
+                    ' Only the exact text "False" turns shutdown off.
+                    If DetailsArr(6) = "False" Then
+                        TempTask.ShutDownPC = False
                     Else
-                        TempDate = Now
-                        TempDate = TempDate.AddDays(Val(DetailsArr(3)) - Now.DayOfWeek)
-                        TempTask.EndRec = TempDate.ToShortDateString & " " & DetailsArr(4)
+                        TempTask.ShutDownPC = True
                     End If
+                    TempTask.SourceType = Val(DetailsArr(7))
+                    TempTask.Source = DetailsArr(8)
 
+                    ' With the 15 second timer, the recorder is launched up to one minute before the
+                    ' scheduled start.
+                    TempTask.StartRec = TempTask.StartRec.AddMinutes(-1)
 
-                Else
-                    TempTask.RecurringTask = False
-                    TempTask.StartRec = DetailsArr(1) & " " & DetailsArr(2)
-                    TempTask.EndRec = DetailsArr(3) & " " & DetailsArr(4)
-                End If
-                ' Only the exact text "False" turns shutdown off.
-                If DetailsArr(6) = "False" Then
-                    TempTask.ShutDownPC = False
-                Else
-                    TempTask.ShutDownPC = True
-                End If
-                TempTask.SourceType = Val(DetailsArr(7))
-                TempTask.Source = DetailsArr(8)
-
-                ' With the 15 second timer, the recorder is launched up to one minute before the
-                ' scheduled start.
-                TempTask.StartRec = TempTask.StartRec.AddMinutes(-1)
-
-                Tasks.Add(TempTask)
-            End While
-            sr.Close()
+                    Tasks.Add(TempTask)
+                End While
+            End Using
         Catch ex As Exception
-            MsgBox(Err.Description)
+            EventLog.WriteEntry(Err.Description, EventLogEntryType.Error)
         End Try
     End Sub
     ''' <summary>
@@ -174,7 +175,7 @@ Public Class Service1
 
             Next
         Catch ex As Exception
-            MsgBox(Err.Description)
+            EventLog.WriteEntry(Err.Description, EventLogEntryType.Error)
         End Try
     End Sub
 

@@ -11,7 +11,9 @@ Public Class ServiceTests
 
     Private ReadOnly _dir As String = AppDomain.CurrentDomain.BaseDirectory
     Private ReadOnly _svc As New Scheduled_Recording_Service.Service1
-    Private ReadOnly _key As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\MinoTix")
+    Private Shared Function _key() As RegistryKey
+        Return RecorderStartTests.Settings()
+    End Function
     Private ReadOnly _enabled As Object = _key.GetValue("ScheduleEnabled")
     Private ReadOnly _recorder As String = Path.Combine(_dir, "TEC Sound Recorder Prog.exe")
 
@@ -56,6 +58,10 @@ Public Class ServiceTests
         Assert.Equal(onceEnd, once.EndRec)
         Assert.True(once.ShutDownPC And Not once.RecurringTask)
         Assert.Equal("/bin/true", once.Source)
+        ' A short line ends the reading; the file is closed all the same, free to be written.
+        WriteTasks("Short|0|10:00:00")
+        CallService("LoadScheduledTasks")
+        WriteTasks()
     End Sub
 
     ' A recorder in the recorder's place that notes each start and runs for three seconds.
