@@ -1,20 +1,22 @@
 Public Class frmAboutUs
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents Timer As New System.Timers.Timer
+    ' Raised on the form's own thread, which may change and close the form.
+    Private WithEvents Timer As New System.Timers.Timer With {.SynchronizingObject = Me}
 
     Private blnClose As Boolean = False
 
 
     ''' <summary>
     ''' Each 60 ms tick lowers opacity by 0.1, so a fully opaque form takes about ten ticks, roughly
-    ''' 0.6 s, to fade.
+    ''' 0.6 s, to fade. The timer is released once the form is faded out.
     ''' </summary>
     Private Sub Timer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles Timer.Elapsed
         On Error Resume Next
         Me.Opacity = Me.Opacity - 0.1
         If Me.Opacity = 0 Then
             blnClose = True
+            Timer.Dispose()
             Me.Close()
         End If
     End Sub

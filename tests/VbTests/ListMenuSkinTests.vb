@@ -3,7 +3,9 @@ Imports Microsoft.Win32
 
 ' The main window's list, menus, skins, equalizer and displays, used through its own handlers.
 Public Class ListMenuSkinTests
-    Private Shared ReadOnly Settings As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\MinoTix")
+    Private Shared Function Settings() As RegistryKey
+        Return RecorderStartTests.Settings()
+    End Function
 
     Private Shared Function Ctl(ByVal parent As Control, ByVal name As String) As Object
         Return parent.Controls.Find(name, True)(0)
@@ -15,7 +17,7 @@ Public Class ListMenuSkinTests
     End Function
 
     ' Runs act; each window that it opens is handed to answer. Gives the titles of those windows.
-    Private Shared Function Answering(ByVal act As Action, ByVal answer As Action(Of Form)) As List(Of String)
+    Friend Shared Function Answering(ByVal act As Action, ByVal answer As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String)
         Dim before As New List(Of Form)(Application.OpenForms.Cast(Of Form))
         Dim t As New Timer With {.Interval = 300}
@@ -184,6 +186,8 @@ Public Class ListMenuSkinTests
             End While
             Assert.False(about.Visible)
             Assert.Equal(0.0, about.Opacity)
+            ' Faded and closed, and its timer stopped.
+            Assert.False(CType(GetType(MinoTix.frmAboutUs).GetField("_Timer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(about), Timers.Timer).Enabled)
         End Using
         WithMain({"CustomerName"},
             Sub(main)
