@@ -61,6 +61,8 @@ Public Class frmEditTask
         ' False overwrites the file instead of appending, so every line in Tasks must be written
         ' back.
         w = New StreamWriter(Application.StartupPath & "\tasks.txt", False)
+        ' A file that cannot be opened for writing is reported, and the form stays open.
+        If w Is Nothing Then MsgBox(Err.Description) : Exit Sub
 
         For i = 0 To Tasks.Count - 1
             w.WriteLine(Tasks(i))
@@ -215,7 +217,6 @@ Public Class frmEditTask
             End If
 
             Call AppendToList()
-            Me.Close()
         Else
             Call UpdateTask()
         End If
@@ -250,6 +251,8 @@ Public Class frmEditTask
 
             w.WriteLine(TaskString)
             w.Close()
+            ' Closed only once the task is written; after an error the form stays open.
+            Me.Close()
         Catch
             MsgBox(Err.Description)
         End Try
@@ -257,9 +260,10 @@ Public Class frmEditTask
     Private Sub frmEditTask_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         On Error Resume Next
 
-        ' Defaults are set only for a new task, so that values loaded for an edit are not
-        ' overwritten when the form is activated again.
-        If TaskName <> "" Then Exit Sub
+        ' Defaults are set only for a new task, and only at its first activation, so that values
+        ' loaded for an edit or chosen by the user are not overwritten when the form is activated
+        ' again after a message box or the browse dialog.
+        If TaskName <> "" Or cboType.SelectedIndex <> -1 Then Exit Sub
         cboType.SelectedIndex = 0
         cboSource.SelectedIndex = 0
         cboStartDayOfWeek.SelectedIndex = 0
@@ -353,8 +357,7 @@ Public Class frmEditTask
 
         SaveRegistrySetting("MinoTix", "Settings", "PlayListStartDir", tempFileName)
         SaveRegistrySetting("MinoTix", "Settings", "PlayListFilterIndex", fileType)
-        ' Activated resets cboSource to 0 for a new task when the form regains focus. This puts
-        ' back the type that was read before the dialog opened.
+        ' Puts back the type that was read before the dialog opened.
         cboSource.SelectedIndex = OpeningLastType
     End Sub
 

@@ -8,7 +8,9 @@ Public Class ScheduleTests
     Implements IDisposable
 
     Private ReadOnly _tasks As String = Path.Combine(Application.StartupPath, "tasks.txt")
-    Private ReadOnly _key As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\MinoTix")
+    Private Shared Function _key() As RegistryKey
+        Return RecorderStartTests.Settings()
+    End Function
     Private ReadOnly _saved As Dictionary(Of String, Object) = _key.GetValueNames().ToDictionary(Function(n) n, Function(n) _key.GetValue(n))
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -151,5 +153,39 @@ Public Class ScheduleTests
         Assert.Equal({"Invalid start and stop times.  The end time must be after the start time."}, EditTask("Late", 1, Now, Now.AddHours(-1)))
         Assert.Equal({"Please input an audio source or change the source type to No Audio Source!"}, EditTask("Web", 1, Now, Now.AddHours(1), 1))
         Assert.Equal(saved, File.ReadAllText(_tasks))
+    End Sub
+
+    ' A new task's choices stay when the editor is activated again (after a message box); a task
+    ' file that cannot be written is reported and the editor stays open; a short line in it is
+    ' reported by the settings' list, which leaves the file free.
+    <Fact>
+    Public Sub EditorKeepsChoicesAndWhatItCannotWriteAndTheListFreesTheFile()
+        Using ed As New MinoTix.frmEditTask
+            ed.Show()
+            Dim activated = Sub() GetType(MinoTix.frmEditTask).GetMethod("frmEditTask_Activated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ed, {ed, EventArgs.Empty})
+            activated()
+            Ctl(ed, "cboType").SelectedIndex = 1
+            Ctl(ed, "cboStartDayOfWeek").SelectedIndex = 3
+            activated()
+            Assert.Equal({1, 3}, {Ctl(ed, "cboType").SelectedIndex, Ctl(ed, "cboStartDayOfWeek").SelectedIndex})
+        End Using
+        Assert.Empty(EditTask("News", 1, Now, Now.AddHours(1)))
+        Using lock As New FileStream(_tasks, FileMode.Open, FileAccess.Read, FileShare.Read)
+            For Each name As String In {"", "News"}
+                Using ed As New MinoTix.frmEditTask
+                    ed.TaskName = name
+                    If name <> "" Then ed.FormLoad()
+                    ed.Show()
+                    Ctl(ed, "txtTaskName").Text = "Talk"
+                    Assert.Single(ListMenuSkinTests.Answering(AddressOf CType(Ctl(ed, "cmdOK"), Button).PerformClick, Sub(m) m.Close()))
+                    Assert.True(ed.Visible)
+                End Using
+            Next
+        End Using
+        File.WriteAllText(_tasks, "Short|0" & vbCrLf)
+        Using settings As New MinoTix.frmSettings
+            Assert.Contains("TEC Sound Recorder Prog", ListMenuSkinTests.Answering(AddressOf settings.Show, Sub(m) m.Close()))
+        End Using
+        File.WriteAllText(_tasks, "")
     End Sub
 End Class
