@@ -47,6 +47,7 @@ Public Class frmADPCM
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         On Error Resume Next
         frm.AudioFile.SetFormatADPCM(freq, channels)
+        If FormatRefused(frm) Then Exit Sub
         ' These keys must match the ones read back in Load.
         SaveRegistrySetting("MinoTix", "Settings", "ADPCMFreq", CType(freq, Object))
         SaveRegistrySetting("MinoTix", "Settings", "ADPCMChannels", CType(channels, Object))

@@ -75,8 +75,9 @@ Public Class frmALaw
 
     Private Sub btnApply_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnApply.Click
         On Error Resume Next
-        ' Any failing step is skipped and the dialog still closes.
+        ' The dialog closes only when the format is taken.
         frm.AudioFile.SetFormatALAW(freq, channels)
+        If FormatRefused(frm) Then Exit Sub
         ' Saved values are read back by frmALaw_Load when the dialog next opens.
         SaveRegistrySetting("MinoTix", "Settings", "ALAWFreq", freq)
         SaveRegistrySetting("MinoTix", "Settings", "ALAWChannels", channels)

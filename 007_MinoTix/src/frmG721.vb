@@ -74,6 +74,7 @@ Inherits System.Windows.Forms.Form
   Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
     On Error Resume Next
     frm.AudioFile.SetFormatG721(freq)
+    If FormatRefused(frm) Then Exit Sub
     ' These key names must match the read in frmG721_Load.
     SaveRegistrySetting("MinoTix", "Settings", "G721Freq", freq)
     frm.AudioFile.SetFormatG721(freq)

@@ -89,8 +89,9 @@ Public Class frmG723
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         On Error Resume Next
 
-        ' Errors are skipped, so the registry is written even if this call fails.
+        ' The registry is written only when this call takes the format.
         Me.frm.AudioFile.SetFormatG723(freq, bits)
+        If FormatRefused(frm) Then Exit Sub
         SaveRegistrySetting("MinoTix", "Settings", "G723Freq", freq)
         SaveRegistrySetting("MinoTix", "Settings", "G723Bits", bits)
 

@@ -144,12 +144,12 @@ Public Class frmG726
 
 
     ''' <summary>
-    ''' Because errors are resumed, a failing SetFormatG726 still lets the values be saved and the
-    ''' dialog close.
+    ''' The values are saved and the dialog closes only when the component takes the format.
     ''' </summary>
     Private Sub btnApply_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnApply.Click
         On Error Resume Next
         frm.AudioFile.SetFormatG726(freq, bits)
+        If FormatRefused(frm) Then Exit Sub
         SaveRegistrySetting("MinoTix", "Settings", "G726Freq", freq)
         SaveRegistrySetting("MinoTix", "Settings", "G726Bits", bits)
         frm.AudioFile.SetFormatG726(freq, bits)

@@ -84,6 +84,7 @@ Public Class frmGSM
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         On Error Resume Next
         frm.AudioFile.SetFormatGSM(freq)
+        If FormatRefused(frm) Then Exit Sub
         SaveRegistrySetting("MinoTix", "Settings", "GSMFreq", freq)
         frm.AudioFile.SetFormatGSM(freq)
         Me.Close()

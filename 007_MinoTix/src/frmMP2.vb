@@ -114,12 +114,12 @@ Public Class frmMP2
     End Function
 
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
-        ' Errors are skipped, so a failing format call does not stop the registry writes or the
-        ' close.
+        ' The settings are stored and the dialog closes only when the format call is taken.
         On Error Resume Next
         ' When validation fails, nothing is applied or stored and the dialog stays open.
         If ValidateForm() = False Then Exit Sub
         frm.AudioFile.SetFormatMP2(freq, bitrate, channels)
+        If FormatRefused(frm) Then Exit Sub
         SaveRegistrySetting("MinoTix", "Settings", "MP2Freq", freq)
         SaveRegistrySetting("MinoTix", "Settings", "MP2Bitrate", bitrate)
         SaveRegistrySetting("MinoTix", "Settings", "MP2Channels", channels)

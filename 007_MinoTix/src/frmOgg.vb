@@ -577,6 +577,9 @@ Public Class frmOGG
     Private Sub trbMaxBitrate_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbMaxBitrate.Scroll
         On Error Resume Next
         Dim bit As Long
+        ' A maximum moved below the minimum takes the minimum down with it; the minimum label
+        ' below then shows the new minimum.
+        If trbMaxBitrate.Value < trbMinBitrate.Value Then trbMinBitrate.Value = trbMaxBitrate.Value
         Select Case trbMinBitrate.Value
             Case 0
                 bit = 8
@@ -611,7 +614,6 @@ Public Class frmOGG
         End Select
         Label2.Text = "Min bitrate: " & CStr(bit) & " kbit"
         trbMinBitrate.Text = CStr(bit)
-        If trbMinBitrate.Value > trbMaxBitrate.Value Then trbMaxBitrate.Value = trbMinBitrate.Value
     End Sub
 
     ''' <summary>

@@ -82,9 +82,9 @@ Public Class frmRaw
             Exit Sub
         End If
 
-        ' Because of On Error Resume Next, a failing SetFormatRAW does not stop the settings below
-        ' from being saved.
+        ' The settings below are saved only when SetFormatRAW takes the format.
         frm.AudioFile.SetFormatRAW(compressiontype, freq, channels, bits)
+        If FormatRefused(frm) Then Exit Sub
         SaveRegistrySetting("MinoTix", "Settings", "RAWType", compressiontype)
         SaveRegistrySetting("MinoTix", "Settings", "RAWBits", bits)
         SaveRegistrySetting("MinoTix", "Settings", "RAWFreq", freq)

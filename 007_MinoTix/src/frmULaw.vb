@@ -82,6 +82,7 @@ Public Class frmULaw
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         On Error Resume Next
         frm.AudioFile.SetFormatULAW(freq, channels)
+        If FormatRefused(frm) Then Exit Sub
         Call SaveRegistrySetting("MinoTix", "Settings", "ULAWFreq", freq)
         Call SaveRegistrySetting("MinoTix", "Settings", "ULAWChannels", channels)
         frm.AudioFile.SetFormatULAW(freq, channels)

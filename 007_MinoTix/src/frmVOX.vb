@@ -68,10 +68,10 @@ Public Class frmVOX
     End Sub
 
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
-        ' Under Resume Next a failing step does not stop the rest, so the rate is stored and the
-        ' form closes even if SetFormatVOX fails.
+        ' The rate is stored and the form closes only when SetFormatVOX takes it.
         On Error Resume Next
         frm.AudioFile.SetFormatVOX(freq)
+        If FormatRefused(frm) Then Exit Sub
         SaveRegistrySetting("MinoTix", "Settings", "VOXFreq", freq)
         frm.AudioFile.SetFormatVOX(freq)
         Me.Close()

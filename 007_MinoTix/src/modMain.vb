@@ -41,6 +41,15 @@ Module modMain
         sKey.Close()
         mSubKey.Close()
     End Sub
+    ''' <summary>
+    ''' An empty format string means the audio file did not take the format just set: the user is
+    ''' told, and the codec dialog stores nothing and stays open for another choice.
+    ''' </summary>
+    Public Function FormatRefused(ByVal frm As frmMain) As Boolean
+        If frm.AudioFile.FormatString <> "" Then Return False
+        MsgBox("Invalid format!  Please select a different format.", MsgBoxStyle.Exclamation)
+        Return True
+    End Function
     Public Function GetFileSize(ByVal FileName As String) As String
         On Error Resume Next
         Dim sSize As String

@@ -4,7 +4,9 @@ Imports Microsoft.Win32
 Public Class InputFormatStateTests
     Implements IDisposable
 
-    Private ReadOnly _settings As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\MinoTix")
+    Private Shared Function _settings() As RegistryKey
+        Return RecorderStartTests.Settings()
+    End Function
     Private ReadOnly _saved As Dictionary(Of String, Object) = _settings.GetValueNames().ToDictionary(Function(n) n, Function(n) _settings.GetValue(n))
 
     Public Sub New()
@@ -165,6 +167,38 @@ Public Class InputFormatStateTests
             Assert.True(main.AudioRecord.srcSelect)
             Assert.Equal(-30, main.AudioRecord.AGCLowLevel)
             Assert.StartsWith("A-Law", main.AudioFile.FormatString)
+        End Using
+    End Sub
+
+    ' A dialog neither stores nor closes on a format the file refuses (G.726 at 11025 Hz with 3 bits
+    ' is no whole number of bytes a second); the Ogg maximum dragged below the minimum takes it down.
+    <Fact>
+    Public Sub CodecDialogsKeepARefusedFormatAndOggLimitsFollowTheMaximum()
+        _settings.SetValue("G726Freq", 8000)
+        _settings.SetValue("G726Bits", 3)
+        Using main As New MinoTix.frmMain
+            RecorderStartTests.ShowMainContinuing(main)
+            Dim formats As ComboBox = Ctl(main, "cboOutputFormat")
+            formats.SelectedIndex = 5
+            formats.SelectedIndex = 6
+            Assert.True(WithDialog(Of MinoTix.frmG726)(AddressOf CType(Ctl(main, "cmdCodecConfig"), Button).PerformClick,
+                Sub(f)
+                    CType(Ctl(f, "rbFQ11025"), RadioButton).Checked = True
+                    Assert.Single(ListMenuSkinTests.Answering(AddressOf CType(Ctl(f, "btnApply"), Button).PerformClick, Sub(m) m.Close()))
+                    Assert.True(f.Visible)
+                    f.Close()
+                End Sub))
+            Assert.Equal("8000", _settings.GetValue("G726Freq").ToString())
+            Assert.StartsWith("G.726 8000 Hz", CType(Ctl(main, "txtSelOutputFormat"), TextBox).Text)
+        End Using
+        Using ogg As New MinoTix.frmOGG
+            ogg.Show()
+            Dim min As TrackBar = Ctl(ogg, "trbMinBitrate"), max As TrackBar = Ctl(ogg, "trbMaxBitrate")
+            min.Value = 9
+            max.Value = 5
+            GetType(TrackBar).GetMethod("OnScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(max, {EventArgs.Empty})
+            Assert.Equal({5, 5}, {min.Value, max.Value})
+            Assert.Equal({"Min bitrate: 56 kbit", "Max bitrate: 56 kbit"}, {Ctl(ogg, "Label2").Text, Ctl(ogg, "Label3").Text})
         End Using
     End Sub
 End Class
