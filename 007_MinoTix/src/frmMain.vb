@@ -3011,6 +3011,7 @@ Partial Public Class frmMain
         Dim WeekStart As Date
         Dim WeekEnd As Date
 
+        Dim r As StreamReader
 
         Try
 
@@ -3020,14 +3021,12 @@ Partial Public Class frmMain
 
             Tasks.Clear()
 
-            Dim r As StreamReader
-
             r = New StreamReader((Application.StartupPath & "\tasks.txt"), False)
 
             ' Each line holds '|' separated fields: 0 name, 1 start day or date, 2 start time, 3
             ' end day or date, 4 end time, 5 "0" for recurring, 6 shutdown flag, 7 source type, 8
             ' source. A line with fewer than nine fields throws, which shows the message and stops
-            ' reading the remaining lines.
+            ' reading the remaining lines; the file is closed all the same.
             While r.Peek <> -1
 
                 sTask = r.ReadLine
@@ -3123,6 +3122,8 @@ Partial Public Class frmMain
 
             MsgBox(ex.ToString)
 
+        Finally
+            If r IsNot Nothing Then r.Close()
         End Try
 
     End Sub

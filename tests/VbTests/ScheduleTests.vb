@@ -157,7 +157,7 @@ Public Class ScheduleTests
 
     ' A new task's choices stay when the editor is activated again (after a message box); a task
     ' file that cannot be written is reported and the editor stays open; a short line in it is
-    ' reported by the settings' list, which leaves the file free.
+    ' reported by the settings' list and the recorder's reader, which leave the file free.
     <Fact>
     Public Sub EditorKeepsChoicesAndWhatItCannotWriteAndTheListFreesTheFile()
         Using ed As New MinoTix.frmEditTask
@@ -185,6 +185,10 @@ Public Class ScheduleTests
         File.WriteAllText(_tasks, "Short|0" & vbCrLf)
         Using settings As New MinoTix.frmSettings
             Assert.Contains("TEC Sound Recorder Prog", ListMenuSkinTests.Answering(AddressOf settings.Show, Sub(m) m.Close()))
+        End Using
+        File.WriteAllText(_tasks, "Short|0" & vbCrLf)
+        Using main As New MinoTix.frmMain
+            Assert.Single(ListMenuSkinTests.Answering(Sub() GetType(MinoTix.frmMain).GetMethod("LoadScheduledTasks", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing), Sub(m) m.Close()))
         End Using
         File.WriteAllText(_tasks, "")
     End Sub
