@@ -112,12 +112,8 @@ Partial Public Class frmPCM
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         On Error Resume Next
         frm.AudioFile.SetFormatPCM(freq, channels, bits)
-        ' An empty format string means the combination was not accepted, and the dialog stays open
-        ' for another choice. The choice is stored only once it is taken.
-        If frm.AudioFile.FormatString = "" Then
-            MsgBox("Invalid format!  Please select a different format.", MsgBoxStyle.Exclamation)
-            Exit Sub
-        End If
+        ' The choice is stored only once it is taken.
+        If FormatRefused(frm) Then Exit Sub
         SaveRegistrySetting("MinoTix", "Settings", "PCMFreq", freq)
         SaveRegistrySetting("MinoTix", "Settings", "PCMBits", bits)
         SaveRegistrySetting("MinoTix", "Settings", "PCMChannels", channels)
