@@ -63,26 +63,26 @@ Imports Microsoft.Win32
     Private Sub ServiceProcessInstaller1_AfterInstall(ByVal sender As System.Object, ByVal e As System.Configuration.Install.InstallEventArgs) Handles ServiceProcessInstaller1.AfterInstall
         ' A missing key or value does not stop the install; each failing statement is skipped.
         On Error Resume Next
-        Dim RegisterKeyToInstallAllUsers As Microsoft.Win32.RegistryKey
+        Dim ServiceKey As Microsoft.Win32.RegistryKey
 
         'Configure Service to be able to interact with desktop
 
-        RegisterKeyToInstallAllUsers = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\ScheduledRecording", True)
+        ServiceKey = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\ScheduledRecording", True)
 
         ' &H100 is the interactive-process flag of a service's Type value. It is ORed in, so the
         ' existing type bits are kept.
-        If RegisterKeyToInstallAllUsers.GetValue("Type") <> Nothing Then
-            RegisterKeyToInstallAllUsers.SetValue("Type", RegisterKeyToInstallAllUsers.GetValue("Type") Or &H100)
+        If ServiceKey.GetValue("Type") <> Nothing Then
+            ServiceKey.SetValue("Type", ServiceKey.GetValue("Type") Or &H100)
         End If
-        RegisterKeyToInstallAllUsers.Close()
+        ServiceKey.Close()
 
         ' The same change is repeated under ControlSet001.
-        RegisterKeyToInstallAllUsers = Registry.LocalMachine.OpenSubKey("SYSTEM\ControlSet001\Services\ScheduledRecording", True)
+        ServiceKey = Registry.LocalMachine.OpenSubKey("SYSTEM\ControlSet001\Services\ScheduledRecording", True)
 
-        If RegisterKeyToInstallAllUsers.GetValue("Type") <> Nothing Then
-            RegisterKeyToInstallAllUsers.SetValue("Type", RegisterKeyToInstallAllUsers.GetValue("Type") Or &H100)
+        If ServiceKey.GetValue("Type") <> Nothing Then
+            ServiceKey.SetValue("Type", ServiceKey.GetValue("Type") Or &H100)
         End If
-        RegisterKeyToInstallAllUsers.Close()
+        ServiceKey.Close()
 
     End Sub
 
