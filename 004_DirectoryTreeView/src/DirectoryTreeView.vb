@@ -10,7 +10,7 @@ Public Class DirectoryTreeView
 
 #Region " Attributes"
     'Varibles
-    Private _Drivesed As Boolean
+    Private _DrivesLoaded As Boolean
     Private _ImageList As New ImageList
     Private RootIcon As Icon
     Private DriveIcon As Icon
@@ -202,7 +202,7 @@ Public Class DirectoryTreeView
             _MyComputer.Nodes.Add(xnode)
             xnode.Nodes.Add("*")
         End While
-        _Drivesed = True
+        _DrivesLoaded = True
         ' The drives show at once, as in the tree of "My computer" with the drives as its children.
         _Desktop.Expand()
         _MyComputer.Expand()
@@ -262,7 +262,7 @@ Public Class DirectoryTreeView
         ' The cache key is the path with the open state, so each state keeps its own icon.
         Dim icon As Icon = CType(_folderIconHash(path & "|" & isOpen), Icon)
         If icon Is Nothing Then
-            If GetNumberOfDirectorys(path) Then
+            If HasSubdirectories(path) Then
                 icon = Drive.SystemFolder.ToSystemFileType(path, isOpen)
                 _folderIconHash(path & "|" & isOpen) = icon
             Else
@@ -277,13 +277,13 @@ Public Class DirectoryTreeView
         Return icon
     End Function
 
-    Private Function GetNumberOfDirectorys(ByVal dir As System.IO.DirectoryInfo) As Boolean
+    Private Function HasSubdirectories(ByVal dir As System.IO.DirectoryInfo) As Boolean
         ' A missing entry converts to False, so folders without subfolders are checked again on
         ' every call; only True results are served from the cache.
         Dim isHas As Boolean = CType(_directoryInfoHash(dir), Boolean)
 
         If isHas = False Then
-            isHas = GetNumberOfDirectorys(dir.ToString)
+            isHas = HasSubdirectories(dir.ToString)
             _directoryInfoHash(dir) = isHas
 
             Return isHas
@@ -296,7 +296,7 @@ Public Class DirectoryTreeView
     ''' True only for an existing directory with at least one subdirectory; a file path, or any path
     ''' that raises an exception, gives False.
     ''' </summary>
-    Private Function GetNumberOfDirectorys(ByVal Dir As String) As Boolean
+    Private Function HasSubdirectories(ByVal Dir As String) As Boolean
         Try
             If My.Computer.FileSystem.FileExists(Dir) Then
                 Return False
