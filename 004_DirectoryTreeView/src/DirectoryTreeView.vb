@@ -200,7 +200,7 @@ Public Class DirectoryTreeView
             Dim xnode As New TreeNode(Replace(i.Current, "\", ""), IconIdx, IconIdx)
             xnode.Tag = Replace(i.Current, "\\", "\")
             _MyComputer.Nodes.Add(xnode)
-            xnode.Nodes.Add("*")
+            xnode.Nodes.Add(DUMMY_NODE)
         End While
         _DrivesLoaded = True
         ' The drives show at once, as in the tree of "My computer" with the drives as its children.
@@ -224,7 +224,7 @@ Public Class DirectoryTreeView
             If Not Utilities.Exisits(ParentDirectory & "\" & DirectoryName) AndAlso Utilities.Create(ParentDirectory & "\" & DirectoryName) Then
                 tn2 = New TreeNode(DirectoryName, 0, 0)
                 tn2.Tag = ParentDirectory & "\" & DirectoryName
-                tn2.Nodes.Add("*")
+                tn2.Nodes.Add(DUMMY_NODE)
                 tn.Nodes.Add(tn2)
 
                 ' LoadDrives rereads everything from disk, so the node added above is replaced by
@@ -631,7 +631,7 @@ Public Shadows ReadOnly Property LabelEdit() As Boolean
             tn = New TreeNode(s, IconIndex.FolderClosed, IconIndex.FolderClosed)
             tn.Tag = Dirs.Current
 
-            tn.Nodes.Add(New TreeNode("*"))
+            tn.Nodes.Add(New TreeNode(DUMMY_NODE))
             _Desktop.Nodes.Add(tn)
 
         End While
@@ -697,7 +697,7 @@ Public Shadows ReadOnly Property LabelEdit() As Boolean
         Else
             ' Only a node still holding the placeholder is read from disk; a node already loaded
             ' keeps its children.
-            If e.Node.Nodes(0).Text = "*" Then
+            If e.Node.Nodes(0).Text = DUMMY_NODE Then
                 e.Node.Nodes.Clear()
                 Try
                     Dim DirArr As String()
@@ -722,7 +722,7 @@ Public Shadows ReadOnly Property LabelEdit() As Boolean
                         tn.Tag = Dirs.Current
 
                         e.Node.Nodes.Add(tn)
-                        tn.Nodes.Add("*")
+                        tn.Nodes.Add(DUMMY_NODE)
 
                     End While
 
