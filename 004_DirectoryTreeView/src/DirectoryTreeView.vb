@@ -83,16 +83,15 @@ Public Class DirectoryTreeView
         ' ImageIndex 0 is FolderClosed, so any node created without an index shows a closed
         ' folder.
         MyBase.ImageList = ilImages
-        MyBase.ImageIndex = 0
-        MyBase.SelectedImageIndex = 0
+        MyBase.ImageIndex = IconIndex.FolderClosed
+        MyBase.SelectedImageIndex = IconIndex.FolderClosed
         MyBase.ContextMenu = Me.cMenu
         'Plus-Minus on node
         MyBase.ShowPlusMinus = False
     End Sub
 
     ''' <summary>
-    ''' The order must follow the 13 images in ilImages (0 to 12). FolderClosed must stay 0, because
-    ''' new folder nodes are created with a literal 0.
+    ''' The order must follow the 13 images in ilImages (0 to 12).
     ''' </summary>
     Private Enum IconIndex As Integer
         FolderClosed
@@ -222,7 +221,7 @@ Public Class DirectoryTreeView
             Return False
         Else
             If Not Utilities.Exisits(ParentDirectory & "\" & DirectoryName) AndAlso Utilities.Create(ParentDirectory & "\" & DirectoryName) Then
-                tn2 = New TreeNode(DirectoryName, 0, 0)
+                tn2 = New TreeNode(DirectoryName, IconIndex.FolderClosed, IconIndex.FolderClosed)
                 tn2.Tag = ParentDirectory & "\" & DirectoryName
                 tn2.Nodes.Add(DUMMY_NODE)
                 tn.Nodes.Add(tn2)
@@ -718,7 +717,7 @@ Public Shadows ReadOnly Property LabelEdit() As Boolean
                     While Dirs.MoveNext
 
                         ' For example, with s = "C:\Temp\", "C:\Temp\Sub" gives the text "Sub".
-                        tn = New TreeNode(Replace(Mid(Dirs.Current, Len(s) + 1), "\", ""), 0, 0)
+                        tn = New TreeNode(Replace(Mid(Dirs.Current, Len(s) + 1), "\", ""), IconIndex.FolderClosed, IconIndex.FolderClosed)
                         tn.Tag = Dirs.Current
 
                         e.Node.Nodes.Add(tn)
