@@ -148,7 +148,6 @@ Public Class DirectoryTreeView
         Call initDirectoryStructure(False)
 
         DrivesArr = Directory.GetLogicalDrives
-        Dim Drive As Object
         Dim IconIdx As IconIndex
         ' DriveType.Unknown has no Case, so such a drive keeps the previous drive's icon, or
         ' FolderClosed for the first drive.
@@ -795,7 +794,7 @@ Public Shadows ReadOnly Property LabelEdit() As Boolean
         _currentpath = e.Node.Tag
 
         ' FullPath is the display path, for example "Desktop\My Computer\C:\Temp".
-        RaiseEvent DirectoryPathChanged(Me, _currentpath, e.Node.FullPath.ToString)
+        RaiseEvent DirectoryPathChanged(Me, _currentpath, e.Node.FullPath)
 
     End Sub
 
