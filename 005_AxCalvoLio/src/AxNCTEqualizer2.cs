@@ -47,7 +47,7 @@ namespace AxCalvoLio
 	
 		/// <summary>
 		/// The control reports which band was pressed, and the number is passed on unchanged. The
-		/// shown code checks no range for it.
+		/// wrapper checks no range for it.
 		/// </summary>
 		public virtual void MouseDown(int band)
 		{

@@ -545,7 +545,7 @@ namespace AxCalvoLio
                 {
                     throw new AxHost.InvalidActiveXStateException("BorderColor", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                // Same OLE colour to Color conversion as the getter, applied to the border colour.
+                // Converts the border colour from its OLE form to Color, as AxNCTPlayButton2.Color does.
                 return AxHost.GetColorFromOleColor(this.ocx.BorderColor);
             }
             set
