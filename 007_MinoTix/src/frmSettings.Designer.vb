@@ -62,7 +62,7 @@ Partial Class frmSettings
     Friend WithEvents cmdDelete As System.Windows.Forms.Button
     Friend WithEvents cmdAdd As System.Windows.Forms.Button
     Friend WithEvents cmdEdit As System.Windows.Forms.Button
-    Friend WithEvents cboEnableSchedule As System.Windows.Forms.CheckBox
+    Friend WithEvents chkEnableSchedule As System.Windows.Forms.CheckBox
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -110,7 +110,7 @@ Partial Class frmSettings
         Me.cmdDelete = New System.Windows.Forms.Button
         Me.cmdAdd = New System.Windows.Forms.Button
         Me.cmdEdit = New System.Windows.Forms.Button
-        Me.cboEnableSchedule = New System.Windows.Forms.CheckBox
+        Me.chkEnableSchedule = New System.Windows.Forms.CheckBox
         Me.TabPage3 = New System.Windows.Forms.TabPage
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
         Me.optKryptonite = New System.Windows.Forms.RadioButton
@@ -468,7 +468,7 @@ Partial Class frmSettings
         Me.TabPage4.Controls.Add(Me.cmdDelete)
         Me.TabPage4.Controls.Add(Me.cmdAdd)
         Me.TabPage4.Controls.Add(Me.cmdEdit)
-        Me.TabPage4.Controls.Add(Me.cboEnableSchedule)
+        Me.TabPage4.Controls.Add(Me.chkEnableSchedule)
         Me.TabPage4.Location = New System.Drawing.Point(4, 23)
         Me.TabPage4.Name = "TabPage4"
         Me.TabPage4.Size = New System.Drawing.Size(344, 181)
@@ -527,13 +527,13 @@ Partial Class frmSettings
         Me.cmdEdit.TabIndex = 9
         Me.cmdEdit.Text = "Edit"
         '
-        'cboEnableSchedule
+        'chkEnableSchedule
         '
-        Me.cboEnableSchedule.Location = New System.Drawing.Point(8, 8)
-        Me.cboEnableSchedule.Name = "cboEnableSchedule"
-        Me.cboEnableSchedule.Size = New System.Drawing.Size(184, 16)
-        Me.cboEnableSchedule.TabIndex = 8
-        Me.cboEnableSchedule.Text = "Enable Schedule"
+        Me.chkEnableSchedule.Location = New System.Drawing.Point(8, 8)
+        Me.chkEnableSchedule.Name = "chkEnableSchedule"
+        Me.chkEnableSchedule.Size = New System.Drawing.Size(184, 16)
+        Me.chkEnableSchedule.TabIndex = 8
+        Me.chkEnableSchedule.Text = "Enable Schedule"
         '
         'TabPage3
         '

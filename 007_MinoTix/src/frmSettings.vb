@@ -74,7 +74,7 @@ Public Class frmSettings
         hklmsoftwaresetting = hklmsoftwarekey.OpenSubKey("MinoTix")
 
         Dim ScheduleEnabled As Boolean = hklmsoftwaresetting.GetValue("ScheduleEnabled", False)
-        cboEnableSchedule.Checked = ScheduleEnabled
+        chkEnableSchedule.Checked = ScheduleEnabled
         hklmsoftwaresetting.Close()
         hklmsoftwarekey.Close()
 
@@ -139,7 +139,7 @@ Public Class frmSettings
         hklmsoftwarekey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
         hklmsoftwaresetting = hklmsoftwarekey.CreateSubKey("MinoTix")
 
-        hklmsoftwaresetting.SetValue("ScheduleEnabled", cboEnableSchedule.Checked)
+        hklmsoftwaresetting.SetValue("ScheduleEnabled", chkEnableSchedule.Checked)
         hklmsoftwaresetting.Close()
         hklmsoftwarekey.Close()
 

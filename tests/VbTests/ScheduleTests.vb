@@ -75,7 +75,7 @@ Public Class ScheduleTests
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If TypeOf f Is MinoTix.frmSettings Then
-                                           Ctl(f, "cboEnableSchedule").Checked = True
+                                           Ctl(f, "chkEnableSchedule").Checked = True
                                            Ctl(f, "cboOutputFormat").SelectedIndex = 3
                                            Ctl(f, "txtFileName").Text = "/tmp/"
                                            Ctl(f, "optFire").Checked = True
