@@ -185,7 +185,7 @@ Public Class frmSettings
         On Error Resume Next
         ' These Case numbers are cboOutputFormat item indices. When nothing is selected the index
         ' is -1, and no dialog opens.
-        Select Case CShort(cboOutputFormat.SelectedIndex)
+        Select Case cboOutputFormat.SelectedIndex
             Case 0 'MP3
                 Dim frmMP3 As New frmMP3
                 frmMP3.frm = frm
