@@ -18,7 +18,7 @@ Public Class frmBrowse
     End Sub
 
 
-    Private Sub frmFolderBrowse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBrowse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         ' Any error while loading drives is ignored, so the form still opens.
         DirectoryTreeView1.LoadDrives()
