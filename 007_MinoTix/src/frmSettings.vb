@@ -74,7 +74,7 @@ Public Class frmSettings
         hklmsoftwaresetting = hklmsoftwarekey.OpenSubKey("MinoTix")
 
         Dim ScheduleEnabled As Boolean = hklmsoftwaresetting.GetValue("ScheduleEnabled", False)
-        cboEnableSchedule.Checked = ScheduleEnabled
+        chkEnableSchedule.Checked = ScheduleEnabled
         hklmsoftwaresetting.Close()
         hklmsoftwarekey.Close()
 
@@ -139,7 +139,7 @@ Public Class frmSettings
         hklmsoftwarekey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software", True)
         hklmsoftwaresetting = hklmsoftwarekey.CreateSubKey("MinoTix")
 
-        hklmsoftwaresetting.SetValue("ScheduleEnabled", cboEnableSchedule.Checked)
+        hklmsoftwaresetting.SetValue("ScheduleEnabled", chkEnableSchedule.Checked)
         hklmsoftwaresetting.Close()
         hklmsoftwarekey.Close()
 
@@ -185,7 +185,7 @@ Public Class frmSettings
         On Error Resume Next
         ' These Case numbers are cboOutputFormat item indices. When nothing is selected the index
         ' is -1, and no dialog opens.
-        Select Case CShort(cboOutputFormat.SelectedIndex)
+        Select Case cboOutputFormat.SelectedIndex
             Case 0 'MP3
                 Dim frmMP3 As New frmMP3
                 frmMP3.frm = frm
