@@ -1148,6 +1148,51 @@ namespace CalvoLio
         void Register([InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrUser, [InAttribute()] [MarshalAsAttribute(UnmanagedType.BStr)] string bstrPassword);
     }
 
+    /// <summary>
+    /// TypeLibType 4160 combines the dual and dispatchable flags, so members can be called through
+    /// IDispatch by these DispIds as well as through the vtable.
+    /// </summary>
+    [System.Runtime.InteropServices.ComImport, System.Runtime.InteropServices.Guid("DDBB8C98-5847-4EDC-8B4D-DD2218D7AC29"), System.Runtime.InteropServices.TypeLibType((short)4160)]
+    public interface INCTAmpBar2 
+    {
+        /// <summary>
+        /// This DispId has its high bit pattern of a hidden or restricted member, separate from the
+        /// public 1-based ids; the leading underscore keeps that name.
+        /// </summary>
+        [System.Runtime.InteropServices.DispId(1610743808)]
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        /// <summary>
+        /// The declaration order of members sets the vtable layout, so members must not be
+        /// reordered or inserted.
+        /// </summary>
+        [System.Runtime.InteropServices.DispId(1)]
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        void Move([System.Runtime.InteropServices.In] int left, [System.Runtime.InteropServices.In] int top, [System.Runtime.InteropServices.In] int width, [System.Runtime.InteropServices.In] int height);
+        /// <summary>
+        /// Both strings are marshalled as BSTRs and are passed in only; nothing is returned to the
+        /// caller.
+        /// </summary>
+        [System.Runtime.InteropServices.DispId(2)]
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        void Register([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr), System.Runtime.InteropServices.In] string bstrUser, [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr), System.Runtime.InteropServices.In] string bstrPassword);
+    }
+
+    /// <summary>
+    /// Shares the timer and registration members of the amp bar but has no Move, so its DispIds
+    /// start over at 1 for Register.
+    /// </summary>
+    [System.Runtime.InteropServices.ComImport, System.Runtime.InteropServices.Guid("AC90AC0E-14C8-43E8-9096-F7B1425A08F6"), System.Runtime.InteropServices.TypeLibType((short)4160)]
+    public interface INCTCMU2 
+    {
+        [System.Runtime.InteropServices.DispId(1610743808)]
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        void _OnTimer();
+        [System.Runtime.InteropServices.DispId(1)]
+        [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+        void Register([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr), System.Runtime.InteropServices.In] string bstrUser, [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr), System.Runtime.InteropServices.In] string bstrPassword);
+    }
+
     [ComImport()]
     [GuidAttribute("9F26BCE7-51E8-4D72-A871-1171DC5AAD4C")]
     [CoClassAttribute(typeof(VELRETOREqualizer2Class))]
@@ -1364,6 +1409,33 @@ namespace CalvoLio
         
         event _INCTStepButton2Events_ValueChangeEventHandler ValueChange;
     }
+    public enum BorderEnum
+    {
+        bNone,
+        bSingle,
+        bLowered,
+        bRaised
+    }
+
+    public enum ColorStyleEnum
+    {
+        csStandart,
+        csColorTransform
+    }
+
+    public enum DigitEnum
+    {
+        dtNarrow,
+        dtAverage,
+        dtWide
+    }
+
+    public enum EqualizerSliderEnum
+    {
+        eqSlider1,
+        eqSlider2
+    }
+
     /// <summary>
     /// Values must match the control's type library, because they cross to COM as plain ints. Each
     /// steady colour is even, and the next odd value is its "Wink" form; for example icRed is 2 and
