@@ -88,11 +88,11 @@ namespace CalvoLio
         /// The integer argument reaches the handler as received, with no range check or conversion
         /// here.
         /// </summary>
-        public void ValueChange(int a)
+        public void ValueChange(int newValue)
         {
             if ((this.m_ValueChangeDelegate != null))
             {
-                this.m_ValueChangeDelegate(a);
+                this.m_ValueChangeDelegate(newValue);
             }
         }
         
@@ -142,20 +142,20 @@ namespace CalvoLio
         public int m_dwCookie;
         
         
-        public void MouseDown(int a)
+        public void MouseDown(int button)
         {
             if ((this.m_MouseDownDelegate != null))
             {
-                this.m_MouseDownDelegate(a);
+                this.m_MouseDownDelegate(button);
             }
         }
         
         
-        public void MouseClick(int a)
+        public void MouseClick(int button)
         {
             if ((this.m_MouseClickDelegate != null))
             {
-                this.m_MouseClickDelegate(a);
+                this.m_MouseClickDelegate(button);
             }
         }
         

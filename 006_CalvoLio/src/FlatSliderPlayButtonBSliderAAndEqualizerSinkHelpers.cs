@@ -115,8 +115,8 @@ namespace CalvoLio {
   }
 
   /// <summary>
-  /// Forwards the equalizer's events. MouseDown reports which band was pressed, while ValueChange
-  /// carries only the new value, not a band.
+  /// Forwards the equalizer's events. MouseDown reports which band was pressed, and ValueChange
+  /// which band was changed.
   /// </summary>
   [TypeLibType(TypeLibTypeFlags.FHidden)]
   [ClassInterface(ClassInterfaceType.None)]
@@ -135,8 +135,8 @@ namespace CalvoLio {
       if (m_MouseUpDelegate != null) m_MouseUpDelegate();
     }
 
-    public void ValueChange(int newValue) {
-      if (m_ValueChangeDelegate != null) m_ValueChangeDelegate(newValue);
+    public void ValueChange(int band) {
+      if (m_ValueChangeDelegate != null) m_ValueChangeDelegate(band);
     }
 
     /// <summary>

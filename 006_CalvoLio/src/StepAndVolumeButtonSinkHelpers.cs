@@ -28,21 +28,21 @@ namespace CalvoLio
         {
         }
 
-        public void MouseClick(bool a)
+        public void MouseClick(bool inButton)
         {
             // A null delegate means no handler is attached; the event is dropped rather than
             // raised as an exception back into the COM caller.
             if (this.m_MouseClickDelegate != null)
             {
-                this.m_MouseClickDelegate(a);
+                this.m_MouseClickDelegate(inButton);
             }
         }
 
-        public void MouseDown(bool a)
+        public void MouseDown(bool inButton)
         {
             if (this.m_MouseDownDelegate != null)
             {
-                this.m_MouseDownDelegate(a);
+                this.m_MouseDownDelegate(inButton);
             }
         }
 
@@ -54,11 +54,11 @@ namespace CalvoLio
             }
         }
 
-        public void ValueChange(int a)
+        public void ValueChange(int newValue)
         {
             if (this.m_ValueChangeDelegate != null)
             {
-                this.m_ValueChangeDelegate(a);
+                this.m_ValueChangeDelegate(newValue);
             }
         }
     }
@@ -79,19 +79,19 @@ namespace CalvoLio
         {
         }
 
-        public void MouseClick(bool a)
+        public void MouseClick(bool inButton)
         {
             if (this.m_MouseClickDelegate != null)
             {
-                this.m_MouseClickDelegate(a);
+                this.m_MouseClickDelegate(inButton);
             }
         }
 
-        public void MouseDown(bool a)
+        public void MouseDown(bool inButton)
         {
             if (this.m_MouseDownDelegate != null)
             {
-                this.m_MouseDownDelegate(a);
+                this.m_MouseDownDelegate(inButton);
             }
         }
 
@@ -103,11 +103,11 @@ namespace CalvoLio
             }
         }
 
-        public void ValueChange(int a)
+        public void ValueChange(int newValue)
         {
             if (this.m_ValueChangeDelegate != null)
             {
-                this.m_ValueChangeDelegate(a);
+                this.m_ValueChangeDelegate(newValue);
             }
         }
     }
@@ -147,11 +147,11 @@ namespace CalvoLio
             }
         }
 
-        public void ValueChange(int a)
+        public void ValueChange(int newValue)
         {
             if (this.m_ValueChangeDelegate != null)
             {
-                this.m_ValueChangeDelegate(a);
+                this.m_ValueChangeDelegate(newValue);
             }
         }
     }
