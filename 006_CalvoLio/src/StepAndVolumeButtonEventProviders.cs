@@ -43,7 +43,7 @@ internal sealed partial class _INCTStepButton2Events_EventProvider : _INCTStepBu
         try
         {
             _INCTStepButton2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             // Also true after the last handler was removed, so subscribing again reconnects on
             // demand.
             if (m_ConnectionPoint == null)
@@ -53,12 +53,12 @@ internal sealed partial class _INCTStepButton2Events_EventProvider : _INCTStepBu
             // Builds a new helper on every call, even for a handler already added. Adding the same
             // delegate twice gives two subscriptions, and each needs its own remove.
             helper = (new _INCTStepButton2Events_SinkHelper()) ;
-            dispID = (0) ;
-            // Advise returns the connection cookie through dispID. If Advise throws, the helper is
+            cookie = (0) ;
+            // Advise returns the connection cookie in cookie. If Advise throws, the helper is
             // never listed and finally still releases the lock.
-            m_ConnectionPoint.Advise (helper, out dispID) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
             // Unadvise accepts only this cookie, so the helper must keep it.
-            helper.m_dwCookie = (dispID) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_MouseClickDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
@@ -126,15 +126,15 @@ internal sealed partial class _INCTStepButton2Events_EventProvider : _INCTStepBu
         try
         {
             _INCTStepButton2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             if (m_ConnectionPoint == null)
             {
                 Init () ;
             }
             helper = (new _INCTStepButton2Events_SinkHelper()) ;
-            dispID = (0) ;
-            m_ConnectionPoint.Advise (helper, out dispID) ;
-            helper.m_dwCookie = (dispID) ;
+            cookie = (0) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_MouseDownDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
@@ -187,15 +187,15 @@ internal sealed partial class _INCTStepButton2Events_EventProvider : _INCTStepBu
         try
         {
             _INCTStepButton2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             if (m_ConnectionPoint == null)
             {
                 Init () ;
             }
             helper = (new _INCTStepButton2Events_SinkHelper()) ;
-            dispID = (0) ;
-            m_ConnectionPoint.Advise (helper, out dispID) ;
-            helper.m_dwCookie = (dispID) ;
+            cookie = (0) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_MouseUpDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
@@ -248,15 +248,15 @@ internal sealed partial class _INCTStepButton2Events_EventProvider : _INCTStepBu
         try
         {
             _INCTStepButton2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             if (m_ConnectionPoint == null)
             {
                 Init () ;
             }
             helper = (new _INCTStepButton2Events_SinkHelper()) ;
-            dispID = (0) ;
-            m_ConnectionPoint.Advise (helper, out dispID) ;
-            helper.m_dwCookie = (dispID) ;
+            cookie = (0) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_ValueChangeDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
@@ -390,18 +390,18 @@ internal sealed partial class _INCTVolumeButtonB2Events_EventProvider : _INCTVol
         try
         {
             _INCTVolumeButtonB2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             if (m_ConnectionPoint == null)
             {
                 Init () ;
             }
             // One helper per call, so a repeated handler needs a matching number of removes.
             helper = (new _INCTVolumeButtonB2Events_SinkHelper()) ;
-            dispID = (0) ;
+            cookie = (0) ;
             // If Advise throws, the helper is never listed and the connection stays open for other
             // handlers.
-            m_ConnectionPoint.Advise (helper, out dispID) ;
-            helper.m_dwCookie = (dispID) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_MouseUpDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
@@ -459,15 +459,15 @@ internal sealed partial class _INCTVolumeButtonB2Events_EventProvider : _INCTVol
         try
         {
             _INCTVolumeButtonB2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             if (m_ConnectionPoint == null)
             {
                 Init () ;
             }
             helper = (new _INCTVolumeButtonB2Events_SinkHelper()) ;
-            dispID = (0) ;
-            m_ConnectionPoint.Advise (helper, out dispID) ;
-            helper.m_dwCookie = (dispID) ;
+            cookie = (0) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_MouseDownDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
@@ -519,15 +519,15 @@ internal sealed partial class _INCTVolumeButtonB2Events_EventProvider : _INCTVol
         try
         {
             _INCTVolumeButtonB2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             if (m_ConnectionPoint == null)
             {
                 Init () ;
             }
             helper = (new _INCTVolumeButtonB2Events_SinkHelper()) ;
-            dispID = (0) ;
-            m_ConnectionPoint.Advise (helper, out dispID) ;
-            helper.m_dwCookie = (dispID) ;
+            cookie = (0) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_ValueChangeDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
@@ -658,16 +658,16 @@ internal sealed partial class _INCTVolumeButtonA2Events_EventProvider : _INCTVol
         try
         {
             _INCTVolumeButtonA2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             if (m_ConnectionPoint == null)
             {
                 Init () ;
             }
             // One helper per call, so a repeated handler needs a matching number of removes.
             helper = (new _INCTVolumeButtonA2Events_SinkHelper()) ;
-            dispID = (0) ;
-            m_ConnectionPoint.Advise (helper, out dispID) ;
-            helper.m_dwCookie = (dispID) ;
+            cookie = (0) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_MouseClickDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
@@ -725,15 +725,15 @@ internal sealed partial class _INCTVolumeButtonA2Events_EventProvider : _INCTVol
         try
         {
             _INCTVolumeButtonA2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             if (m_ConnectionPoint == null)
             {
                 Init () ;
             }
             helper = (new _INCTVolumeButtonA2Events_SinkHelper()) ;
-            dispID = (0) ;
-            m_ConnectionPoint.Advise (helper, out dispID) ;
-            helper.m_dwCookie = (dispID) ;
+            cookie = (0) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_MouseDownDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
@@ -785,15 +785,15 @@ internal sealed partial class _INCTVolumeButtonA2Events_EventProvider : _INCTVol
         try
         {
             _INCTVolumeButtonA2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             if (m_ConnectionPoint == null)
             {
                 Init () ;
             }
             helper = (new _INCTVolumeButtonA2Events_SinkHelper()) ;
-            dispID = (0) ;
-            m_ConnectionPoint.Advise (helper, out dispID) ;
-            helper.m_dwCookie = (dispID) ;
+            cookie = (0) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_MouseUpDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
@@ -845,15 +845,15 @@ internal sealed partial class _INCTVolumeButtonA2Events_EventProvider : _INCTVol
         try
         {
             _INCTVolumeButtonA2Events_SinkHelper helper ;
-            int dispID ;
+            int cookie ;
             if (m_ConnectionPoint == null)
             {
                 Init () ;
             }
             helper = (new _INCTVolumeButtonA2Events_SinkHelper()) ;
-            dispID = (0) ;
-            m_ConnectionPoint.Advise (helper, out dispID) ;
-            helper.m_dwCookie = (dispID) ;
+            cookie = (0) ;
+            m_ConnectionPoint.Advise (helper, out cookie) ;
+            helper.m_dwCookie = (cookie) ;
             helper.m_ValueChangeDelegate = (handler) ;
             m_aEventSinkHelpers.Add (helper) ;
         }
