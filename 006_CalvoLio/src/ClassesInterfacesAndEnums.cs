@@ -13,7 +13,7 @@ namespace CalvoLio
     /// </summary>
     [ComImport()]
     [GuidAttribute("69A825BF-36AD-4A29-85D6-B18EED0E5BC5")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ComSourceInterfacesAttribute("CalvoLio._INCTEqualizer2Events\0\0")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETOREqualizer2Class : INCTEqualizer2, VELRETOREqualizer2, _INCTEqualizer2Events_Event
@@ -126,7 +126,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("F224A306-C7DD-46F1-871E-B98950DE3334")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ComSourceInterfacesAttribute("CalvoLio._INCTVolumeButtonB2Events\0\0")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORVolumeButtonB2Class : INCTVolumeButtonB2, VELRETORVolumeButtonB2, _INCTVolumeButtonB2Events_Event
@@ -186,7 +186,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("0BFB9678-F1D6-4153-AA60-6E8CE2F15F09")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ComSourceInterfacesAttribute("CalvoLio._INCTSliderA2Events\0\0")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORSliderA2Class : INCTSliderA2, VELRETORSliderA2, _INCTSliderA2Events_Event
@@ -209,7 +209,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("D0B41888-6FF4-4FF6-A751-FECDD9B09B4B")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ComSourceInterfacesAttribute("CalvoLio._INCTVolumeButtonA2Events\0\0")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORVolumeButtonA2Class : INCTVolumeButtonA2, VELRETORVolumeButtonA2, _INCTVolumeButtonA2Events_Event
@@ -267,7 +267,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("EB6440CF-DF0D-4CBB-A2B2-25675A3B497F")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ComSourceInterfacesAttribute("CalvoLio._INCTPlayButton2Events\0\0")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORPlayButton2Class : INCTPlayButton2, VELRETORPlayButton2, _INCTPlayButton2Events_Event
@@ -320,7 +320,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("8976D249-CDCD-4870-ACB3-2A46917794C5")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ComSourceInterfacesAttribute("CalvoLio._INCTPlayButtonB2Events\0\0")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORPlayButtonB2Class : INCTPlayButtonB2, VELRETORPlayButtonB2, _INCTPlayButtonB2Events_Event
@@ -396,7 +396,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("8340FFF3-CB8C-46F8-B990-EF96621FDD55")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ComSourceInterfacesAttribute("CalvoLio._INCTSliderB2Events\0\0")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORSliderB2Class : INCTSliderB2, VELRETORSliderB2, _INCTSliderB2Events_Event
@@ -437,7 +437,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("CD8B89DA-BC6E-4302-9A96-FEA01D128D5F")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ComSourceInterfacesAttribute("CalvoLio._INCTFlatButton2Events\0\0")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORFlatButton2Class : INCTFlatButton2, VELRETORFlatButton2, _INCTFlatButton2Events_Event
@@ -460,7 +460,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("9047A640-9538-4A19-984F-CA2051B2CA71")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ComSourceInterfacesAttribute("CalvoLio._INCTFlatSlider2Events\0\0")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORFlatSlider2Class : INCTFlatSlider2, VELRETORFlatSlider2, _INCTFlatSlider2Events_Event
@@ -490,7 +490,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("CD84D26A-778B-4575-8EB1-9E6985BD6B85")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ComSourceInterfacesAttribute("CalvoLio._INCTStepButton2Events\0\0")]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORStepButton2Class : INCTStepButton2, VELRETORStepButton2, _INCTStepButton2Events_Event
@@ -547,7 +547,7 @@ namespace CalvoLio
     /// </summary>
     [ComImport()]
     [GuidAttribute("569003F3-D8D3-41D5-9513-7CCCE93B4C88")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORTimeDisplay2Class : INCTTimeDisplay2, VELRETORTimeDisplay2
     {
@@ -611,7 +611,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("48E4246C-0DB9-437F-83CF-A53C230C3022")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class NCTCMU2Class : INCTCMU2, NCTCMU2
     {
@@ -627,7 +627,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("2B59C634-1711-4C5D-ABB3-79610E43EA72")]
-    [TypeLibTypeAttribute(((short)(2)))]
+    [TypeLibTypeAttribute(2)]
     [ClassInterfaceAttribute(ClassInterfaceType.None)]
     public class VELRETORAmpBar2Class : INCTAmpBar2, VELRETORAmpBar2
     {
@@ -657,7 +657,7 @@ namespace CalvoLio
     /// </summary>
     [ComImport()]
     [GuidAttribute("51D462C9-E8CF-4B72-9422-E35810531AE0")]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     public interface INCTPlayButton2
     {
         
@@ -705,7 +705,7 @@ namespace CalvoLio
     /// repeats the same ids. Both must change together.
     /// </summary>
     [ComImport()]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     [GuidAttribute("9F26BCE7-51E8-4D72-A871-1171DC5AAD4C")]
     public interface INCTEqualizer2
     {
@@ -801,7 +801,7 @@ namespace CalvoLio
     }
     
     [ComImport()]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     [GuidAttribute("C6F3C070-405A-4016-9562-DA05DB5BB8D4")]
     public interface INCTSliderB2
     {
@@ -835,7 +835,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("4CE31C49-6A8B-49FA-9607-CEEBC79453DA")]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     public interface INCTSliderA2
     {
         
@@ -849,7 +849,7 @@ namespace CalvoLio
     }
     
     [ComImport()]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     [GuidAttribute("A637B522-09A6-4D2B-A291-975D23EFEE8B")]
     public interface INCTVolumeButtonA2
     {
@@ -898,7 +898,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("A7ADC509-D796-4B13-9C1B-C8CA9CA4485F")]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     public interface INCTVolumeButtonB2
     {
         
@@ -945,7 +945,7 @@ namespace CalvoLio
     }
     
     [ComImport()]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     [GuidAttribute("95B873A1-0BF9-4123-BEA4-7A8848A72EE7")]
     public interface INCTPlayButtonB2
     {
@@ -1008,7 +1008,7 @@ namespace CalvoLio
     }
     
     [ComImport()]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     [GuidAttribute("C8FFF1DB-490A-4710-BC1A-CFEFC771CB53")]
     public interface INCTFlatButton2
     {
@@ -1027,7 +1027,7 @@ namespace CalvoLio
     /// </summary>
     [ComImport()]
     [GuidAttribute("4634D3E6-98DE-4490-AF63-9279F6BFD9B6")]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     public interface INCTTimeDisplay2
     {
         
@@ -1087,7 +1087,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("915924E4-2BF0-461C-B709-AE739EC35221")]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     public interface INCTStepButton2
     {
         
@@ -1127,7 +1127,7 @@ namespace CalvoLio
     
     [ComImport()]
     [GuidAttribute("F7932D77-E98D-4BB7-A3A1-506049F6C791")]
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(4160)]
     public interface INCTFlatSlider2
     {
         
@@ -1152,7 +1152,7 @@ namespace CalvoLio
     /// TypeLibType 4160 combines the dual and dispatchable flags, so members can be called through
     /// IDispatch by these DispIds as well as through the vtable.
     /// </summary>
-    [System.Runtime.InteropServices.ComImport, System.Runtime.InteropServices.Guid("DDBB8C98-5847-4EDC-8B4D-DD2218D7AC29"), System.Runtime.InteropServices.TypeLibType((short)4160)]
+    [System.Runtime.InteropServices.ComImport, System.Runtime.InteropServices.Guid("DDBB8C98-5847-4EDC-8B4D-DD2218D7AC29"), System.Runtime.InteropServices.TypeLibType(4160)]
     public interface INCTAmpBar2 
     {
         /// <summary>
@@ -1182,7 +1182,7 @@ namespace CalvoLio
     /// Shares the timer and registration members of the amp bar but has no Move, so its DispIds
     /// start over at 1 for Register.
     /// </summary>
-    [System.Runtime.InteropServices.ComImport, System.Runtime.InteropServices.Guid("AC90AC0E-14C8-43E8-9096-F7B1425A08F6"), System.Runtime.InteropServices.TypeLibType((short)4160)]
+    [System.Runtime.InteropServices.ComImport, System.Runtime.InteropServices.Guid("AC90AC0E-14C8-43E8-9096-F7B1425A08F6"), System.Runtime.InteropServices.TypeLibType(4160)]
     public interface INCTCMU2 
     {
         [System.Runtime.InteropServices.DispId(1610743808)]
@@ -1285,7 +1285,7 @@ namespace CalvoLio
     }
     
     [ComEventInterfaceAttribute(typeof(_INCTEqualizer2Events), typeof(_INCTEqualizer2Events_EventProvider))]
-    [TypeLibTypeAttribute(((short)(16)))]
+    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public interface _INCTEqualizer2Events_Event
     {
@@ -1297,7 +1297,7 @@ namespace CalvoLio
     }
     
     [ComEventInterfaceAttribute(typeof(_INCTVolumeButtonB2Events), typeof(_INCTVolumeButtonB2Events_EventProvider))]
-    [TypeLibTypeAttribute(((short)(16)))]
+    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public interface _INCTVolumeButtonB2Events_Event
     {
@@ -1309,7 +1309,7 @@ namespace CalvoLio
     }
     
     [ComEventInterfaceAttribute(typeof(_INCTSliderA2Events), typeof(_INCTSliderA2Events_EventProvider))]
-    [TypeLibTypeAttribute(((short)(16)))]
+    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public interface _INCTSliderA2Events_Event
     {
@@ -1321,7 +1321,7 @@ namespace CalvoLio
     }
     
     [ComEventInterfaceAttribute(typeof(_INCTVolumeButtonA2Events), typeof(_INCTVolumeButtonA2Events_EventProvider))]
-    [TypeLibTypeAttribute(((short)(16)))]
+    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public interface _INCTVolumeButtonA2Events_Event
     {
@@ -1335,7 +1335,7 @@ namespace CalvoLio
     }
     
     [ComEventInterfaceAttribute(typeof(_INCTPlayButton2Events), typeof(_INCTPlayButton2Events_EventProvider))]
-    [TypeLibTypeAttribute(((short)(16)))]
+    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public interface _INCTPlayButton2Events_Event
     {
@@ -1347,7 +1347,7 @@ namespace CalvoLio
     }
     
     [ComEventInterfaceAttribute(typeof(_INCTPlayButtonB2Events), typeof(_INCTPlayButtonB2Events_EventProvider))]
-    [TypeLibTypeAttribute(((short)(16)))]
+    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public interface _INCTPlayButtonB2Events_Event
     {
@@ -1361,7 +1361,7 @@ namespace CalvoLio
     }
     
     [ComEventInterfaceAttribute(typeof(_INCTSliderB2Events), typeof(_INCTSliderB2Events_EventProvider))]
-    [TypeLibTypeAttribute(((short)(16)))]
+    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public interface _INCTSliderB2Events_Event
     {
@@ -1373,7 +1373,7 @@ namespace CalvoLio
     }
     
     [ComEventInterfaceAttribute(typeof(_INCTFlatButton2Events), typeof(_INCTFlatButton2Events_EventProvider))]
-    [TypeLibTypeAttribute(((short)(16)))]
+    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public interface _INCTFlatButton2Events_Event
     {
@@ -1385,7 +1385,7 @@ namespace CalvoLio
     }
     
     [ComEventInterfaceAttribute(typeof(_INCTFlatSlider2Events), typeof(_INCTFlatSlider2Events_EventProvider))]
-    [TypeLibTypeAttribute(((short)(16)))]
+    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public interface _INCTFlatSlider2Events_Event
     {
@@ -1397,7 +1397,7 @@ namespace CalvoLio
     }
     
     [ComEventInterfaceAttribute(typeof(_INCTStepButton2Events), typeof(_INCTStepButton2Events_EventProvider))]
-    [TypeLibTypeAttribute(((short)(16)))]
+    [TypeLibTypeAttribute(16)]
     [ComVisibleAttribute(false)]
     public interface _INCTStepButton2Events_Event
     {
