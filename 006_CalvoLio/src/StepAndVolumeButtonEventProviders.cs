@@ -31,7 +31,7 @@ internal sealed partial class _INCTStepButton2Events_EventProvider : _INCTStepBu
         })) ;
         tmp = null ;
         m_ConnectionPointContainer.FindConnectionPoint (ref guid, out tmp) ;
-        m_ConnectionPoint = ((IConnectionPoint)tmp) ;
+        m_ConnectionPoint = tmp ;
         // Each connection gets a fresh list, so helpers from a released connection never carry
         // over.
         m_aEventSinkHelpers = new ArrayList () ;
@@ -381,7 +381,7 @@ internal sealed partial class _INCTVolumeButtonB2Events_EventProvider : _INCTVol
         })) ;
         tmp = null ;
         m_ConnectionPointContainer.FindConnectionPoint (ref guid, out tmp) ;
-        m_ConnectionPoint = ((IConnectionPoint)tmp) ;
+        m_ConnectionPoint = tmp ;
         m_aEventSinkHelpers = new ArrayList () ;
     }     public void add_MouseUp (_INCTVolumeButtonB2Events_MouseUpEventHandler handler)
     {
@@ -649,7 +649,7 @@ internal sealed partial class _INCTVolumeButtonA2Events_EventProvider : _INCTVol
         })) ;
         tmp = null ;
         m_ConnectionPointContainer.FindConnectionPoint (ref guid, out tmp) ;
-        m_ConnectionPoint = ((IConnectionPoint)tmp) ;
+        m_ConnectionPoint = tmp ;
         m_aEventSinkHelpers = new ArrayList () ;
     }     public void add_MouseClick (_INCTVolumeButtonA2Events_MouseClickEventHandler handler)
     {
