@@ -82,7 +82,7 @@ namespace CalvoLio
                 // Only this slot of the helper is set; its other event slots stay null. The remove
                 // methods rely on that to tell sinks of different events apart.
                 tempSinkHelper.m_MouseDownDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -126,14 +126,14 @@ namespace CalvoLio
                             // the MouseDown sink then keeps the connection open for the other.
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             // The removed sink was the last one. Release the connection point and
                             // null both fields so the next add runs Init again.
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -161,7 +161,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_MouseUpDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -191,12 +191,12 @@ namespace CalvoLio
                             m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -224,7 +224,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_ValueChangeDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -254,12 +254,12 @@ namespace CalvoLio
                             m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -381,7 +381,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_MouseDownDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -415,12 +415,12 @@ namespace CalvoLio
                             // whole list.
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -448,7 +448,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_MouseUpDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -478,12 +478,12 @@ namespace CalvoLio
                             m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -511,7 +511,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_MouseClickDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -543,12 +543,12 @@ namespace CalvoLio
                             m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -670,7 +670,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_ValueChangeDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -703,14 +703,14 @@ namespace CalvoLio
                             // MouseDown sinks remain.
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             // Last sink gone: release the connection point and null both fields so
                             // a later add reconnects through Init.
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -738,7 +738,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_MouseUpDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -768,12 +768,12 @@ namespace CalvoLio
                             m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -801,7 +801,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_MouseDownDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -831,12 +831,12 @@ namespace CalvoLio
                             m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -957,7 +957,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_MouseDownDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -989,14 +989,14 @@ namespace CalvoLio
                             // Example: a count of 3 leaves 2 sinks connected after this removal.
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             // The list held only this sink. Release the connection point and reset
                             // both fields for a later Init.
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -1024,7 +1024,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_MouseClickDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -1054,12 +1054,12 @@ namespace CalvoLio
                             m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
@@ -1087,7 +1087,7 @@ namespace CalvoLio
                 m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_MouseUpDelegate = remoteDelegate;
-                m_aEventSinkHelpers.Add(tempSinkHelper);;
+                m_aEventSinkHelpers.Add(tempSinkHelper);
             }
             finally
             {
@@ -1117,12 +1117,12 @@ namespace CalvoLio
                             m_ConnectionPoint.Unadvise(tempSinkHelper.m_dwCookie);
                             if ((tempCount > 1))
                             {
-                                break;;
+                                break;
                             }
                             System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                             m_ConnectionPoint = null;
                             this.m_aEventSinkHelpers = null;
-                            break;;
+                            break;
                         }
                     }
                 }
