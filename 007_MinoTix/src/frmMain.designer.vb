@@ -240,7 +240,7 @@ Partial Public Class frmMain
     Me.XPOrange = New Sunisoft.IrisSkin.SkinCollectionItem
     Me.BarManager1 = New DevExpress.XtraBars.BarManager
     Me.Bar1 = New DevExpress.XtraBars.Bar
-    Me.xi = New DevExpress.XtraBars.BarSubItem
+    Me.mnuFile = New DevExpress.XtraBars.BarSubItem
     Me.BarButtonItem11 = New DevExpress.XtraBars.BarButtonItem
     Me.BarSubItem3 = New DevExpress.XtraBars.BarSubItem
     Me.BarSubItem2 = New DevExpress.XtraBars.BarSubItem
@@ -1969,7 +1969,7 @@ Partial Public Class frmMain
     Me.BarManager1.DockControls.Add(Me.barDockControlRight)
     Me.BarManager1.Form = Me
     Me.BarManager1.Images = Me.ImageList1
-    Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.BarButtonItem1, Me.BarButtonItem2, Me.BarSubItem4, Me.BarSubItem5, Me.BarLargeButtonItem2, Me.BarLargeButtonItem1, Me.BarLargeButtonItem3, Me.BarLargeButtonItem4, Me.BarListItem1, Me.BarToolbarsListItem1, Me.BarSubItem1, Me.BarStaticItem1, Me.xi, Me.BarStaticItem2, Me.BarSubItem2, Me.BarStaticItem4, Me.BarStaticItem5, Me.BarStaticItem3, Me.BarStaticItem6, Me.BarStaticItem7, Me.BarStaticItem8, Me.BarButtonItem3, Me.BarSubItem3, Me.BarButtonItem4, Me.BarButtonItem5, Me.BarButtonItem6, Me.BarButtonItem7, Me.BarButtonItem8, Me.BarButtonItem9, Me.BarButtonItem10, Me.BarButtonItem11, Me.BarButtonItem12, Me.BarButtonItem13, Me.BarButtonItem14, Me.BarSubItem6, Me.BarButtonItem15, Me.BarButtonItem16, Me.BarButtonItem17, Me.BarButtonItem18, Me.BarButtonItem19, Me.BarButtonItem20, Me.BarButtonItem21, Me.BarButtonItem22, Me.BarButtonItem23, Me.BarButtonItem24, Me.BarButtonItem25, Me.BarButtonItem26, Me.BarLargeButtonItem5, Me.BarButtonItem27, Me.BarButtonItem28, Me.BarEditItem1, Me.StatusBarPanel1})
+    Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.BarButtonItem1, Me.BarButtonItem2, Me.BarSubItem4, Me.BarSubItem5, Me.BarLargeButtonItem2, Me.BarLargeButtonItem1, Me.BarLargeButtonItem3, Me.BarLargeButtonItem4, Me.BarListItem1, Me.BarToolbarsListItem1, Me.BarSubItem1, Me.BarStaticItem1, Me.mnuFile, Me.BarStaticItem2, Me.BarSubItem2, Me.BarStaticItem4, Me.BarStaticItem5, Me.BarStaticItem3, Me.BarStaticItem6, Me.BarStaticItem7, Me.BarStaticItem8, Me.BarButtonItem3, Me.BarSubItem3, Me.BarButtonItem4, Me.BarButtonItem5, Me.BarButtonItem6, Me.BarButtonItem7, Me.BarButtonItem8, Me.BarButtonItem9, Me.BarButtonItem10, Me.BarButtonItem11, Me.BarButtonItem12, Me.BarButtonItem13, Me.BarButtonItem14, Me.BarSubItem6, Me.BarButtonItem15, Me.BarButtonItem16, Me.BarButtonItem17, Me.BarButtonItem18, Me.BarButtonItem19, Me.BarButtonItem20, Me.BarButtonItem21, Me.BarButtonItem22, Me.BarButtonItem23, Me.BarButtonItem24, Me.BarButtonItem25, Me.BarButtonItem26, Me.BarLargeButtonItem5, Me.BarButtonItem27, Me.BarButtonItem28, Me.BarEditItem1, Me.StatusBarPanel1})
     Me.BarManager1.MainMenu = Me.Bar1
     Me.BarManager1.MaxItemId = 67
     Me.BarManager1.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemTextEdit1, Me.RepositoryItemTextEdit2})
@@ -1981,18 +1981,18 @@ Partial Public Class frmMain
     Me.Bar1.DockCol = 0
     Me.Bar1.DockRow = 0
     Me.Bar1.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
-    Me.Bar1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.xi), New DevExpress.XtraBars.LinkPersistInfo(Me.BarSubItem3), New DevExpress.XtraBars.LinkPersistInfo(Me.BarSubItem6), New DevExpress.XtraBars.LinkPersistInfo(Me.BarSubItem1)})
+    Me.Bar1.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.mnuFile), New DevExpress.XtraBars.LinkPersistInfo(Me.BarSubItem3), New DevExpress.XtraBars.LinkPersistInfo(Me.BarSubItem6), New DevExpress.XtraBars.LinkPersistInfo(Me.BarSubItem1)})
     Me.Bar1.OptionsBar.AllowQuickCustomization = False
     Me.Bar1.OptionsBar.MultiLine = True
     Me.Bar1.OptionsBar.UseWholeRow = True
     Me.Bar1.Text = "Custom 1"
     '
-    'xi
+    'mnuFile
     '
-    Me.xi.Caption = "&File   "
-    Me.xi.Id = 20
-    Me.xi.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem11)})
-    Me.xi.Name = "xi"
+    Me.mnuFile.Caption = "&File   "
+    Me.mnuFile.Id = 20
+    Me.mnuFile.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.BarButtonItem11)})
+    Me.mnuFile.Name = "mnuFile"
     '
     'BarButtonItem11
     '

@@ -94,7 +94,7 @@ Partial Public Class frmMain
     Friend WithEvents BarToolbarsListItem1 As DevExpress.XtraBars.BarToolbarsListItem
     Friend WithEvents BarSubItem1 As DevExpress.XtraBars.BarSubItem
     Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents xi As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnuFile As DevExpress.XtraBars.BarSubItem
     Friend WithEvents BarStaticItem2 As DevExpress.XtraBars.BarStaticItem
     Friend WithEvents BarSubItem2 As DevExpress.XtraBars.BarSubItem
     Friend WithEvents BarStaticItem4 As DevExpress.XtraBars.BarStaticItem
