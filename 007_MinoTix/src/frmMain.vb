@@ -878,7 +878,7 @@ Partial Public Class frmMain
         If SliderBusy = False Then
             ' Position on the 0 to 1000 scale, clamped at 1000. For example, (22050 + 22050) *
             ' 1000 / 88200 = 500. The slider is left alone while SliderBusy is set.
-            newValue = CLng((StartSamples + CurrentSamples) * 1000) / (AudioFile.nSamples) ' update slider
+            newValue = (StartSamples + CurrentSamples) * 1000 / (AudioFile.nSamples) ' update slider
             If newValue > 1000 Then newValue = 1000
             NCTSliderB1.Value = newValue
         End If
@@ -1233,56 +1233,56 @@ Partial Public Class frmMain
         AudioRecord.srcVolume = tbVolume6.Value
         ' The slider is set back to the volume the component reports, so it shows the value
         ' actually applied.
-        tbVolume6.Value = CInt(AudioRecord.srcVolume)
+        tbVolume6.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume1.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 0
         AudioRecord.srcVolume = tbVolume1.Value
-        tbVolume1.Value = CInt(AudioRecord.srcVolume)
+        tbVolume1.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume7_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume7.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 6
         AudioRecord.srcVolume = tbVolume7.Value
-        tbVolume7.Value = CInt(AudioRecord.srcVolume)
+        tbVolume7.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume3_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume3.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 2
         AudioRecord.srcVolume = tbVolume3.Value
-        tbVolume3.Value = CInt(AudioRecord.srcVolume)
+        tbVolume3.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume4_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume4.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 3
         AudioRecord.srcVolume = tbVolume4.Value
-        tbVolume4.Value = CInt(AudioRecord.srcVolume)
+        tbVolume4.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume8_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume8.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 7
         AudioRecord.srcVolume = tbVolume8.Value
-        tbVolume8.Value = CInt(AudioRecord.srcVolume)
+        tbVolume8.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume5_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume5.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 4
         AudioRecord.srcVolume = tbVolume5.Value
-        tbVolume5.Value = CInt(AudioRecord.srcVolume)
+        tbVolume5.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume2.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 1
         AudioRecord.srcVolume = tbVolume2.Value
-        tbVolume2.Value = CInt(AudioRecord.srcVolume)
+        tbVolume2.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbBalance2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbBalance2.Scroll
@@ -1664,7 +1664,7 @@ Partial Public Class frmMain
             Dim idx As Short
             ' An empty list gives 0 To -1, so the loop does not run.
             For idx = 0 To CShort(lstSourceInputDevice.Items.Count - 1)
-                lstSourceInputDevice.SetItemChecked(CInt(idx), False)
+                lstSourceInputDevice.SetItemChecked(idx, False)
             Next
             ' SelectedIndex is -1 when no item is selected; SetItemChecked then throws, the Catch
             ' below swallows it, and neither CurrentSoundSourceIndex nor the selection changes.
