@@ -1739,19 +1739,19 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub BarLargeButtonItem5_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarLargeButtonItem5.ItemClick
-        Dim Foo As System.Diagnostics.Process = New System.Diagnostics.Process()
+        Dim MixerProcess As System.Diagnostics.Process = New System.Diagnostics.Process()
         Try
-            Foo.StartInfo.ErrorDialog = True
-            Foo.StartInfo.ErrorDialogParentHandle = Me.Handle
-            Foo.StartInfo.UseShellExecute = True
+            MixerProcess.StartInfo.ErrorDialog = True
+            MixerProcess.StartInfo.ErrorDialogParentHandle = Me.Handle
+            MixerProcess.StartInfo.UseShellExecute = True
             ' If sndvol32.exe cannot be started, Process.Start throws and sndvol.exe is tried
             ' next. If both fail, nothing is shown.
             System.Diagnostics.Process.Start("sndvol32.exe")
         Catch 'If program fails try sndvol.exe.
             Try
-                Foo.StartInfo.ErrorDialog = True
-                Foo.StartInfo.ErrorDialogParentHandle = Me.Handle
-                Foo.StartInfo.UseShellExecute = True
+                MixerProcess.StartInfo.ErrorDialog = True
+                MixerProcess.StartInfo.ErrorDialogParentHandle = Me.Handle
+                MixerProcess.StartInfo.UseShellExecute = True
                 System.Diagnostics.Process.Start("sndvol.exe")
             Catch
             End Try
