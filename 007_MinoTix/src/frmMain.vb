@@ -1902,10 +1902,10 @@ Partial Public Class frmMain
         chLowPass_CheckedChanged("", Nothing)
         chAGCEnabled_CheckedChanged("", Nothing)
 
-        Dim iType4 As TypeDisplay = GetRegistrySetting("MinoTix", "Settings", "AudioDisplayType", TypeDisplay.DISPLAY_TYPE_LINEAR)
+        Dim iDisplayType As TypeDisplay = GetRegistrySetting("MinoTix", "Settings", "AudioDisplayType", TypeDisplay.DISPLAY_TYPE_LINEAR)
         ' A stored 0 maps to amplitude, and any unknown value falls back to linear, which is also
         ' the default when nothing is stored.
-        Select Case iType4
+        Select Case iDisplayType
             Case 1
                 AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_LINEAR
             Case 2
