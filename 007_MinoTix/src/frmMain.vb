@@ -2039,19 +2039,16 @@ Partial Public Class frmMain
     End Sub
     Private Sub cmdCodecConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCodecConfig.Click
         On Error Resume Next
-        Dim Index As Short
         Dim iSel As Short
 
         ' The selection is captured before the settings dialog opens so it can be restored
         ' afterwards.
         iSel = cboOutputFormat.SelectedIndex
 
-        Index = iSel
-
         ' These case numbers are cboOutputFormat indices: 0 MP3, 1 MP2, 2 WMA, 3 Ogg, 4 G721, 5
         ' G723, 6 G726, 7 VOX, 8 RAW, 9 PCM, 10 GSM, 11 A-law, 12 u-law, 13 ADPCM. They must match
         ' the combo order and the cases in LoadSelectedAudioFormat.
-        Select Case Index
+        Select Case iSel
             Case 0
                 Dim frmMP3Settings As New frmMP3
                 frmMP3Settings.frm = Me
