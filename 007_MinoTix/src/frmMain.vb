@@ -2148,10 +2148,10 @@ Partial Public Class frmMain
                 AudioFile.SetFormatMP2(nFreq, nBitRate, nMode)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 2
-                Dim i2 As Short
-                i2 = GetRegistrySetting("MinoTix", "Settings", "WMAProfileType", 28)
+                Dim nProfile As Short
+                nProfile = GetRegistrySetting("MinoTix", "Settings", "WMAProfileType", 28)
                 AudioFile.WmaFormatEnabled = True
-                AudioFile.SetFormatWMA(i2)
+                AudioFile.SetFormatWMA(nProfile)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 3
                 Dim nMinBitrate As BitrateConstants
