@@ -2314,7 +2314,6 @@ Partial Public Class frmMain
         On Error Resume Next
 
         Dim strText As String = "Recorded Audio "
-        Dim Append As String
         Dim sFormat As String
         Dim sText As String
 
@@ -2347,8 +2346,7 @@ Partial Public Class frmMain
                 sFormat = ".wav"
         End Select
 
-        Append = sText & sFormat
-        Return Append
+        Return sText & sFormat
     End Function
 
 
