@@ -2353,11 +2353,11 @@ Partial Public Class frmMain
     Private Sub LoadMP3Settings()
         On Error Resume Next
 
-        Dim abr As New NCTAUDIOFILE2Lib.AudioFile2LameEncClass
+        Dim LameEnc As New NCTAUDIOFILE2Lib.AudioFile2LameEncClass
 
-        Dim ZFrequency As Long
-        Dim ZBitrate As Long
-        Dim ZTypeStereo As Short
+        Dim FrequencyIndex As Long
+        Dim BitrateIndex As Long
+        Dim TypeStereo As Short
         Dim encoderQuality As Short
         Dim VbrCodingMethod As Short
         Dim VbrBitrate As Short
@@ -2365,14 +2365,14 @@ Partial Public Class frmMain
         Dim WritingVBRHeader As Boolean
         Dim EnforceMinimumBitrate As Boolean
         Dim AbrBitrate As Short
-        Dim bWordHighPass, bWordHighPassWidth As Long
-        Dim bWordLowPass, bWordLowPassWidth As Long
+        Dim HighPassFrequency, HighPassWidth As Long
+        Dim LowPassFrequency, LowPassWidth As Long
 
         ' Frequency, bitrate and VBR bitrate are stored as list indexes, not values. The frequency
         ' default of 6 selects 44100 Hz.
-        ZFrequency = CLng(GetRegistrySetting("MinoTix", "Settings", "MP3Freq", 6))
-        ZBitrate = CLng(GetRegistrySetting("MinoTix", "Settings", "MP3Bitrate", 128))
-        ZTypeStereo = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3TypeStereo", 1))
+        FrequencyIndex = CLng(GetRegistrySetting("MinoTix", "Settings", "MP3Freq", 6))
+        BitrateIndex = CLng(GetRegistrySetting("MinoTix", "Settings", "MP3Bitrate", 128))
+        TypeStereo = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3TypeStereo", 1))
         encoderQuality = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3EncoderQuality", 5))
         VbrCodingMethod = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3VBRCodingMethod", 0))
         VbrBitrate = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3VBRBitrate", 192))
@@ -2381,12 +2381,12 @@ Partial Public Class frmMain
         EnforceMinimumBitrate = CBool(GetRegistrySetting("MinoTix", "Settings", "MP3StrictlyEnforceMinBitrate", False))
         AbrBitrate = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3ABRBitrate", 128))
         UseHighPassFilter = CBool(GetRegistrySetting("MinoTix", "Settings", "UseHighPassFilter", False))
-        bWordHighPass = CLng(GetRegistrySetting("MinoTix", "Settings", "HighPassFrequency", 30))
-        bWordHighPassWidth = CLng(GetRegistrySetting("MinoTix", "Settings", "HighPassWidth", 5))
+        HighPassFrequency = CLng(GetRegistrySetting("MinoTix", "Settings", "HighPassFrequency", 30))
+        HighPassWidth = CLng(GetRegistrySetting("MinoTix", "Settings", "HighPassWidth", 5))
 
         UseLowPassFilter = CBool(GetRegistrySetting("MinoTix", "Settings", "UseLowPassFilter", False))
-        bWordLowPass = CLng(GetRegistrySetting("MinoTix", "Settings", "LowPassFrequency", 15160))
-        bWordLowPassWidth = CLng(GetRegistrySetting("MinoTix", "Settings", "LowPassWidth", 750))
+        LowPassFrequency = CLng(GetRegistrySetting("MinoTix", "Settings", "LowPassFrequency", 15160))
+        LowPassWidth = CLng(GetRegistrySetting("MinoTix", "Settings", "LowPassWidth", 750))
 
         '0	8000 Hz Recommended by Lame Project for low end PC's.
         '1	11025 Hz
@@ -2397,72 +2397,72 @@ Partial Public Class frmMain
         '6	44100 Hz Recommended by Lame Project for Audio CD.
         '7	48000 Hz Recommended by Lame Project for DVD,Mpeg Audio or Digital Audio.
 
-        Select Case ZFrequency
+        Select Case FrequencyIndex
 
             Case 0
-                abr.Frequency = 8000 'Recommended by Lame Project for low end PC's.
+                LameEnc.Frequency = 8000 'Recommended by Lame Project for low end PC's.
             Case 1
-                abr.Frequency = 11025
+                LameEnc.Frequency = 11025
             Case 2
-                abr.Frequency = 16000
+                LameEnc.Frequency = 16000
             Case 3
-                abr.Frequency = 22050 'Recommended by Lame Project as a low end Mp3 Sample rate.
+                LameEnc.Frequency = 22050 'Recommended by Lame Project as a low end Mp3 Sample rate.
             Case 4
-                abr.Frequency = 24000
+                LameEnc.Frequency = 24000
             Case 5
-                abr.Frequency = 32000
+                LameEnc.Frequency = 32000
             Case 6
-                abr.Frequency = 44100 'Recommended by Lame project as a mp3 sample rate.
+                LameEnc.Frequency = 44100 'Recommended by Lame project as a mp3 sample rate.
             Case 7
-                abr.Frequency = 48000 'Recommended by Lame project as a mp3 sample rate.
+                LameEnc.Frequency = 48000 'Recommended by Lame project as a mp3 sample rate.
 
         End Select
 
 
-        Select Case ZBitrate
+        Select Case BitrateIndex
 
             Case 0
-                abr.Bitrate = 8
+                LameEnc.Bitrate = 8
             Case 1
-                abr.Bitrate = 16
+                LameEnc.Bitrate = 16
             Case 2
-                abr.Bitrate = 24
+                LameEnc.Bitrate = 24
             Case 3
-                abr.Bitrate = 32
+                LameEnc.Bitrate = 32
             Case 4
-                abr.Bitrate = 48
+                LameEnc.Bitrate = 48
             Case 5
-                abr.Bitrate = 56
+                LameEnc.Bitrate = 56
             Case 6
-                abr.Bitrate = 64
+                LameEnc.Bitrate = 64
             Case 7
-                abr.Bitrate = 96
+                LameEnc.Bitrate = 96
             Case 8
-                abr.Bitrate = 112
+                LameEnc.Bitrate = 112
             Case 9
-                abr.Bitrate = 128 'Recommended as an mp3 standard by Lame Project "CBR"
+                LameEnc.Bitrate = 128 'Recommended as an mp3 standard by Lame Project "CBR"
             Case 10
-                abr.Bitrate = 160
+                LameEnc.Bitrate = 160
             Case 11
-                abr.Bitrate = 192 'Recommended as an mp3 bitrate by Lame Project "VBR"
+                LameEnc.Bitrate = 192 'Recommended as an mp3 bitrate by Lame Project "VBR"
             Case 12
-                abr.Bitrate = 224
+                LameEnc.Bitrate = 224
             Case 13
-                abr.Bitrate = 256
+                LameEnc.Bitrate = 256
             Case 14
-                abr.Bitrate = 320
+                LameEnc.Bitrate = 320
 
         End Select
 
         ' A stored stereo type of 0 means mono, and no stereo type is set in that case.
-        If ZTypeStereo = 0 Then
-            abr.Channels = 1
+        If TypeStereo = 0 Then
+            LameEnc.Channels = 1
         Else
-            abr.Channels = 2
-            abr.TypeStereo = ZTypeStereo
+            LameEnc.Channels = 2
+            LameEnc.TypeStereo = TypeStereo
         End If
 
-        abr.EncoderQuality = encoderQuality
+        LameEnc.EncoderQuality = encoderQuality
 
 
         ' Only one of the two high-pass filters can be on at a time. When the encoder filter is
@@ -2470,25 +2470,25 @@ Partial Public Class frmMain
         ' turns the recorder's filter off.
         If UseHighPassFilter = False Then
             chHighPass.Enabled = True
-            abr.HighPassFrequency = -1
-            abr.HighPassWidth = 0
+            LameEnc.HighPassFrequency = -1
+            LameEnc.HighPassWidth = 0
         Else
             chHighPass.Enabled = False
             chHighPass.Checked = False
-            abr.HighPassFrequency = CInt(bWordHighPass)
-            abr.HighPassWidth = CInt(bWordHighPassWidth)
+            LameEnc.HighPassFrequency = CInt(HighPassFrequency)
+            LameEnc.HighPassWidth = CInt(HighPassWidth)
         End If
 
         ' The low-pass settings follow the same rule as the high-pass ones above.
         If UseLowPassFilter = False Then
             chLowPass.Enabled = True
-            abr.LowPassFrequency = -1
-            abr.LowPassWidth = 0
+            LameEnc.LowPassFrequency = -1
+            LameEnc.LowPassWidth = 0
         Else
             chLowPass.Enabled = False
             chLowPass.Checked = False
-            abr.LowPassFrequency = CInt(bWordLowPass)
-            abr.LowPassWidth = CInt(bWordLowPassWidth)
+            LameEnc.LowPassFrequency = CInt(LowPassFrequency)
+            LameEnc.LowPassWidth = CInt(LowPassWidth)
         End If
 
         '0	Constant Bitrates(CBR).
@@ -2498,64 +2498,64 @@ Partial Public Class frmMain
         '4	Variable Bitrates(VBR mtrh) Old VBR.
 
         If VbrCodingMethod - 1 = 2 Then
-            abr.VbrCodingMethod = 4
+            LameEnc.VbrCodingMethod = 4
         Else
-            abr.VbrCodingMethod = VbrCodingMethod - 1
+            LameEnc.VbrCodingMethod = VbrCodingMethod - 1
         End If
 
 
-        abr.WritingVBRHeader = WritingVBRHeader
-        abr.StrictlyEnforceMinBitrate = EnforceMinimumBitrate
+        LameEnc.WritingVBRHeader = WritingVBRHeader
+        LameEnc.StrictlyEnforceMinBitrate = EnforceMinimumBitrate
         'Minimum Bitrate "CBR"
         'Recommmendation by LameProject.
-        abr.VbrQuality = VbrQuality
-        abr.AbrBitrate = AbrBitrate 'ZALDEFEN Recommended for average or average bitrate "ABR"
-        abr.ErrorProtection = False
+        LameEnc.VbrQuality = VbrQuality
+        LameEnc.AbrBitrate = AbrBitrate 'ZALDEFEN Recommended for average or average bitrate "ABR"
+        LameEnc.ErrorProtection = False
 
         'Doesn't apply to VBR1,VBR2, or old VBR 
-        abr.StrictISOCompliance = False
-        abr.BlockTypeControl = False
+        LameEnc.StrictISOCompliance = False
+        LameEnc.BlockTypeControl = False
 
 
-        abr.ShortBlocks = False
-        abr.BitReservoir = False
+        LameEnc.ShortBlocks = False
+        LameEnc.BitReservoir = False
 
         Select Case VbrBitrate
 
             Case 0
-                abr.VbrBitrate = 8
+                LameEnc.VbrBitrate = 8
             Case 1
-                abr.VbrBitrate = 16
+                LameEnc.VbrBitrate = 16
             Case 2
-                abr.VbrBitrate = 24
+                LameEnc.VbrBitrate = 24
             Case 3
-                abr.VbrBitrate = 32
+                LameEnc.VbrBitrate = 32
             Case 4
-                abr.VbrBitrate = 48
+                LameEnc.VbrBitrate = 48
             Case 5
-                abr.VbrBitrate = 56
+                LameEnc.VbrBitrate = 56
             Case 6
-                abr.VbrBitrate = 64
+                LameEnc.VbrBitrate = 64
             Case 7
-                abr.VbrBitrate = 96
+                LameEnc.VbrBitrate = 96
             Case 8
-                abr.VbrBitrate = 112
+                LameEnc.VbrBitrate = 112
             Case 9
-                abr.VbrBitrate = 128
+                LameEnc.VbrBitrate = 128
             Case 10
-                abr.VbrBitrate = 160
+                LameEnc.VbrBitrate = 160
             Case 11
-                abr.VbrBitrate = 192
+                LameEnc.VbrBitrate = 192
             Case 12
-                abr.VbrBitrate = 224
+                LameEnc.VbrBitrate = 224
             Case 13
-                abr.VbrBitrate = 256
+                LameEnc.VbrBitrate = 256
             Case 14
-                abr.VbrBitrate = 320
+                LameEnc.VbrBitrate = 320
 
         End Select
 
-        AudioFile.SetFormatMP3Ex(CType(abr, NCTAUDIOFILE2Lib.AudioFile2LameEnc))
+        AudioFile.SetFormatMP3Ex(LameEnc)
 
     End Sub
 
