@@ -2583,28 +2583,28 @@ Partial Public Class frmMain
 
         LoadSelectedAudioFormat(CShort(cboOutputFormat.SelectedIndex))
 
-        InfoDisplay = GetRegistrySetting("MinoTix", "Settings", "AudioDisplayType", CType(1, NCTAUDIODISPLAY2Lib.TypeDisplay))
+        InfoDisplay = GetRegistrySetting("MinoTix", "Settings", "AudioDisplayType", TypeDisplay.DISPLAY_TYPE_LINEAR)
 
         ' Values 0 to 4 are passed through unchanged. Anything else falls back to 1.
         Select Case InfoDisplay
 
             Case 1
-                AudioDisplayStereo.TypeDisplay = 1
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_LINEAR
 
             Case 2
-                AudioDisplayStereo.TypeDisplay = 2
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_MULTI
 
             Case 3
-                AudioDisplayStereo.TypeDisplay = 3
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_HISTOGRAM
 
             Case 4
-                AudioDisplayStereo.TypeDisplay = 4
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_MONO
 
             Case 0
-                AudioDisplayStereo.TypeDisplay = 0
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_AMPLITUDE
 
             Case Else
-                AudioDisplayStereo.TypeDisplay = 1
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_LINEAR
 
         End Select
 
