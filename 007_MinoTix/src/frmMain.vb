@@ -2740,7 +2740,6 @@ Partial Public Class frmMain
 
             Dim sgLeft As Array
             Dim sgRight As Array
-            Dim WavDynamic As Array
 
             ' The equalizer runs on a local copy of the 12 band frequencies. Me.tmFreq must hold
             ' at least 12 values, otherwise the copy throws and the function returns Nothing.
@@ -2766,12 +2765,9 @@ Partial Public Class frmMain
             Call AudioTransform.Equalizer(sgRight, dbGain, tmFreq)
             If AudioFile.nChannels = 1 Then Return sgLeft
 
-            WavDynamic = AudioTransform.MakeStereoFromArrays(sgLeft, sgRight)
-
-            Return WavDynamic
+            Return AudioTransform.MakeStereoFromArrays(sgLeft, sgRight)
 
         Catch ex As Exception
-            Dim sText As String = Err.Description
         End Try
 
         Return Nothing
