@@ -3136,8 +3136,8 @@ Partial Public Class frmMain
                     Tasks.Item(i).RecInProgress = False
                     ' The PC is shut down only after the recording has been stopped.
                     If Task.ShutDownPC = True Then
-                        Dim RestartOSObj As New clsExitWindows
-                        RestartOSObj.ExitWindows(clsExitWindows.EnumExitWindows.WE_SHUTDOWN)
+                        Dim ShutDownObj As New clsExitWindows
+                        ShutDownObj.ExitWindows(clsExitWindows.EnumExitWindows.WE_SHUTDOWN)
                     End If
                 ElseIf Task.StartRec < Now And Task.EndRec > Now AndAlso cmdCodecConfig.Enabled Then
                     Tasks.Item(i).RecInProgress = True
