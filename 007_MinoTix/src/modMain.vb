@@ -52,34 +52,32 @@ Module modMain
     End Function
     Public Function GetFileSize(ByVal FileName As String) As String
         On Error Resume Next
-        Dim sSize As String
-        Dim sExtention As String
-        Dim FSize As FileInfo
-        FSize = New FileInfo(FileName)
-        sExtention = " B"
-        Dim FileSize As Double = FSize.Length
+        Dim sUnit As String
+        Dim fi As FileInfo
+        fi = New FileInfo(FileName)
+        sUnit = " B"
+        Dim FileSize As Double = fi.Length
         ' Strict > keeps exactly 1024 bytes as "1024.0 B", while 1536 bytes becomes "1.5 KB". GB
         ' is the largest unit.
         If FileSize / 1024 > 1 Then
             FileSize = FileSize / 1024
-            sExtention = " KB"
+            sUnit = " KB"
             If FileSize / 1024 > 1 Then
                 FileSize = FileSize / 1024
-                sExtention = " MB"
+                sUnit = " MB"
                 If FileSize / 1024 > 1 Then
                     FileSize = FileSize / 1024
-                    sExtention = " GB"
+                    sUnit = " GB"
                 End If
             End If
         End If
-        sSize = Format(FileSize, "###0.0") & sExtention
-        Return sSize
+        Return Format(FileSize, "###0.0") & sUnit
     End Function
     Public Function GetAudioFileDuraion(ByVal FileName As String) As String
         On Error Resume Next
         Dim Duration As Long
         Dim sExt As String
-        Dim wf() As String
+        Dim NameParts() As String
         Dim AudInfo As NCTAUDIOINFORMATION2Lib.AudioInformation2Class
         Dim WmaInfo As NCTWMAFILE2Lib.WMAFileInformation2Class
         AudInfo = New NCTAUDIOINFORMATION2Lib.AudioInformation2Class
@@ -87,8 +85,8 @@ Module modMain
         AudInfo.Register("Registered User", "YOUR-LICENSE-KEY")
         ' The extension is the text after the last dot, lowercased. A name with no dot goes to the
         ' general reader.
-        wf = Split(FileName.ToLower, ".", -1, CompareMethod.Text)
-        sExt = wf(wf.Length - 1)
+        NameParts = Split(FileName.ToLower, ".", -1, CompareMethod.Text)
+        sExt = NameParts(NameParts.Length - 1)
         Select Case sExt
             Case "wma"
                 WmaInfo.GetAudioInformation(FileName)
