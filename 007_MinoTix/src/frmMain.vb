@@ -94,7 +94,7 @@ Partial Public Class frmMain
     Friend WithEvents BarToolbarsListItem1 As DevExpress.XtraBars.BarToolbarsListItem
     Friend WithEvents BarSubItem1 As DevExpress.XtraBars.BarSubItem
     Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
-    Friend WithEvents xi As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnuFile As DevExpress.XtraBars.BarSubItem
     Friend WithEvents BarStaticItem2 As DevExpress.XtraBars.BarStaticItem
     Friend WithEvents BarSubItem2 As DevExpress.XtraBars.BarSubItem
     Friend WithEvents BarStaticItem4 As DevExpress.XtraBars.BarStaticItem
@@ -878,7 +878,7 @@ Partial Public Class frmMain
         If SliderBusy = False Then
             ' Position on the 0 to 1000 scale, clamped at 1000. For example, (22050 + 22050) *
             ' 1000 / 88200 = 500. The slider is left alone while SliderBusy is set.
-            newValue = CLng((StartSamples + CurrentSamples) * 1000) / (AudioFile.nSamples) ' update slider
+            newValue = (StartSamples + CurrentSamples) * 1000 / (AudioFile.nSamples) ' update slider
             If newValue > 1000 Then newValue = 1000
             NCTSliderB1.Value = newValue
         End If
@@ -1233,56 +1233,56 @@ Partial Public Class frmMain
         AudioRecord.srcVolume = tbVolume6.Value
         ' The slider is set back to the volume the component reports, so it shows the value
         ' actually applied.
-        tbVolume6.Value = CInt(AudioRecord.srcVolume)
+        tbVolume6.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume1.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 0
         AudioRecord.srcVolume = tbVolume1.Value
-        tbVolume1.Value = CInt(AudioRecord.srcVolume)
+        tbVolume1.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume7_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume7.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 6
         AudioRecord.srcVolume = tbVolume7.Value
-        tbVolume7.Value = CInt(AudioRecord.srcVolume)
+        tbVolume7.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume3_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume3.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 2
         AudioRecord.srcVolume = tbVolume3.Value
-        tbVolume3.Value = CInt(AudioRecord.srcVolume)
+        tbVolume3.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume4_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume4.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 3
         AudioRecord.srcVolume = tbVolume4.Value
-        tbVolume4.Value = CInt(AudioRecord.srcVolume)
+        tbVolume4.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume8_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume8.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 7
         AudioRecord.srcVolume = tbVolume8.Value
-        tbVolume8.Value = CInt(AudioRecord.srcVolume)
+        tbVolume8.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume5_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume5.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 4
         AudioRecord.srcVolume = tbVolume5.Value
-        tbVolume5.Value = CInt(AudioRecord.srcVolume)
+        tbVolume5.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbVolume2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolume2.Scroll
         On Error Resume Next
         AudioRecord.srcInput = 1
         AudioRecord.srcVolume = tbVolume2.Value
-        tbVolume2.Value = CInt(AudioRecord.srcVolume)
+        tbVolume2.Value = AudioRecord.srcVolume
     End Sub
 
     Private Sub tbBalance2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbBalance2.Scroll
@@ -1664,7 +1664,7 @@ Partial Public Class frmMain
             Dim idx As Short
             ' An empty list gives 0 To -1, so the loop does not run.
             For idx = 0 To CShort(lstSourceInputDevice.Items.Count - 1)
-                lstSourceInputDevice.SetItemChecked(CInt(idx), False)
+                lstSourceInputDevice.SetItemChecked(idx, False)
             Next
             ' SelectedIndex is -1 when no item is selected; SetItemChecked then throws, the Catch
             ' below swallows it, and neither CurrentSoundSourceIndex nor the selection changes.
@@ -1739,19 +1739,19 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub BarLargeButtonItem5_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarLargeButtonItem5.ItemClick
-        Dim Foo As System.Diagnostics.Process = New System.Diagnostics.Process()
+        Dim MixerProcess As System.Diagnostics.Process = New System.Diagnostics.Process()
         Try
-            Foo.StartInfo.ErrorDialog = True
-            Foo.StartInfo.ErrorDialogParentHandle = Me.Handle
-            Foo.StartInfo.UseShellExecute = True
+            MixerProcess.StartInfo.ErrorDialog = True
+            MixerProcess.StartInfo.ErrorDialogParentHandle = Me.Handle
+            MixerProcess.StartInfo.UseShellExecute = True
             ' If sndvol32.exe cannot be started, Process.Start throws and sndvol.exe is tried
             ' next. If both fail, nothing is shown.
             System.Diagnostics.Process.Start("sndvol32.exe")
         Catch 'If program fails try sndvol.exe.
             Try
-                Foo.StartInfo.ErrorDialog = True
-                Foo.StartInfo.ErrorDialogParentHandle = Me.Handle
-                Foo.StartInfo.UseShellExecute = True
+                MixerProcess.StartInfo.ErrorDialog = True
+                MixerProcess.StartInfo.ErrorDialogParentHandle = Me.Handle
+                MixerProcess.StartInfo.UseShellExecute = True
                 System.Diagnostics.Process.Start("sndvol.exe")
             Catch
             End Try
@@ -1902,10 +1902,10 @@ Partial Public Class frmMain
         chLowPass_CheckedChanged("", Nothing)
         chAGCEnabled_CheckedChanged("", Nothing)
 
-        Dim iType4 As TypeDisplay = GetRegistrySetting("MinoTix", "Settings", "AudioDisplayType", TypeDisplay.DISPLAY_TYPE_LINEAR)
+        Dim iDisplayType As TypeDisplay = GetRegistrySetting("MinoTix", "Settings", "AudioDisplayType", TypeDisplay.DISPLAY_TYPE_LINEAR)
         ' A stored 0 maps to amplitude, and any unknown value falls back to linear, which is also
         ' the default when nothing is stored.
-        Select Case iType4
+        Select Case iDisplayType
             Case 1
                 AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_LINEAR
             Case 2
@@ -2039,19 +2039,16 @@ Partial Public Class frmMain
     End Sub
     Private Sub cmdCodecConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCodecConfig.Click
         On Error Resume Next
-        Dim Index As Short
         Dim iSel As Short
 
         ' The selection is captured before the settings dialog opens so it can be restored
         ' afterwards.
         iSel = cboOutputFormat.SelectedIndex
 
-        Index = iSel
-
         ' These case numbers are cboOutputFormat indices: 0 MP3, 1 MP2, 2 WMA, 3 Ogg, 4 G721, 5
         ' G723, 6 G726, 7 VOX, 8 RAW, 9 PCM, 10 GSM, 11 A-law, 12 u-law, 13 ADPCM. They must match
         ' the combo order and the cases in LoadSelectedAudioFormat.
-        Select Case Index
+        Select Case iSel
             Case 0
                 Dim frmMP3Settings As New frmMP3
                 frmMP3Settings.frm = Me
@@ -2151,10 +2148,10 @@ Partial Public Class frmMain
                 AudioFile.SetFormatMP2(nFreq, nBitRate, nMode)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 2
-                Dim i2 As Short
-                i2 = GetRegistrySetting("MinoTix", "Settings", "WMAProfileType", 28)
+                Dim nProfile As Short
+                nProfile = GetRegistrySetting("MinoTix", "Settings", "WMAProfileType", 28)
                 AudioFile.WmaFormatEnabled = True
-                AudioFile.SetFormatWMA(i2)
+                AudioFile.SetFormatWMA(nProfile)
                 txtSelOutputFormat.Text = AudioFile.FormatString
             Case 3
                 Dim nMinBitrate As BitrateConstants
@@ -2317,7 +2314,6 @@ Partial Public Class frmMain
         On Error Resume Next
 
         Dim strText As String = "Recorded Audio "
-        Dim Append As String
         Dim sFormat As String
         Dim sText As String
 
@@ -2350,19 +2346,18 @@ Partial Public Class frmMain
                 sFormat = ".wav"
         End Select
 
-        Append = sText & sFormat
-        Return Append
+        Return sText & sFormat
     End Function
 
 
     Private Sub LoadMP3Settings()
         On Error Resume Next
 
-        Dim abr As New NCTAUDIOFILE2Lib.AudioFile2LameEncClass
+        Dim LameEnc As New NCTAUDIOFILE2Lib.AudioFile2LameEncClass
 
-        Dim ZFrequency As Long
-        Dim ZBitrate As Long
-        Dim ZTypeStereo As Short
+        Dim FrequencyIndex As Long
+        Dim BitrateIndex As Long
+        Dim TypeStereo As Short
         Dim encoderQuality As Short
         Dim VbrCodingMethod As Short
         Dim VbrBitrate As Short
@@ -2370,14 +2365,14 @@ Partial Public Class frmMain
         Dim WritingVBRHeader As Boolean
         Dim EnforceMinimumBitrate As Boolean
         Dim AbrBitrate As Short
-        Dim bWordHighPass, bWordHighPassWidth As Long
-        Dim bWordLowPass, bWordLowPassWidth As Long
+        Dim HighPassFrequency, HighPassWidth As Long
+        Dim LowPassFrequency, LowPassWidth As Long
 
         ' Frequency, bitrate and VBR bitrate are stored as list indexes, not values. The frequency
         ' default of 6 selects 44100 Hz.
-        ZFrequency = CLng(GetRegistrySetting("MinoTix", "Settings", "MP3Freq", 6))
-        ZBitrate = CLng(GetRegistrySetting("MinoTix", "Settings", "MP3Bitrate", 128))
-        ZTypeStereo = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3TypeStereo", 1))
+        FrequencyIndex = CLng(GetRegistrySetting("MinoTix", "Settings", "MP3Freq", 6))
+        BitrateIndex = CLng(GetRegistrySetting("MinoTix", "Settings", "MP3Bitrate", 128))
+        TypeStereo = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3TypeStereo", 1))
         encoderQuality = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3EncoderQuality", 5))
         VbrCodingMethod = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3VBRCodingMethod", 0))
         VbrBitrate = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3VBRBitrate", 192))
@@ -2386,12 +2381,12 @@ Partial Public Class frmMain
         EnforceMinimumBitrate = CBool(GetRegistrySetting("MinoTix", "Settings", "MP3StrictlyEnforceMinBitrate", False))
         AbrBitrate = CShort(GetRegistrySetting("MinoTix", "Settings", "MP3ABRBitrate", 128))
         UseHighPassFilter = CBool(GetRegistrySetting("MinoTix", "Settings", "UseHighPassFilter", False))
-        bWordHighPass = CLng(GetRegistrySetting("MinoTix", "Settings", "HighPassFrequency", 30))
-        bWordHighPassWidth = CLng(GetRegistrySetting("MinoTix", "Settings", "HighPassWidth", 5))
+        HighPassFrequency = CLng(GetRegistrySetting("MinoTix", "Settings", "HighPassFrequency", 30))
+        HighPassWidth = CLng(GetRegistrySetting("MinoTix", "Settings", "HighPassWidth", 5))
 
         UseLowPassFilter = CBool(GetRegistrySetting("MinoTix", "Settings", "UseLowPassFilter", False))
-        bWordLowPass = CLng(GetRegistrySetting("MinoTix", "Settings", "LowPassFrequency", 15160))
-        bWordLowPassWidth = CLng(GetRegistrySetting("MinoTix", "Settings", "LowPassWidth", 750))
+        LowPassFrequency = CLng(GetRegistrySetting("MinoTix", "Settings", "LowPassFrequency", 15160))
+        LowPassWidth = CLng(GetRegistrySetting("MinoTix", "Settings", "LowPassWidth", 750))
 
         '0	8000 Hz Recommended by Lame Project for low end PC's.
         '1	11025 Hz
@@ -2402,72 +2397,72 @@ Partial Public Class frmMain
         '6	44100 Hz Recommended by Lame Project for Audio CD.
         '7	48000 Hz Recommended by Lame Project for DVD,Mpeg Audio or Digital Audio.
 
-        Select Case ZFrequency
+        Select Case FrequencyIndex
 
             Case 0
-                abr.Frequency = 8000 'Recommended by Lame Project for low end PC's.
+                LameEnc.Frequency = 8000 'Recommended by Lame Project for low end PC's.
             Case 1
-                abr.Frequency = 11025
+                LameEnc.Frequency = 11025
             Case 2
-                abr.Frequency = 16000
+                LameEnc.Frequency = 16000
             Case 3
-                abr.Frequency = 22050 'Recommended by Lame Project as a low end Mp3 Sample rate.
+                LameEnc.Frequency = 22050 'Recommended by Lame Project as a low end Mp3 Sample rate.
             Case 4
-                abr.Frequency = 24000
+                LameEnc.Frequency = 24000
             Case 5
-                abr.Frequency = 32000
+                LameEnc.Frequency = 32000
             Case 6
-                abr.Frequency = 44100 'Recommended by Lame project as a mp3 sample rate.
+                LameEnc.Frequency = 44100 'Recommended by Lame project as a mp3 sample rate.
             Case 7
-                abr.Frequency = 48000 'Recommended by Lame project as a mp3 sample rate.
+                LameEnc.Frequency = 48000 'Recommended by Lame project as a mp3 sample rate.
 
         End Select
 
 
-        Select Case ZBitrate
+        Select Case BitrateIndex
 
             Case 0
-                abr.Bitrate = 8
+                LameEnc.Bitrate = 8
             Case 1
-                abr.Bitrate = 16
+                LameEnc.Bitrate = 16
             Case 2
-                abr.Bitrate = 24
+                LameEnc.Bitrate = 24
             Case 3
-                abr.Bitrate = 32
+                LameEnc.Bitrate = 32
             Case 4
-                abr.Bitrate = 48
+                LameEnc.Bitrate = 48
             Case 5
-                abr.Bitrate = 56
+                LameEnc.Bitrate = 56
             Case 6
-                abr.Bitrate = 64
+                LameEnc.Bitrate = 64
             Case 7
-                abr.Bitrate = 96
+                LameEnc.Bitrate = 96
             Case 8
-                abr.Bitrate = 112
+                LameEnc.Bitrate = 112
             Case 9
-                abr.Bitrate = 128 'Recommended as an mp3 standard by Lame Project "CBR"
+                LameEnc.Bitrate = 128 'Recommended as an mp3 standard by Lame Project "CBR"
             Case 10
-                abr.Bitrate = 160
+                LameEnc.Bitrate = 160
             Case 11
-                abr.Bitrate = 192 'Recommended as an mp3 bitrate by Lame Project "VBR"
+                LameEnc.Bitrate = 192 'Recommended as an mp3 bitrate by Lame Project "VBR"
             Case 12
-                abr.Bitrate = 224
+                LameEnc.Bitrate = 224
             Case 13
-                abr.Bitrate = 256
+                LameEnc.Bitrate = 256
             Case 14
-                abr.Bitrate = 320
+                LameEnc.Bitrate = 320
 
         End Select
 
         ' A stored stereo type of 0 means mono, and no stereo type is set in that case.
-        If ZTypeStereo = 0 Then
-            abr.Channels = 1
+        If TypeStereo = 0 Then
+            LameEnc.Channels = 1
         Else
-            abr.Channels = 2
-            abr.TypeStereo = ZTypeStereo
+            LameEnc.Channels = 2
+            LameEnc.TypeStereo = TypeStereo
         End If
 
-        abr.EncoderQuality = encoderQuality
+        LameEnc.EncoderQuality = encoderQuality
 
 
         ' Only one of the two high-pass filters can be on at a time. When the encoder filter is
@@ -2475,25 +2470,25 @@ Partial Public Class frmMain
         ' turns the recorder's filter off.
         If UseHighPassFilter = False Then
             chHighPass.Enabled = True
-            abr.HighPassFrequency = -1
-            abr.HighPassWidth = 0
+            LameEnc.HighPassFrequency = -1
+            LameEnc.HighPassWidth = 0
         Else
             chHighPass.Enabled = False
             chHighPass.Checked = False
-            abr.HighPassFrequency = CInt(bWordHighPass)
-            abr.HighPassWidth = CInt(bWordHighPassWidth)
+            LameEnc.HighPassFrequency = CInt(HighPassFrequency)
+            LameEnc.HighPassWidth = CInt(HighPassWidth)
         End If
 
         ' The low-pass settings follow the same rule as the high-pass ones above.
         If UseLowPassFilter = False Then
             chLowPass.Enabled = True
-            abr.LowPassFrequency = -1
-            abr.LowPassWidth = 0
+            LameEnc.LowPassFrequency = -1
+            LameEnc.LowPassWidth = 0
         Else
             chLowPass.Enabled = False
             chLowPass.Checked = False
-            abr.LowPassFrequency = CInt(bWordLowPass)
-            abr.LowPassWidth = CInt(bWordLowPassWidth)
+            LameEnc.LowPassFrequency = CInt(LowPassFrequency)
+            LameEnc.LowPassWidth = CInt(LowPassWidth)
         End If
 
         '0	Constant Bitrates(CBR).
@@ -2503,64 +2498,64 @@ Partial Public Class frmMain
         '4	Variable Bitrates(VBR mtrh) Old VBR.
 
         If VbrCodingMethod - 1 = 2 Then
-            abr.VbrCodingMethod = 4
+            LameEnc.VbrCodingMethod = 4
         Else
-            abr.VbrCodingMethod = VbrCodingMethod - 1
+            LameEnc.VbrCodingMethod = VbrCodingMethod - 1
         End If
 
 
-        abr.WritingVBRHeader = WritingVBRHeader
-        abr.StrictlyEnforceMinBitrate = EnforceMinimumBitrate
+        LameEnc.WritingVBRHeader = WritingVBRHeader
+        LameEnc.StrictlyEnforceMinBitrate = EnforceMinimumBitrate
         'Minimum Bitrate "CBR"
         'Recommmendation by LameProject.
-        abr.VbrQuality = VbrQuality
-        abr.AbrBitrate = AbrBitrate 'ZALDEFEN Recommended for average or average bitrate "ABR"
-        abr.ErrorProtection = False
+        LameEnc.VbrQuality = VbrQuality
+        LameEnc.AbrBitrate = AbrBitrate 'ZALDEFEN Recommended for average or average bitrate "ABR"
+        LameEnc.ErrorProtection = False
 
         'Doesn't apply to VBR1,VBR2, or old VBR 
-        abr.StrictISOCompliance = False
-        abr.BlockTypeControl = False
+        LameEnc.StrictISOCompliance = False
+        LameEnc.BlockTypeControl = False
 
 
-        abr.ShortBlocks = False
-        abr.BitReservoir = False
+        LameEnc.ShortBlocks = False
+        LameEnc.BitReservoir = False
 
         Select Case VbrBitrate
 
             Case 0
-                abr.VbrBitrate = 8
+                LameEnc.VbrBitrate = 8
             Case 1
-                abr.VbrBitrate = 16
+                LameEnc.VbrBitrate = 16
             Case 2
-                abr.VbrBitrate = 24
+                LameEnc.VbrBitrate = 24
             Case 3
-                abr.VbrBitrate = 32
+                LameEnc.VbrBitrate = 32
             Case 4
-                abr.VbrBitrate = 48
+                LameEnc.VbrBitrate = 48
             Case 5
-                abr.VbrBitrate = 56
+                LameEnc.VbrBitrate = 56
             Case 6
-                abr.VbrBitrate = 64
+                LameEnc.VbrBitrate = 64
             Case 7
-                abr.VbrBitrate = 96
+                LameEnc.VbrBitrate = 96
             Case 8
-                abr.VbrBitrate = 112
+                LameEnc.VbrBitrate = 112
             Case 9
-                abr.VbrBitrate = 128
+                LameEnc.VbrBitrate = 128
             Case 10
-                abr.VbrBitrate = 160
+                LameEnc.VbrBitrate = 160
             Case 11
-                abr.VbrBitrate = 192
+                LameEnc.VbrBitrate = 192
             Case 12
-                abr.VbrBitrate = 224
+                LameEnc.VbrBitrate = 224
             Case 13
-                abr.VbrBitrate = 256
+                LameEnc.VbrBitrate = 256
             Case 14
-                abr.VbrBitrate = 320
+                LameEnc.VbrBitrate = 320
 
         End Select
 
-        AudioFile.SetFormatMP3Ex(CType(abr, NCTAUDIOFILE2Lib.AudioFile2LameEnc))
+        AudioFile.SetFormatMP3Ex(LameEnc)
 
     End Sub
 
@@ -2588,28 +2583,28 @@ Partial Public Class frmMain
 
         LoadSelectedAudioFormat(CShort(cboOutputFormat.SelectedIndex))
 
-        InfoDisplay = GetRegistrySetting("MinoTix", "Settings", "AudioDisplayType", CType(1, NCTAUDIODISPLAY2Lib.TypeDisplay))
+        InfoDisplay = GetRegistrySetting("MinoTix", "Settings", "AudioDisplayType", TypeDisplay.DISPLAY_TYPE_LINEAR)
 
         ' Values 0 to 4 are passed through unchanged. Anything else falls back to 1.
         Select Case InfoDisplay
 
             Case 1
-                AudioDisplayStereo.TypeDisplay = 1
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_LINEAR
 
             Case 2
-                AudioDisplayStereo.TypeDisplay = 2
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_MULTI
 
             Case 3
-                AudioDisplayStereo.TypeDisplay = 3
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_HISTOGRAM
 
             Case 4
-                AudioDisplayStereo.TypeDisplay = 4
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_MONO
 
             Case 0
-                AudioDisplayStereo.TypeDisplay = 0
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_AMPLITUDE
 
             Case Else
-                AudioDisplayStereo.TypeDisplay = 1
+                AudioDisplayStereo.TypeDisplay = TypeDisplay.DISPLAY_TYPE_LINEAR
 
         End Select
 
@@ -2745,7 +2740,6 @@ Partial Public Class frmMain
 
             Dim sgLeft As Array
             Dim sgRight As Array
-            Dim WavDynamic As Array
 
             ' The equalizer runs on a local copy of the 12 band frequencies. Me.tmFreq must hold
             ' at least 12 values, otherwise the copy throws and the function returns Nothing.
@@ -2771,12 +2765,9 @@ Partial Public Class frmMain
             Call AudioTransform.Equalizer(sgRight, dbGain, tmFreq)
             If AudioFile.nChannels = 1 Then Return sgLeft
 
-            WavDynamic = AudioTransform.MakeStereoFromArrays(sgLeft, sgRight)
-
-            Return WavDynamic
+            Return AudioTransform.MakeStereoFromArrays(sgLeft, sgRight)
 
         Catch ex As Exception
-            Dim sText As String = Err.Description
         End Try
 
         Return Nothing
@@ -3145,8 +3136,8 @@ Partial Public Class frmMain
                     Tasks.Item(i).RecInProgress = False
                     ' The PC is shut down only after the recording has been stopped.
                     If Task.ShutDownPC = True Then
-                        Dim RestartOSObj As New clsExitWindows
-                        RestartOSObj.ExitWindows(clsExitWindows.EnumExitWindows.WE_SHUTDOWN)
+                        Dim ShutDownObj As New clsExitWindows
+                        ShutDownObj.ExitWindows(clsExitWindows.EnumExitWindows.WE_SHUTDOWN)
                     End If
                 ElseIf Task.StartRec < Now And Task.EndRec > Now AndAlso cmdCodecConfig.Enabled Then
                     Tasks.Item(i).RecInProgress = True
