@@ -22,8 +22,8 @@ Partial Class frmG723
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmG723))
         Me.btnApply = New System.Windows.Forms.Button
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
-        Me.rbG726Brt32 = New System.Windows.Forms.RadioButton
-        Me.rbG726Brt16 = New System.Windows.Forms.RadioButton
+        Me.rbBits5 = New System.Windows.Forms.RadioButton
+        Me.rbBits3 = New System.Windows.Forms.RadioButton
         Me.btnCancel = New System.Windows.Forms.Button
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.rbFQ12000 = New System.Windows.Forms.RadioButton
@@ -50,8 +50,8 @@ Partial Class frmG723
         '
         'GroupBox4
         '
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt32)
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt16)
+        Me.GroupBox4.Controls.Add(Me.rbBits5)
+        Me.GroupBox4.Controls.Add(Me.rbBits3)
         Me.GroupBox4.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.GroupBox4.Location = New System.Drawing.Point(200, 8)
         Me.GroupBox4.Name = "GroupBox4"
@@ -60,23 +60,23 @@ Partial Class frmG723
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Bits per sample"
         '
-        'rbG726Brt32
+        'rbBits5
         '
-        Me.rbG726Brt32.Checked = True
-        Me.rbG726Brt32.Location = New System.Drawing.Point(24, 48)
-        Me.rbG726Brt32.Name = "rbG726Brt32"
-        Me.rbG726Brt32.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt32.TabIndex = 2
-        Me.rbG726Brt32.TabStop = True
-        Me.rbG726Brt32.Text = "5 kbps"
+        Me.rbBits5.Checked = True
+        Me.rbBits5.Location = New System.Drawing.Point(24, 48)
+        Me.rbBits5.Name = "rbBits5"
+        Me.rbBits5.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits5.TabIndex = 2
+        Me.rbBits5.TabStop = True
+        Me.rbBits5.Text = "5 kbps"
         '
-        'rbG726Brt16
+        'rbBits3
         '
-        Me.rbG726Brt16.Location = New System.Drawing.Point(24, 24)
-        Me.rbG726Brt16.Name = "rbG726Brt16"
-        Me.rbG726Brt16.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt16.TabIndex = 0
-        Me.rbG726Brt16.Text = "3 kbps"
+        Me.rbBits3.Location = New System.Drawing.Point(24, 24)
+        Me.rbBits3.Name = "rbBits3"
+        Me.rbBits3.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits3.TabIndex = 0
+        Me.rbBits3.Text = "3 kbps"
         '
         'btnCancel
         '
@@ -211,8 +211,8 @@ Partial Class frmG723
     End Sub
     Friend WithEvents btnApply As System.Windows.Forms.Button
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
-    Friend WithEvents rbG726Brt32 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbG726Brt16 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits5 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits3 As System.Windows.Forms.RadioButton
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents rbFQ12000 As System.Windows.Forms.RadioButton

@@ -68,13 +68,13 @@ Public Class frmG723
         freq = 32000
     End Sub
 
-    Private Sub rbG726Brt16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbG726Brt16.CheckedChanged
+    Private Sub rbBits3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBits3.CheckedChanged
         On Error Resume Next
 
         bits = 3
     End Sub
 
-    Private Sub rbG726Brt32_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbG726Brt32.CheckedChanged
+    Private Sub rbBits5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBits5.CheckedChanged
         On Error Resume Next
 
         bits = 5
@@ -123,10 +123,10 @@ Public Class frmG723
         End Select
 
         Select Case bits
-            Case 3 : rbG726Brt16.Checked = True
-            Case 5 : rbG726Brt32.Checked = True
+            Case 3 : rbBits3.Checked = True
+            Case 5 : rbBits5.Checked = True
             ' A missing key (0) or any value other than 3 or 5 selects the 3 kbps button.
-            Case Else : rbG726Brt16.Checked = True
+            Case Else : rbBits3.Checked = True
         End Select
     End Sub
 

@@ -25,10 +25,10 @@ Partial Class frmG726
     Friend WithEvents rbFQ12000 As System.Windows.Forms.RadioButton
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
-    Friend WithEvents rbG726Brt40 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbG726Brt32 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbG726Brt24 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbG726Brt16 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits5 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits3 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits4 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits2 As System.Windows.Forms.RadioButton
     Friend WithEvents btnApply As System.Windows.Forms.Button
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
@@ -52,10 +52,10 @@ Partial Class frmG726
         Me.rbFQ8000 = New System.Windows.Forms.RadioButton
         Me.btnCancel = New System.Windows.Forms.Button
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
-        Me.rbG726Brt40 = New System.Windows.Forms.RadioButton
-        Me.rbG726Brt32 = New System.Windows.Forms.RadioButton
-        Me.rbG726Brt24 = New System.Windows.Forms.RadioButton
-        Me.rbG726Brt16 = New System.Windows.Forms.RadioButton
+        Me.rbBits5 = New System.Windows.Forms.RadioButton
+        Me.rbBits3 = New System.Windows.Forms.RadioButton
+        Me.rbBits4 = New System.Windows.Forms.RadioButton
+        Me.rbBits2 = New System.Windows.Forms.RadioButton
         Me.btnApply = New System.Windows.Forms.Button
         Me.GroupBox1.SuspendLayout()
         Me.GroupBox4.SuspendLayout()
@@ -173,10 +173,10 @@ Partial Class frmG726
         '
         'GroupBox4
         '
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt40)
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt32)
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt24)
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt16)
+        Me.GroupBox4.Controls.Add(Me.rbBits5)
+        Me.GroupBox4.Controls.Add(Me.rbBits3)
+        Me.GroupBox4.Controls.Add(Me.rbBits4)
+        Me.GroupBox4.Controls.Add(Me.rbBits2)
         Me.GroupBox4.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.GroupBox4.Location = New System.Drawing.Point(200, 8)
         Me.GroupBox4.Name = "GroupBox4"
@@ -185,39 +185,39 @@ Partial Class frmG726
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Bits per sample"
         '
-        'rbG726Brt40
+        'rbBits5
         '
-        Me.rbG726Brt40.Location = New System.Drawing.Point(24, 112)
-        Me.rbG726Brt40.Name = "rbG726Brt40"
-        Me.rbG726Brt40.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt40.TabIndex = 3
-        Me.rbG726Brt40.Text = "5 kbps"
+        Me.rbBits5.Location = New System.Drawing.Point(24, 112)
+        Me.rbBits5.Name = "rbBits5"
+        Me.rbBits5.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits5.TabIndex = 3
+        Me.rbBits5.Text = "5 kbps"
         '
-        'rbG726Brt32
+        'rbBits3
         '
-        Me.rbG726Brt32.Checked = True
-        Me.rbG726Brt32.Location = New System.Drawing.Point(24, 56)
-        Me.rbG726Brt32.Name = "rbG726Brt32"
-        Me.rbG726Brt32.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt32.TabIndex = 2
-        Me.rbG726Brt32.TabStop = True
-        Me.rbG726Brt32.Text = "3 kbps"
+        Me.rbBits3.Checked = True
+        Me.rbBits3.Location = New System.Drawing.Point(24, 56)
+        Me.rbBits3.Name = "rbBits3"
+        Me.rbBits3.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits3.TabIndex = 2
+        Me.rbBits3.TabStop = True
+        Me.rbBits3.Text = "3 kbps"
         '
-        'rbG726Brt24
+        'rbBits4
         '
-        Me.rbG726Brt24.Location = New System.Drawing.Point(24, 80)
-        Me.rbG726Brt24.Name = "rbG726Brt24"
-        Me.rbG726Brt24.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt24.TabIndex = 1
-        Me.rbG726Brt24.Text = "4 kbps"
+        Me.rbBits4.Location = New System.Drawing.Point(24, 80)
+        Me.rbBits4.Name = "rbBits4"
+        Me.rbBits4.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits4.TabIndex = 1
+        Me.rbBits4.Text = "4 kbps"
         '
-        'rbG726Brt16
+        'rbBits2
         '
-        Me.rbG726Brt16.Location = New System.Drawing.Point(24, 24)
-        Me.rbG726Brt16.Name = "rbG726Brt16"
-        Me.rbG726Brt16.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt16.TabIndex = 0
-        Me.rbG726Brt16.Text = "2 kbps"
+        Me.rbBits2.Location = New System.Drawing.Point(24, 24)
+        Me.rbBits2.Name = "rbBits2"
+        Me.rbBits2.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits2.TabIndex = 0
+        Me.rbBits2.Text = "2 kbps"
         '
         'btnApply
         '

@@ -66,28 +66,25 @@ Public Class frmG726
         freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_32000
     End Sub
 
-    Private Sub rbG726Brt16_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbG726Brt16.CheckedChanged
+    Private Sub rbBits2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbBits2.CheckedChanged
         On Error Resume Next
         bits = NCTAUDIOFILE2Lib.BitsPerSampleConstants.BITSPERSAMPLE_G726_BITRATE_2
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this button stands for BITRATE_4, labelled 4 kbps.
-    ''' </summary>
-    Private Sub rbG726Brt24_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbG726Brt24.CheckedChanged
+    Private Sub rbBits4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbBits4.CheckedChanged
         On Error Resume Next
         bits = NCTAUDIOFILE2Lib.BitsPerSampleConstants.BITSPERSAMPLE_G726_BITRATE_4
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this button stands for BITRATE_3, labelled 3 kbps, the default.
+    ''' The designer checks this button, labelled 3 kbps, so BITRATE_3 is the default.
     ''' </summary>
-    Private Sub rbG726Brt32_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbG726Brt32.CheckedChanged
+    Private Sub rbBits3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbBits3.CheckedChanged
         On Error Resume Next
         bits = NCTAUDIOFILE2Lib.BitsPerSampleConstants.BITSPERSAMPLE_G726_BITRATE_3
     End Sub
 
-    Private Sub rbG726Brt40_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbG726Brt40.CheckedChanged
+    Private Sub rbBits5_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbBits5.CheckedChanged
         On Error Resume Next
         bits = NCTAUDIOFILE2Lib.BitsPerSampleConstants.BITSPERSAMPLE_G726_BITRATE_5
     End Sub
@@ -132,13 +129,13 @@ Public Class frmG726
         End Select
         Select Case bits
             Case NCTAUDIOFILE2Lib.BitsPerSampleConstants.BITSPERSAMPLE_G726_BITRATE_2
-                rbG726Brt16.Checked = True
+                rbBits2.Checked = True
             Case NCTAUDIOFILE2Lib.BitsPerSampleConstants.BITSPERSAMPLE_G726_BITRATE_3
-                rbG726Brt32.Checked = True
+                rbBits3.Checked = True
             Case NCTAUDIOFILE2Lib.BitsPerSampleConstants.BITSPERSAMPLE_G726_BITRATE_4
-                rbG726Brt24.Checked = True
+                rbBits4.Checked = True
             Case NCTAUDIOFILE2Lib.BitsPerSampleConstants.BITSPERSAMPLE_G726_BITRATE_5
-                rbG726Brt40.Checked = True
+                rbBits5.Checked = True
         End Select
     End Sub
 

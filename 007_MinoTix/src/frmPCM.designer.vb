@@ -16,10 +16,10 @@ Partial Class frmPCM
 
     Friend WithEvents btnApply As System.Windows.Forms.Button
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
-    Friend WithEvents rbG726Brt40 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbG726Brt32 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbG726Brt24 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbG726Brt16 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits32 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits16 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits24 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits8 As System.Windows.Forms.RadioButton
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents rbFQ12000 As System.Windows.Forms.RadioButton
@@ -42,10 +42,10 @@ Partial Class frmPCM
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPCM))
         Me.btnApply = New System.Windows.Forms.Button
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
-        Me.rbG726Brt40 = New System.Windows.Forms.RadioButton
-        Me.rbG726Brt32 = New System.Windows.Forms.RadioButton
-        Me.rbG726Brt24 = New System.Windows.Forms.RadioButton
-        Me.rbG726Brt16 = New System.Windows.Forms.RadioButton
+        Me.rbBits32 = New System.Windows.Forms.RadioButton
+        Me.rbBits16 = New System.Windows.Forms.RadioButton
+        Me.rbBits24 = New System.Windows.Forms.RadioButton
+        Me.rbBits8 = New System.Windows.Forms.RadioButton
         Me.btnCancel = New System.Windows.Forms.Button
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.rbFQ12000 = New System.Windows.Forms.RadioButton
@@ -75,10 +75,10 @@ Partial Class frmPCM
         '
         'GroupBox4
         '
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt40)
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt32)
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt24)
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt16)
+        Me.GroupBox4.Controls.Add(Me.rbBits32)
+        Me.GroupBox4.Controls.Add(Me.rbBits16)
+        Me.GroupBox4.Controls.Add(Me.rbBits24)
+        Me.GroupBox4.Controls.Add(Me.rbBits8)
         Me.GroupBox4.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.GroupBox4.Location = New System.Drawing.Point(192, 8)
         Me.GroupBox4.Name = "GroupBox4"
@@ -87,41 +87,41 @@ Partial Class frmPCM
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Bits per sample"
         '
-        'rbG726Brt40
+        'rbBits32
         '
-        Me.rbG726Brt40.Location = New System.Drawing.Point(88, 48)
-        Me.rbG726Brt40.Name = "rbG726Brt40"
-        Me.rbG726Brt40.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt40.TabIndex = 3
-        Me.rbG726Brt40.Text = "32 kbps"
-        Me.rbG726Brt40.Visible = False
+        Me.rbBits32.Location = New System.Drawing.Point(88, 48)
+        Me.rbBits32.Name = "rbBits32"
+        Me.rbBits32.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits32.TabIndex = 3
+        Me.rbBits32.Text = "32 kbps"
+        Me.rbBits32.Visible = False
         '
-        'rbG726Brt32
+        'rbBits16
         '
-        Me.rbG726Brt32.Checked = True
-        Me.rbG726Brt32.Location = New System.Drawing.Point(16, 48)
-        Me.rbG726Brt32.Name = "rbG726Brt32"
-        Me.rbG726Brt32.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt32.TabIndex = 2
-        Me.rbG726Brt32.TabStop = True
-        Me.rbG726Brt32.Text = "16 kbps"
+        Me.rbBits16.Checked = True
+        Me.rbBits16.Location = New System.Drawing.Point(16, 48)
+        Me.rbBits16.Name = "rbBits16"
+        Me.rbBits16.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits16.TabIndex = 2
+        Me.rbBits16.TabStop = True
+        Me.rbBits16.Text = "16 kbps"
         '
-        'rbG726Brt24
+        'rbBits24
         '
-        Me.rbG726Brt24.Location = New System.Drawing.Point(88, 24)
-        Me.rbG726Brt24.Name = "rbG726Brt24"
-        Me.rbG726Brt24.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt24.TabIndex = 1
-        Me.rbG726Brt24.Text = "24 kbps"
-        Me.rbG726Brt24.Visible = False
+        Me.rbBits24.Location = New System.Drawing.Point(88, 24)
+        Me.rbBits24.Name = "rbBits24"
+        Me.rbBits24.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits24.TabIndex = 1
+        Me.rbBits24.Text = "24 kbps"
+        Me.rbBits24.Visible = False
         '
-        'rbG726Brt16
+        'rbBits8
         '
-        Me.rbG726Brt16.Location = New System.Drawing.Point(16, 24)
-        Me.rbG726Brt16.Name = "rbG726Brt16"
-        Me.rbG726Brt16.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt16.TabIndex = 0
-        Me.rbG726Brt16.Text = "8 kbps"
+        Me.rbBits8.Location = New System.Drawing.Point(16, 24)
+        Me.rbBits8.Name = "rbBits8"
+        Me.rbBits8.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits8.TabIndex = 0
+        Me.rbBits8.Text = "8 kbps"
         '
         'btnCancel
         '

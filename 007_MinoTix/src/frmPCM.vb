@@ -77,7 +77,7 @@ Partial Public Class frmPCM
         freq = 32000
     End Sub
 
-    Private Sub rbG726Brt16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbG726Brt16.CheckedChanged
+    Private Sub rbBits8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBits8.CheckedChanged
         On Error Resume Next
         bits = 8
     End Sub
@@ -86,12 +86,12 @@ Partial Public Class frmPCM
     ''' This button is hidden in the designer, so 24 bits is set only when the stored setting
     ''' selects it on load.
     ''' </summary>
-    Private Sub rbG726Brt24_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbG726Brt24.CheckedChanged
+    Private Sub rbBits24_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBits24.CheckedChanged
         On Error Resume Next
         bits = 24
     End Sub
 
-    Private Sub rbG726Brt32_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbG726Brt32.CheckedChanged
+    Private Sub rbBits16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBits16.CheckedChanged
         On Error Resume Next
         bits = 16
     End Sub
@@ -99,7 +99,7 @@ Partial Public Class frmPCM
     ''' <summary>
     ''' Hidden like the 24-bit button, so 32 bits comes only from a stored setting.
     ''' </summary>
-    Private Sub rbG726Brt40_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbG726Brt40.CheckedChanged
+    Private Sub rbBits32_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBits32.CheckedChanged
         On Error Resume Next
         bits = 32
     End Sub
@@ -156,13 +156,13 @@ Partial Public Class frmPCM
 
         Select Case bits
             Case 8
-                rbG726Brt16.Checked = True
+                rbBits8.Checked = True
             Case 16
-                rbG726Brt32.Checked = True
+                rbBits16.Checked = True
             Case 24
-                rbG726Brt24.Checked = True
+                rbBits24.Checked = True
             Case 32
-                rbG726Brt40.Checked = True
+                rbBits32.Checked = True
         End Select
 
         Select Case channels

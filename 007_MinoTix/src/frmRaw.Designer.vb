@@ -26,10 +26,10 @@ Partial Class frmRaw
     Friend WithEvents rbFQ11025 As System.Windows.Forms.RadioButton
     Friend WithEvents rbFQ8000 As System.Windows.Forms.RadioButton
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
-    Friend WithEvents rbG726Brt32 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbG726Brt16 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbG726Brt24 As System.Windows.Forms.RadioButton
-    Friend WithEvents rbG726Brt8 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits32 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits16 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits24 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBits8 As System.Windows.Forms.RadioButton
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents cboWavFormat As System.Windows.Forms.ComboBox
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -48,10 +48,10 @@ Partial Class frmRaw
         Me.rbFQ11025 = New System.Windows.Forms.RadioButton
         Me.rbFQ8000 = New System.Windows.Forms.RadioButton
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
-        Me.rbG726Brt32 = New System.Windows.Forms.RadioButton
-        Me.rbG726Brt16 = New System.Windows.Forms.RadioButton
-        Me.rbG726Brt24 = New System.Windows.Forms.RadioButton
-        Me.rbG726Brt8 = New System.Windows.Forms.RadioButton
+        Me.rbBits32 = New System.Windows.Forms.RadioButton
+        Me.rbBits16 = New System.Windows.Forms.RadioButton
+        Me.rbBits24 = New System.Windows.Forms.RadioButton
+        Me.rbBits8 = New System.Windows.Forms.RadioButton
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
         Me.cboWavFormat = New System.Windows.Forms.ComboBox
         Me.GroupBox2.SuspendLayout()
@@ -147,10 +147,10 @@ Partial Class frmRaw
         '
         'GroupBox4
         '
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt32)
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt16)
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt24)
-        Me.GroupBox4.Controls.Add(Me.rbG726Brt8)
+        Me.GroupBox4.Controls.Add(Me.rbBits32)
+        Me.GroupBox4.Controls.Add(Me.rbBits16)
+        Me.GroupBox4.Controls.Add(Me.rbBits24)
+        Me.GroupBox4.Controls.Add(Me.rbBits8)
         Me.GroupBox4.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.GroupBox4.Location = New System.Drawing.Point(8, 80)
         Me.GroupBox4.Name = "GroupBox4"
@@ -159,39 +159,39 @@ Partial Class frmRaw
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Bits per sample"
         '
-        'rbG726Brt32
+        'rbBits32
         '
-        Me.rbG726Brt32.Location = New System.Drawing.Point(88, 40)
-        Me.rbG726Brt32.Name = "rbG726Brt32"
-        Me.rbG726Brt32.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt32.TabIndex = 3
-        Me.rbG726Brt32.Text = "32 kbps"
+        Me.rbBits32.Location = New System.Drawing.Point(88, 40)
+        Me.rbBits32.Name = "rbBits32"
+        Me.rbBits32.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits32.TabIndex = 3
+        Me.rbBits32.Text = "32 kbps"
         '
-        'rbG726Brt16
+        'rbBits16
         '
-        Me.rbG726Brt16.Checked = True
-        Me.rbG726Brt16.Location = New System.Drawing.Point(16, 40)
-        Me.rbG726Brt16.Name = "rbG726Brt16"
-        Me.rbG726Brt16.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt16.TabIndex = 2
-        Me.rbG726Brt16.TabStop = True
-        Me.rbG726Brt16.Text = "16 kbps"
+        Me.rbBits16.Checked = True
+        Me.rbBits16.Location = New System.Drawing.Point(16, 40)
+        Me.rbBits16.Name = "rbBits16"
+        Me.rbBits16.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits16.TabIndex = 2
+        Me.rbBits16.TabStop = True
+        Me.rbBits16.Text = "16 kbps"
         '
-        'rbG726Brt24
+        'rbBits24
         '
-        Me.rbG726Brt24.Location = New System.Drawing.Point(88, 16)
-        Me.rbG726Brt24.Name = "rbG726Brt24"
-        Me.rbG726Brt24.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt24.TabIndex = 1
-        Me.rbG726Brt24.Text = "24 kbps"
+        Me.rbBits24.Location = New System.Drawing.Point(88, 16)
+        Me.rbBits24.Name = "rbBits24"
+        Me.rbBits24.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits24.TabIndex = 1
+        Me.rbBits24.Text = "24 kbps"
         '
-        'rbG726Brt8
+        'rbBits8
         '
-        Me.rbG726Brt8.Location = New System.Drawing.Point(16, 16)
-        Me.rbG726Brt8.Name = "rbG726Brt8"
-        Me.rbG726Brt8.Size = New System.Drawing.Size(64, 24)
-        Me.rbG726Brt8.TabIndex = 0
-        Me.rbG726Brt8.Text = "8 kbps"
+        Me.rbBits8.Location = New System.Drawing.Point(16, 16)
+        Me.rbBits8.Name = "rbBits8"
+        Me.rbBits8.Size = New System.Drawing.Size(64, 24)
+        Me.rbBits8.TabIndex = 0
+        Me.rbBits8.Text = "8 kbps"
         '
         'GroupBox3
         '

@@ -169,13 +169,13 @@ Public Class frmRaw
         ' An unmatched value changes no button, so bits keeps the loaded value.
         Select Case bits
             Case NCTAUDIOFILE2Lib.BitsPerSampleConstants.NCT_BS_8
-                rbG726Brt8.Checked = True
+                rbBits8.Checked = True
             Case NCTAUDIOFILE2Lib.BitsPerSampleConstants.NCT_BS_16
-                rbG726Brt16.Checked = True
+                rbBits16.Checked = True
             Case NCTAUDIOFILE2Lib.BitsPerSampleConstants.NCT_BS_24
-                rbG726Brt24.Checked = True
+                rbBits24.Checked = True
             Case NCTAUDIOFILE2Lib.BitsPerSampleConstants.NCT_BS_32
-                rbG726Brt32.Checked = True
+                rbBits32.Checked = True
         End Select
     End Sub
 
@@ -205,26 +205,26 @@ Public Class frmRaw
         End Select
     End Sub
 
-    Private Sub rbG726Brt8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbG726Brt8.CheckedChanged
+    Private Sub rbBits8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBits8.CheckedChanged
 
         On Error Resume Next
         bits = NCTAUDIOFILE2Lib.BitsPerSampleConstants.NCT_BS_8
 
     End Sub
 
-    Private Sub rbG726Brt16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbG726Brt16.CheckedChanged
+    Private Sub rbBits16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBits16.CheckedChanged
         On Error Resume Next
         bits = NCTAUDIOFILE2Lib.BitsPerSampleConstants.NCT_BS_16
 
     End Sub
 
-    Private Sub rbG726Brt24_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbG726Brt24.CheckedChanged
+    Private Sub rbBits24_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBits24.CheckedChanged
         On Error Resume Next
         bits = NCTAUDIOFILE2Lib.BitsPerSampleConstants.NCT_BS_24
 
     End Sub
 
-    Private Sub rbG726Brt32_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbG726Brt32.CheckedChanged
+    Private Sub rbBits32_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbBits32.CheckedChanged
         On Error Resume Next
         bits = NCTAUDIOFILE2Lib.BitsPerSampleConstants.NCT_BS_32
     End Sub
