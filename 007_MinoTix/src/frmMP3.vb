@@ -81,7 +81,7 @@ Partial Public Class frmMP3
     ''' defaults. The encoder value survives only where reading or assigning a saved value fails.
     ''' LoadParams must run before ApplySettings, because it creates MP3Lame.
     ''' </summary>
-    Private Sub MP3Advanced_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMP3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadSettingsFromRegistry()
         LoadParams()
         LoadSettingsFromRegistry()

@@ -86,7 +86,7 @@ Public Class frmOGG
     ''' Maps the stored values onto the controls. A value missing from a table leaves that control
     ''' as designed: the combo has no selection and the sliders stay at 9 (128 kbit).
     ''' </summary>
-    Private Sub OGGVorbis_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOGG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
 
         LoadSettingsFromRegistry()

@@ -118,7 +118,7 @@ Public Class frmRaw
         freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_96000
     End Sub
 
-    Private Sub frmADPCM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRaw_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         frm.btnAdvanced1.Enabled = True
         freq = CInt(GetRegistrySetting( _
