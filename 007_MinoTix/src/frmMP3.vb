@@ -72,8 +72,8 @@ Partial Public Class frmMP3
         ' TrackBar.Scroll fires only on user input, not when code sets Value. The labels are
         ' refreshed here by hand so they match the values just loaded rather than the ones
         ' LoadParams wrote.
-        tbBitrate_Scroll("", Nothing)
-        tbVBRBitrate_Scroll("", Nothing)
+        trbBitrate_Scroll("", Nothing)
+        trbVBRBitrate_Scroll("", Nothing)
     End Sub
 
     ''' <summary>
@@ -89,10 +89,10 @@ Partial Public Class frmMP3
 
     ''' <summary>
     ''' This maps a slider position to kbps for the label, for example 9 to 128 and 14 to 320. The
-    ''' same position order is used by LoadParams, ApplySettings and tbVBRBitrate_Scroll, so all
+    ''' same position order is used by LoadParams, ApplySettings and trbVBRBitrate_Scroll, so all
     ''' four must change together.
     ''' </summary>
-    Private Sub tbBitrate_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbBitrate.Scroll
+    Private Sub trbBitrate_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbBitrate.Scroll
         On Error Resume Next
         Dim Bitrate As Long
         Select Case trbBitrate.Value
@@ -131,9 +131,9 @@ Partial Public Class frmMP3
     End Sub
 
     ''' <summary>
-    ''' Uses the same position-to-kbps table as tbBitrate_Scroll.
+    ''' Uses the same position-to-kbps table as trbBitrate_Scroll.
     ''' </summary>
-    Private Sub tbVBRBitrate_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbVBRBitrate.Scroll
+    Private Sub trbVBRBitrate_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbVBRBitrate.Scroll
         On Error Resume Next
         Dim Bitrate As Long
         Select Case trbVBRBitrate.Value

@@ -191,7 +191,7 @@ Public Class frmOGG
         End Select
         Label2.Text = "Min bitrate: " & CStr(MinBitrate) & " kbit"
         ' Also raises trbMaxBitrate if it is below the minimum.
-        trbMinBitrate_Scroll_1("", args)
+        trbMinBitrate_Scroll("", args)
 
         'Max
         Select Case MaxBitrate
@@ -228,7 +228,7 @@ Public Class frmOGG
         End Select
         Label3.Text = "Max bitrate: " & CStr(MaxBitrate) & " kbit"
         ' Refreshes Label3 and lowers trbMinBitrate if it is above the maximum.
-        TrackBar3_Scroll("", args)
+        ShowMaxBitrate("", args)
 
 
         ' Setting Checked raises CheckedChanged, which clears the other box. Because Quality is
@@ -532,7 +532,7 @@ Public Class frmOGG
         Quality = trbQuality.Value
     End Sub
 
-    Private Sub trbMinBitrate_Scroll_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbMinBitrate.Scroll
+    Private Sub trbMinBitrate_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbMinBitrate.Scroll
         On Error Resume Next
         Dim bit As Long
         Select Case trbMinBitrate.Value
@@ -619,7 +619,7 @@ Public Class frmOGG
     ''' <summary>
     ''' Refreshes the maximum label from trbMaxBitrate.
     ''' </summary>
-    Private Sub TrackBar3_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbMaxBitrate.Scroll
+    Private Sub ShowMaxBitrate(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbMaxBitrate.Scroll
         On Error Resume Next
         Dim bit As Long
         Select Case trbMaxBitrate.Value
