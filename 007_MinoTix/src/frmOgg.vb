@@ -91,10 +91,6 @@ Public Class frmOGG
 
         LoadSettingsFromRegistry()
 
-        ' Never assigned, so Nothing is passed. The handlers called below read neither sender nor
-        ' e.
-        Dim args As System.EventArgs
-
         'Frequency
         Select Case Frequency
             Case 8000
@@ -154,7 +150,7 @@ Public Class frmOGG
 
         Label1.Text = "Nominal bitrate: " & CStr(Bitrate) & " kbit"
         ' Refreshes Label1 from the slider position.
-        trbBitrate_Scroll("", args)
+        trbBitrate_Scroll("", Nothing)
 
         'Min
         Select Case MinBitrate
@@ -191,7 +187,7 @@ Public Class frmOGG
         End Select
         Label2.Text = "Min bitrate: " & CStr(MinBitrate) & " kbit"
         ' Also raises trbMaxBitrate if it is below the minimum.
-        trbMinBitrate_Scroll("", args)
+        trbMinBitrate_Scroll("", Nothing)
 
         'Max
         Select Case MaxBitrate
@@ -228,7 +224,7 @@ Public Class frmOGG
         End Select
         Label3.Text = "Max bitrate: " & CStr(MaxBitrate) & " kbit"
         ' Refreshes Label3 and lowers trbMinBitrate if it is above the maximum.
-        ShowMaxBitrate("", args)
+        ShowMaxBitrate("", Nothing)
 
 
         ' Setting Checked raises CheckedChanged, which clears the other box. Because Quality is
@@ -248,7 +244,7 @@ Public Class frmOGG
         ' A stored value outside 0 to 1000 makes this setter raise an error, which is skipped. The
         ' next call then copies the unchanged slider position back into Quality.
         trbQuality.Value = Quality
-        trbQuality_Scroll("", args)
+        trbQuality_Scroll("", Nothing)
 
         ' Must run after both check boxes are set, because it reads them.
         SetTrackBarVisible()
