@@ -49,8 +49,8 @@ Public Class frmADPCM
         frm.AudioFile.SetFormatADPCM(freq, channels)
         If FormatRefused(frm) Then Exit Sub
         ' These keys must match the ones read back in Load.
-        SaveRegistrySetting("MinoTix", "Settings", "ADPCMFreq", CType(freq, Object))
-        SaveRegistrySetting("MinoTix", "Settings", "ADPCMChannels", CType(channels, Object))
+        SaveRegistrySetting("MinoTix", "Settings", "ADPCMFreq", freq)
+        SaveRegistrySetting("MinoTix", "Settings", "ADPCMChannels", channels)
         frm.AudioFile.SetFormatADPCM(freq, channels)
         Me.Close()
     End Sub

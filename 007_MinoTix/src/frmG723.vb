@@ -104,8 +104,8 @@ Public Class frmG723
 
         Me.frm.btnAdvanced1.Enabled = True
         ' A missing key reads as 8000 Hz and 3 kbps, which G.723 can store.
-        freq = CInt(GetRegistrySetting("MinoTix", "Settings", "G723Freq", 8000))
-        bits = CInt(GetRegistrySetting("MinoTix", "Settings", "G723Bits", 3))
+        freq = GetRegistrySetting("MinoTix", "Settings", "G723Freq", 8000)
+        bits = GetRegistrySetting("MinoTix", "Settings", "G723Bits", 3)
 
         ' Checking a different button raises both buttons' CheckedChanged handlers, which rewrite
         ' freq; checking 44100, already checked by the designer, raises nothing.

@@ -100,8 +100,8 @@ Public Class frmG726
         ' load.
         frm.btnAdvanced1.Enabled = True
         ' The defaults of 8000 Hz and BITRATE_3 apply when no value has been stored yet.
-        freq = CInt(GetRegistrySetting("MinoTix", "Settings", "G726Freq", NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_8000))
-        bits = CInt(GetRegistrySetting("MinoTix", "Settings", "G726Bits", NCTAUDIOFILE2Lib.BitsPerSampleConstants.BITSPERSAMPLE_G726_BITRATE_3))
+        freq = GetRegistrySetting("MinoTix", "Settings", "G726Freq", NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_8000)
+        bits = GetRegistrySetting("MinoTix", "Settings", "G726Bits", NCTAUDIOFILE2Lib.BitsPerSampleConstants.BITSPERSAMPLE_G726_BITRATE_3)
 
         ' A stored value that matches no case leaves the designer's default button checked, while
         ' freq keeps the stored value; Save would then write that value back.

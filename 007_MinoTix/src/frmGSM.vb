@@ -105,7 +105,7 @@ Public Class frmGSM
         On Error Resume Next
         frm.btnAdvanced1.Enabled = True
         ' The fallback 8000 is cast straight to FrequencyConstants.
-        freq = CType(CInt(GetRegistrySetting("MinoTix", "Settings", "GSMFreq", 8000)), NCTAUDIOFILE2Lib.FrequencyConstants)
+        freq = GetRegistrySetting("MinoTix", "Settings", "GSMFreq", 8000)
         ' A stored value matching no Case checks no button, so the designer's 44100 stays shown
         ' while freq keeps the stored value.
         Select Case freq

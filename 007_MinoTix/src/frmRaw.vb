@@ -121,18 +121,18 @@ Public Class frmRaw
     Private Sub frmRaw_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         frm.btnAdvanced1.Enabled = True
-        freq = CInt(GetRegistrySetting( _
-        "MinoTix", "Settings", "RAWFreq", 8000))
-        channels = CInt(GetRegistrySetting( _
-    "MinoTix", "Settings", "RAWChannels", 2))
-        compressiontype = CInt(GetRegistrySetting( _
-        "MinoTix", "Settings", "RAWType", 2))
-        bits = CInt(GetRegistrySetting( _
-        "MinoTix", "Settings", "RAWBits", 16))
+        freq = GetRegistrySetting( _
+        "MinoTix", "Settings", "RAWFreq", 8000)
+        channels = GetRegistrySetting( _
+    "MinoTix", "Settings", "RAWChannels", 2)
+        compressiontype = GetRegistrySetting( _
+        "MinoTix", "Settings", "RAWType", 2)
+        bits = GetRegistrySetting( _
+        "MinoTix", "Settings", "RAWBits", 16)
 
         Dim index As Integer
-        index = CInt(GetRegistrySetting( _
-     "MinoTix", "Settings", "RAWChannelIndex", 2))
+        index = GetRegistrySetting( _
+     "MinoTix", "Settings", "RAWChannelIndex", 2)
 
         ' Setting SelectedIndex here raises cboWavFormat_SelectedIndexChanged. That handler sets
         ' compressiontype again and changes the channel combo, which in turn updates channels.

@@ -107,8 +107,8 @@ Public Class frmULaw
     Private Sub frmULaw_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         frm.btnAdvanced1.Enabled = True
-        freq = CInt(GetRegistrySetting("MinoTix", "Settings", "ULAWFreq", 8000))
-        channels = CInt(GetRegistrySetting("MinoTix", "Settings", "ULAWChannels", 1))
+        freq = GetRegistrySetting("MinoTix", "Settings", "ULAWFreq", 8000)
+        channels = GetRegistrySetting("MinoTix", "Settings", "ULAWChannels", 1)
         ' A stored rate with no case here changes no button, so 44100 stays checked while freq
         ' keeps the stored value. 88200 and 96000 are hidden but can still be checked from here.
         Select Case freq
