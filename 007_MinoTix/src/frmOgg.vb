@@ -86,14 +86,10 @@ Public Class frmOGG
     ''' Maps the stored values onto the controls. A value missing from a table leaves that control
     ''' as designed: the combo has no selection and the sliders stay at 9 (128 kbit).
     ''' </summary>
-    Private Sub OGGVorbis_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOGG_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
 
         LoadSettingsFromRegistry()
-
-        ' Never assigned, so Nothing is passed. The handlers called below read neither sender nor
-        ' e.
-        Dim args As System.EventArgs
 
         'Frequency
         Select Case Frequency
@@ -154,7 +150,7 @@ Public Class frmOGG
 
         Label1.Text = "Nominal bitrate: " & CStr(Bitrate) & " kbit"
         ' Refreshes Label1 from the slider position.
-        trbBitrate_Scroll("", args)
+        trbBitrate_Scroll("", Nothing)
 
         'Min
         Select Case MinBitrate
@@ -191,7 +187,7 @@ Public Class frmOGG
         End Select
         Label2.Text = "Min bitrate: " & CStr(MinBitrate) & " kbit"
         ' Also raises trbMaxBitrate if it is below the minimum.
-        trbMinBitrate_Scroll_1("", args)
+        trbMinBitrate_Scroll("", Nothing)
 
         'Max
         Select Case MaxBitrate
@@ -228,7 +224,7 @@ Public Class frmOGG
         End Select
         Label3.Text = "Max bitrate: " & CStr(MaxBitrate) & " kbit"
         ' Refreshes Label3 and lowers trbMinBitrate if it is above the maximum.
-        TrackBar3_Scroll("", args)
+        ShowMaxBitrate("", Nothing)
 
 
         ' Setting Checked raises CheckedChanged, which clears the other box. Because Quality is
@@ -248,7 +244,7 @@ Public Class frmOGG
         ' A stored value outside 0 to 1000 makes this setter raise an error, which is skipped. The
         ' next call then copies the unchanged slider position back into Quality.
         trbQuality.Value = Quality
-        trbQuality_Scroll("", args)
+        trbQuality_Scroll("", Nothing)
 
         ' Must run after both check boxes are set, because it reads them.
         SetTrackBarVisible()
@@ -532,7 +528,7 @@ Public Class frmOGG
         Quality = trbQuality.Value
     End Sub
 
-    Private Sub trbMinBitrate_Scroll_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbMinBitrate.Scroll
+    Private Sub trbMinBitrate_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbMinBitrate.Scroll
         On Error Resume Next
         Dim bit As Long
         Select Case trbMinBitrate.Value
@@ -619,7 +615,7 @@ Public Class frmOGG
     ''' <summary>
     ''' Refreshes the maximum label from trbMaxBitrate.
     ''' </summary>
-    Private Sub TrackBar3_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbMaxBitrate.Scroll
+    Private Sub ShowMaxBitrate(ByVal sender As Object, ByVal e As System.EventArgs) Handles trbMaxBitrate.Scroll
         On Error Resume Next
         Dim bit As Long
         Select Case trbMaxBitrate.Value
