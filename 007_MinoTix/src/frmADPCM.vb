@@ -15,26 +15,26 @@ Public Class frmADPCM
     ''' </summary>
     Private Sub rbFQ8000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ8000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.ncmf8000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_8000
 
     End Sub
 
     Private Sub rbFQ11025_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ11025.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.ncmf11025
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_11025
 
     End Sub
 
 
     Private Sub rbFQ44100_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ44100.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.ncmf44100
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_44100
 
     End Sub
 
     Private Sub rbFQ22050_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ22050.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.ncmf22050
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_22050
 
     End Sub
 
@@ -59,22 +59,22 @@ Public Class frmADPCM
         On Error Resume Next
         ' Any index but 0 is taken as stereo.
         If Me.cboChannels.SelectedIndex = 0 Then
-            channels = NCTAUDIOFILE2Lib.ChannelsConstants.ncmfMono
+            channels = NCTAUDIOFILE2Lib.ChannelsConstants.CHANNELS_MONO
         Else
-            channels = NCTAUDIOFILE2Lib.ChannelsConstants.ncmfStereo
+            channels = NCTAUDIOFILE2Lib.ChannelsConstants.CHANNELS_STEREO
         End If
 
     End Sub
 
     Private Sub rbFQ88200_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.ncmf88200
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_88200
 
     End Sub
 
     Private Sub rbFQ96000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.ncmf96000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_96000
 
     End Sub
 
@@ -88,22 +88,22 @@ Public Class frmADPCM
         channels = GetRegistrySetting("MinoTix", "Settings", "ADPCMChannels", 1)
 
         Select Case freq
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.ncmf8000
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_8000
                 Me.rbFQ8000.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.ncmf11025
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_11025
                 Me.rbFQ11025.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.ncmf22050
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_22050
                 Me.rbFQ22050.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.ncmf44100
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_44100
                 Me.rbFQ44100.Checked = True
         End Select
 
         ' Setting the index raises cboChannels_SelectedIndexChanged, which writes channels again.
         ' Any unknown stored value falls back to Stereo.
         Select Case channels
-            Case NCTAUDIOFILE2Lib.ChannelsConstants.ncmfMono
+            Case NCTAUDIOFILE2Lib.ChannelsConstants.CHANNELS_MONO
                 Me.cboChannels.SelectedIndex = 0
-            Case NCTAUDIOFILE2Lib.ChannelsConstants.ncmfStereo
+            Case NCTAUDIOFILE2Lib.ChannelsConstants.CHANNELS_STEREO
                 Me.cboChannels.SelectedIndex = 1
             Case Else
                 Me.cboChannels.SelectedIndex = 1

@@ -89,10 +89,10 @@ Public Class frmALaw
         On Error Resume Next
         ' Only index 0 means mono; index 1, or -1 with nothing selected, gives stereo.
         If cboChannels.SelectedIndex = 0 Then
-            channels = Nct_Ach_Mono
+            channels = CHANNELS_MONO
             Exit Sub
         End If
-        channels = Nct_Ach_Stereo
+        channels = CHANNELS_STEREO
     End Sub
 
     Private Sub rbFQ88200_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbFQ88200.CheckedChanged
@@ -116,36 +116,36 @@ Public Class frmALaw
         channels = GetRegistrySetting("MinoTix", "Settings", "ALAWChannels", 1)
 
         Select Case freq
-            Case Nct_Afq_6000
+            Case FREQUENCY_6000
                 rbFQ6000.Checked = True
-            Case Nct_Afq_8000
+            Case FREQUENCY_8000
                 rbFQ8000.Checked = True
-            Case Nct_Afq_11025
+            Case FREQUENCY_11025
                 rbFQ11025.Checked = True
-            Case Nct_Afq_12000
+            Case FREQUENCY_12000
                 rbFQ12000.Checked = True
-            Case Nct_Afq_16000
+            Case FREQUENCY_16000
                 rbFQ16000.Checked = True
-            Case Nct_Afq_22050
+            Case FREQUENCY_22050
                 rbFQ22050.Checked = True
-            Case Nct_Afq_24000
+            Case FREQUENCY_24000
                 rbFQ24000.Checked = True
-            Case Nct_Afq_32000
+            Case FREQUENCY_32000
                 rbFQ32000.Checked = True
-            Case Nct_Afq_44100
+            Case FREQUENCY_44100
                 rbFQ44100.Checked = True
-            Case Nct_Afq_48000
+            Case FREQUENCY_48000
                 rbFQ48000.Checked = True
-            Case Nct_Afq_88200
+            Case FREQUENCY_88200
                 rbFQ88200.Checked = True
-            Case Nct_Afq_96000
+            Case FREQUENCY_96000
                 rbFQ96000.Checked = True
         End Select
 
         Select Case channels
-            Case Nct_Ach_Mono
+            Case CHANNELS_MONO
                 cboChannels.SelectedIndex = 0
-            Case Nct_Ach_Stereo
+            Case CHANNELS_STEREO
                 cboChannels.SelectedIndex = 1
             ' An unrecognised stored value selects index 1, so channels becomes stereo and is
             ' saved that way on Save.

@@ -20,52 +20,52 @@ Public Class frmGSM
     ''' </summary>
     Private Sub rbFQ8000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ8000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ8kHz
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_8000
     End Sub
 
     Private Sub rbFQ11025_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ11025.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ11kHz025
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_11025
     End Sub
 
     Private Sub rbFQ6000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ6000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ6kHz
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_6000
     End Sub
 
     Private Sub rbFQ48000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ48000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ48kHz
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_48000
     End Sub
 
     Private Sub rbFQ44100_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ44100.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ44kHz1
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_44100
     End Sub
 
     Private Sub rbFQ16000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ16000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ16kHz
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_16000
     End Sub
 
     Private Sub rbFQ12000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ12000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ12kHz
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_12000
     End Sub
 
     Private Sub rbFQ22050_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ22050.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ22kHz05
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_22050
     End Sub
 
     Private Sub rbFQ24000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ24000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ24kHz
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_24000
     End Sub
 
     Private Sub rbFQ32000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ32000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ32kHz
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_32000
     End Sub
 
     ''' <summary>
@@ -92,12 +92,12 @@ Public Class frmGSM
 
     Private Sub rbFQ88200_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ88200.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ88kHz2
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_88200
     End Sub
 
     Private Sub rbFQ96000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ96000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.naFQ96kHz
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_96000
     End Sub
 
     Private Sub frmGSM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -109,29 +109,29 @@ Public Class frmGSM
         ' A stored value matching no Case checks no button, so the designer's 44100 stays shown
         ' while freq keeps the stored value.
         Select Case freq
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ6kHz
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_6000
                 rbFQ6000.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ8kHz
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_8000
                 rbFQ8000.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ11kHz025
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_11025
                 rbFQ11025.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ12kHz
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_12000
                 rbFQ12000.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ16kHz
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_16000
                 rbFQ16000.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ22kHz05
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_22050
                 rbFQ22050.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ24kHz
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_24000
                 rbFQ24000.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ32kHz
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_32000
                 rbFQ32000.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ44kHz1
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_44100
                 rbFQ44100.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ48kHz
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_48000
                 rbFQ48000.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ88kHz2
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_88200
                 rbFQ88200.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.naFQ96kHz
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_96000
                 rbFQ96000.Checked = True
         End Select
     End Sub

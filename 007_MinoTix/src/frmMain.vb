@@ -642,11 +642,11 @@ Partial Public Class frmMain
 
                 ' The slider runs 0 to 1000 over the whole file. For example, Value 250 on 88200
                 ' samples seeks to 22050. Value was set to 0 above, so this seeks to the start.
-                StartSamples = AudioFile.SeekFile(NCTSliderB1.Value / 1000 * AudioFile.nSamples, NCTAUDIOFILE2Lib.FileSeekConstants.FileSeekSet) ' set correct start position
+                StartSamples = AudioFile.SeekFile(NCTSliderB1.Value / 1000 * AudioFile.nSamples, NCTAUDIOFILE2Lib.FileSeekConstants.FILE_SEEK_SAMPLES) ' set correct start position
             Else ' continue from where we had left
                 ' StartSamples was advanced by PausePlay to the absolute position where playback
                 ' stopped.
-                AudioFile.SeekFile(StartSamples, NCTAUDIOFILE2Lib.FileSeekConstants.FileSeekSet) ' resume from where theplayer left off
+                AudioFile.SeekFile(StartSamples, NCTAUDIOFILE2Lib.FileSeekConstants.FILE_SEEK_SAMPLES) ' resume from where theplayer left off
             End If
 
             AudioPlayer.StartDevice() ' start playing

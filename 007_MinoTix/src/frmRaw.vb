@@ -14,57 +14,57 @@ Public Class frmRaw
 
     Private Sub rbFQ8000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ8000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_8000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_8000
     End Sub
 
     Private Sub rbFQ11025_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ11025.CheckedChanged
         On Error Resume Next
 
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_11025
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_11025
 
     End Sub
 
     Private Sub rbFQ6000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_6000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_6000
     End Sub
 
     Private Sub rbFQ48000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_48000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_48000
     End Sub
 
     Private Sub rbFQ44100_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ44100.CheckedChanged
         On Error Resume Next
 
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_44100
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_44100
     End Sub
 
     Private Sub rbFQ16000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_16000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_16000
 
     End Sub
 
     Private Sub rbFQ12000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_12000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_12000
     End Sub
 
     Private Sub rbFQ22050_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ22050.CheckedChanged
         On Error Resume Next
 
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_22050
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_22050
     End Sub
 
     Private Sub rbFQ24000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_24000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_24000
     End Sub
 
     Private Sub rbFQ32000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_32000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_32000
 
     End Sub
 
@@ -101,21 +101,21 @@ Public Class frmRaw
         On Error Resume Next
         ' Index 0 is Mono. Every other index, including -1, maps to stereo.
         If cboChannels.SelectedIndex = 0 Then
-            channels = NCTAUDIOFILE2Lib.ChannelsConstants.NCT_CHANNELS_MONO
+            channels = NCTAUDIOFILE2Lib.ChannelsConstants.CHANNELS_MONO
         Else
-            channels = NCTAUDIOFILE2Lib.ChannelsConstants.NCT_CHANNELS_STEREO
+            channels = NCTAUDIOFILE2Lib.ChannelsConstants.CHANNELS_STEREO
         End If
 
     End Sub
 
     Private Sub rbFQ88200_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_88200
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_88200
     End Sub
 
     Private Sub rbFQ96000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_96000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_96000
     End Sub
 
     Private Sub frmRaw_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -151,13 +151,13 @@ Public Class frmRaw
         ' offered falls back to 8000. If 44100 is already checked, no event fires, and freq keeps
         ' the loaded value.
         Select Case freq
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_8000
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_8000
                 rbFQ8000.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_11025
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_11025
                 rbFQ11025.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_22050
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_22050
                 rbFQ22050.Checked = True
-            Case NCTAUDIOFILE2Lib.FrequencyConstants.NCT_SF_44100
+            Case NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_44100
                 rbFQ44100.Checked = True
             Case Else
                 rbFQ8000.Checked = True

@@ -22,52 +22,52 @@ Public Class frmULaw
     ''' </summary>
     Private Sub rbFQ8000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ8000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_8000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_8000
     End Sub
 
     Private Sub rbFQ11025_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ11025.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_11025
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_11025
     End Sub
 
     Private Sub rbFQ6000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ6000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_6000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_6000
     End Sub
 
     Private Sub rbFQ48000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ48000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_48000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_48000
     End Sub
 
     Private Sub rbFQ44100_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ44100.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_44100
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_44100
     End Sub
 
     Private Sub rbFQ16000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ16000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_16000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_16000
     End Sub
 
     Private Sub rbFQ12000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ12000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_12000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_12000
     End Sub
 
     Private Sub rbFQ22050_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ22050.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_22050
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_22050
     End Sub
 
     Private Sub rbFQ24000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ24000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_24000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_24000
     End Sub
 
     Private Sub rbFQ32000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ32000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_32000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_32000
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -94,9 +94,9 @@ Public Class frmULaw
         ' Index 0 is "Mono" only because of the item order set in the designer; reordering the
         ' items breaks this mapping.
         If cboChannels.SelectedIndex = 0 Then
-            channels = NCTAUDIOFILE2Lib.ChannelsConstants.NCTAC_MONO
+            channels = NCTAUDIOFILE2Lib.ChannelsConstants.CHANNELS_MONO
         Else
-            channels = NCTAUDIOFILE2Lib.ChannelsConstants.NCTAC_STEREO
+            channels = NCTAUDIOFILE2Lib.ChannelsConstants.CHANNELS_STEREO
         End If
     End Sub
 
@@ -140,9 +140,9 @@ Public Class frmULaw
         ' Setting SelectedIndex raises SelectedIndexChanged, which rewrites channels, so an
         ' unknown stored value becomes stereo.
         Select Case channels
-            Case NCTAUDIOFILE2Lib.ChannelsConstants.NCTAC_MONO
+            Case NCTAUDIOFILE2Lib.ChannelsConstants.CHANNELS_MONO
                 cboChannels.SelectedIndex = 0
-            Case NCTAUDIOFILE2Lib.ChannelsConstants.NCTAC_STEREO
+            Case NCTAUDIOFILE2Lib.ChannelsConstants.CHANNELS_STEREO
                 cboChannels.SelectedIndex = 1
             Case Else
                 cboChannels.SelectedIndex = 1
@@ -151,12 +151,12 @@ Public Class frmULaw
 
     Private Sub rbFQ88200_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ88200.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_88200
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_88200
     End Sub
 
     Private Sub rbFQ96000_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFQ96000.CheckedChanged
         On Error Resume Next
-        freq = NCTAUDIOFILE2Lib.FrequencyConstants.NCTAFQ_96000
+        freq = NCTAUDIOFILE2Lib.FrequencyConstants.FREQUENCY_96000
     End Sub
 
 End Class

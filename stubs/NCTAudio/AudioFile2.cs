@@ -11,30 +11,17 @@ namespace NCTAUDIOFILE2Lib
 
     public enum FlagOpen { FlagReadOpen = 1 }
 
-    public enum FileSeekConstants { FileSeekSet = 0, FILE_SEEK_SAMPLES = 0 }
+    public enum FileSeekConstants { FILE_SEEK_SAMPLES = 0 }
 
-    /// <summary>Sample rates in Hz; each rate goes by several names in the dialogs.</summary>
+    /// <summary>Sample rates in Hz.</summary>
     public enum FrequencyConstants
     {
-        FREQUENCY_6000 = 6000, NCTAFQ_6000 = 6000, NCT_SF_6000 = 6000, Nct_Afq_6000 = 6000, naFQ6kHz = 6000,
-        FREQUENCY_8000 = 8000, NCTAFQ_8000 = 8000, NCT_SF_8000 = 8000, Nct_Afq_8000 = 8000, naFQ8kHz = 8000, ncmf8000 = 8000,
-        FREQUENCY_11025 = 11025, NCTAFQ_11025 = 11025, NCT_SF_11025 = 11025, Nct_Afq_11025 = 11025, naFQ11kHz025 = 11025, ncmf11025 = 11025,
-        FREQUENCY_12000 = 12000, NCTAFQ_12000 = 12000, NCT_SF_12000 = 12000, Nct_Afq_12000 = 12000, naFQ12kHz = 12000,
-        FREQUENCY_16000 = 16000, NCTAFQ_16000 = 16000, NCT_SF_16000 = 16000, Nct_Afq_16000 = 16000, naFQ16kHz = 16000,
-        FREQUENCY_22050 = 22050, NCTAFQ_22050 = 22050, NCT_SF_22050 = 22050, Nct_Afq_22050 = 22050, naFQ22kHz05 = 22050, ncmf22050 = 22050,
-        FREQUENCY_24000 = 24000, NCTAFQ_24000 = 24000, NCT_SF_24000 = 24000, Nct_Afq_24000 = 24000, naFQ24kHz = 24000,
-        FREQUENCY_32000 = 32000, NCTAFQ_32000 = 32000, NCT_SF_32000 = 32000, Nct_Afq_32000 = 32000, naFQ32kHz = 32000,
-        FREQUENCY_44100 = 44100, NCTAFQ_44100 = 44100, NCT_SF_44100 = 44100, Nct_Afq_44100 = 44100, naFQ44kHz1 = 44100, ncmf44100 = 44100,
-        FREQUENCY_48000 = 48000, NCTAFQ_48000 = 48000, NCT_SF_48000 = 48000, Nct_Afq_48000 = 48000, naFQ48kHz = 48000,
-        NCTAFQ_88200 = 88200, NCT_SF_88200 = 88200, Nct_Afq_88200 = 88200, naFQ88kHz2 = 88200, ncmf88200 = 88200,
-        NCTAFQ_96000 = 96000, NCT_SF_96000 = 96000, Nct_Afq_96000 = 96000, naFQ96kHz = 96000, ncmf96000 = 96000,
+        FREQUENCY_6000 = 6000, FREQUENCY_8000 = 8000, FREQUENCY_11025 = 11025, FREQUENCY_12000 = 12000, FREQUENCY_16000 = 16000,
+        FREQUENCY_22050 = 22050, FREQUENCY_24000 = 24000, FREQUENCY_32000 = 32000, FREQUENCY_44100 = 44100, FREQUENCY_48000 = 48000,
+        FREQUENCY_88200 = 88200, FREQUENCY_96000 = 96000,
     }
 
-    public enum ChannelsConstants
-    {
-        CHANNELS_MONO = 1, NCTAC_MONO = 1, NCT_CHANNELS_MONO = 1, ncmfMono = 1, Nct_Ach_Mono = 1,
-        CHANNELS_STEREO = 2, NCTAC_STEREO = 2, NCT_CHANNELS_STEREO = 2, ncmfStereo = 2, Nct_Ach_Stereo = 2,
-    }
+    public enum ChannelsConstants { CHANNELS_MONO = 1, CHANNELS_STEREO = 2 }
 
     /// <summary>PCM sample sizes in bits; for G.726 the bits per ADPCM code (2 to 5).</summary>
     public enum BitsPerSampleConstants
