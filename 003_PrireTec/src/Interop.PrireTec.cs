@@ -28,35 +28,35 @@ namespace PrireTec
 		/// </summary>
 		public int m_dwCookie;
 
-		public void MouseMove(int a, int b)
+		public void MouseMove(int X, int Y)
 		{
 			if (m_MouseMoveDelegate != null)
 			{
-				m_MouseMoveDelegate(a, b);
+				m_MouseMoveDelegate(X, Y);
 			}
 		}
 
-		public void MouseUp(int a, int b)
+		public void MouseUp(int X, int Y)
 		{
 			if (m_MouseUpDelegate != null)
 			{
-				m_MouseUpDelegate(a, b);
+				m_MouseUpDelegate(X, Y);
 			}
 		}
 
-		public void MouseDown(int a, int b)
+		public void MouseDown(int X, int Y)
 		{
 			if (m_MouseDownDelegate != null)
 			{
-				m_MouseDownDelegate(a, b);
+				m_MouseDownDelegate(X, Y);
 			}
 		}
 
-		public void MouseClick(int a, int b)
+		public void MouseClick(int X, int Y)
 		{
 			if (m_MouseClickDelegate != null)
 			{
-				m_MouseClickDelegate(a, b);
+				m_MouseClickDelegate(X, Y);
 			}
 		}
 
@@ -71,11 +71,11 @@ namespace PrireTec
 			}
 		}
 
-		public void ResetPoint(int a)
+		public void ResetPoint(int TickIndex)
 		{
 			if (m_ResetPointDelegate != null)
 			{
-				m_ResetPointDelegate(a);
+				m_ResetPointDelegate(TickIndex);
 			}
 		}
 
@@ -552,11 +552,11 @@ namespace PrireTec
 
 		public int m_dwCookie;
 
-		public void TransformBlock(int a)
+		public void TransformBlock(int Percent)
 		{
 			if (m_TransformBlockDelegate != null)
 			{
-				m_TransformBlockDelegate(a);
+				m_TransformBlockDelegate(Percent);
 			}
 		}
 
