@@ -108,7 +108,6 @@ namespace PrireTec
 
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint ppCP = null;
 			// These bytes form the id of the outgoing event interface requested from the
 			// container. They must match the id the component declares, or FindConnectionPoint
 			// fails with an exception.
@@ -117,8 +116,7 @@ namespace PrireTec
 				182, 139, 90, 36, 73, 125, 163, 74, 147, 20,
 				101, 15, 38, 115, 75, 122
 			});
-			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out ppCP);
-			m_ConnectionPoint = ppCP;
+			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out m_ConnectionPoint);
 			// A new empty list goes with each fresh connection point.
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
@@ -142,8 +140,7 @@ namespace PrireTec
 					// Each handler gets its own sink and its own Advise call, so the source calls
 					// every sink for every event. Only the delegate field set below forwards
 					// anything.
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					// The delegate is stored after Advise. If Advise throws, the helper is never
 					// added and no cookie is recorded.
 					sinkHelper.m_MouseMoveDelegate = value;
@@ -173,7 +170,7 @@ namespace PrireTec
 								// Only the first helper whose handler equals value is dropped, so
 								// a handler added twice needs two removals. A value that matches
 								// nothing leaves every subscription in place.
-								if (sinkHelper.m_MouseMoveDelegate != null && (sinkHelper.m_MouseMoveDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_MouseMoveDelegate != null && sinkHelper.m_MouseMoveDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									// The cookie from Advise is the only key the source accepts
@@ -220,8 +217,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransformDisplay2Events_SinkHelper sinkHelper = new _IAudioTransformDisplay2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_MouseUpDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -244,7 +240,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransformDisplay2Events_SinkHelper sinkHelper = (_IAudioTransformDisplay2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_MouseUpDelegate != null && (sinkHelper.m_MouseUpDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_MouseUpDelegate != null && sinkHelper.m_MouseUpDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -282,8 +278,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransformDisplay2Events_SinkHelper sinkHelper = new _IAudioTransformDisplay2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_MouseDownDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -306,7 +301,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransformDisplay2Events_SinkHelper sinkHelper = (_IAudioTransformDisplay2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_MouseDownDelegate != null && (sinkHelper.m_MouseDownDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_MouseDownDelegate != null && sinkHelper.m_MouseDownDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -344,8 +339,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransformDisplay2Events_SinkHelper sinkHelper = new _IAudioTransformDisplay2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_MouseClickDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -368,7 +362,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransformDisplay2Events_SinkHelper sinkHelper = (_IAudioTransformDisplay2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_MouseClickDelegate != null && (sinkHelper.m_MouseClickDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_MouseClickDelegate != null && sinkHelper.m_MouseClickDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -406,8 +400,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransformDisplay2Events_SinkHelper sinkHelper = new _IAudioTransformDisplay2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_MouseDblClickDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -430,7 +423,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransformDisplay2Events_SinkHelper sinkHelper = (_IAudioTransformDisplay2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_MouseDblClickDelegate != null && (sinkHelper.m_MouseDblClickDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_MouseDblClickDelegate != null && sinkHelper.m_MouseDblClickDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -468,8 +461,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransformDisplay2Events_SinkHelper sinkHelper = new _IAudioTransformDisplay2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_ResetPointDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -492,7 +484,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransformDisplay2Events_SinkHelper sinkHelper = (_IAudioTransformDisplay2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_ResetPointDelegate != null && (sinkHelper.m_ResetPointDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_ResetPointDelegate != null && sinkHelper.m_ResetPointDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -586,7 +578,6 @@ namespace PrireTec
 
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint ppCP = null;
 			// Id of the transform's event interface, looked up the same way as in the display
 			// provider.
 			Guid riid = new Guid(new byte[16]
@@ -594,8 +585,7 @@ namespace PrireTec
 				44, 80, 99, 163, 159, 184, 9, 79, 186, 105,
 				214, 129, 37, 10, 16, 118
 			});
-			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out ppCP);
-			m_ConnectionPoint = ppCP;
+			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out m_ConnectionPoint);
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 
@@ -611,8 +601,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransform2Events_SinkHelper sinkHelper = new _IAudioTransform2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_TransformBlockDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -639,7 +628,7 @@ namespace PrireTec
 								// removed. The connection point is released only when count was 1
 								// before removal, and that count includes both TransformBlock and
 								// EndTransform subscriptions.
-								if (sinkHelper.m_TransformBlockDelegate != null && (sinkHelper.m_TransformBlockDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_TransformBlockDelegate != null && sinkHelper.m_TransformBlockDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -677,8 +666,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransform2Events_SinkHelper sinkHelper = new _IAudioTransform2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_EndTransformDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -701,7 +689,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransform2Events_SinkHelper sinkHelper = (_IAudioTransform2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_EndTransformDelegate != null && (sinkHelper.m_EndTransformDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_EndTransformDelegate != null && sinkHelper.m_EndTransformDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
