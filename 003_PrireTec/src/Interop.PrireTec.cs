@@ -734,8 +734,8 @@ namespace PrireTec
 
 namespace PrireTec {
     [System.Runtime.InteropServices.ComImportAttribute()]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(2)))]
-    [System.Runtime.InteropServices.ClassInterfaceAttribute(((short)(0)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
+    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("PrireTec._IAudioTransformDisplay2Events\0\0")]
     [System.Runtime.InteropServices.GuidAttribute("5F752827-675A-445A-B5F5-5A3BF9F49D06")]
     public class AudioTransformDisplay2Class : IAudioTransformDisplay2, AudioTransformDisplay2, _IAudioTransformDisplay2Events_Event {
@@ -887,11 +887,11 @@ namespace PrireTec
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// TypeLibType 0x1040 marks the interface dual and oleautomation-compatible, so every call can
+    /// TypeLibType FDual marks the interface dual and oleautomation-compatible, so every call can
     /// go through the vtable and every argument must be an automation type. Members must stay in
     /// this order, because the runtime binds vtable slots by position, not by DispId.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1040), Guid("E5DCCF94-0957-45ea-AD1C-87AE5763067D")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), Guid("E5DCCF94-0957-45ea-AD1C-87AE5763067D")]
     public interface IAudioTransform2
     {
         /// <summary>
@@ -1093,7 +1093,7 @@ namespace PrireTec
     /// IAudioTransform2: vtable order must match the component's, and DispIds must match its type
     /// library.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1040), Guid("BF01687F-1B86-4b60-846B-9493F43C9157")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), Guid("BF01687F-1B86-4b60-846B-9493F43C9157")]
     public interface IAudioTransformDisplay2
     {
         [return: MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)]
@@ -1149,11 +1149,11 @@ namespace PrireTec
     }
 
     /// <summary>
-    /// InterfaceType 2 makes this a dispinterface. Events come in through IDispatch.Invoke by
+    /// InterfaceIsIDispatch makes this a dispinterface. Events come in through IDispatch.Invoke by
     /// DispId, so the DispIds must match the component's outgoing interface, while member order
     /// does not matter.
     /// </summary>
-    [ComImport, InterfaceType((short) 2), Guid("A363502C-B89F-4f09-BA69-D681250A1076"), TypeLibType((short) 0x1000)]
+    [ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("A363502C-B89F-4f09-BA69-D681250A1076"), TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _IAudioTransform2Events
     {
         /// <summary>
@@ -1184,7 +1184,7 @@ namespace PrireTec
     /// Unlike the transform events, these members lack PreserveSig. Both sets are dispinterface
     /// methods, so they are still dispatched by DispId.
     /// </summary>
-    [InterfaceType((short) 2), Guid("245A8BB6-7D49-4aa3-9314-650F26734B7A"), TypeLibType((short) 0x1000), ComImport]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("245A8BB6-7D49-4aa3-9314-650F26734B7A"), TypeLibType(TypeLibTypeFlags.FDispatchable), ComImport]
     public interface _IAudioTransformDisplay2Events
     {
         /// <summary>
@@ -1246,14 +1246,14 @@ namespace PrireTec
     /// <summary>
     /// Managed view of the outgoing interface; the event provider connects each handler.
     /// </summary>
-    [ComVisible(false), TypeLibType((short) 0x10), ComEventInterface(typeof(_IAudioTransform2Events), typeof(_IAudioTransform2Events_EventProvider))]
+    [ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden), ComEventInterface(typeof(_IAudioTransform2Events), typeof(_IAudioTransform2Events_EventProvider))]
     public interface _IAudioTransform2Events_Event
     {
         event _IAudioTransform2Events_TransformBlockEventHandler TransformBlock;
         event _IAudioTransform2Events_EndTransformEventHandler EndTransform;
     }
 
-    [ComVisible(false), TypeLibType((short) 0x10), ComEventInterface(typeof(_IAudioTransformDisplay2Events), typeof(_IAudioTransformDisplay2Events_EventProvider))]
+    [ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden), ComEventInterface(typeof(_IAudioTransformDisplay2Events), typeof(_IAudioTransformDisplay2Events_EventProvider))]
     public interface _IAudioTransformDisplay2Events_Event
     {
         event _IAudioTransformDisplay2Events_MouseMoveEventHandler MouseMove;
