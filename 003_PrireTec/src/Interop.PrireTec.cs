@@ -967,79 +967,79 @@ namespace PrireTec
         [DispId(15)]
         void TrimRight([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float dbTrimLevel, [In] float FadeTime);
         /// <summary>
-        /// 0x10 is decimal 16. DispIds 17 to 19 are skipped before Silence takes 20.
+        /// DispIds 17 to 19 are skipped before Silence takes 20.
         /// </summary>
-        [DispId(0x10)]
+        [DispId(16)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void DeleteSilence([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray, [In] float dbThreshold, [In] float AttackTime, [In] float ReleaseTime);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(20)]
         void Silence([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray);
-        [DispId(0x15)]
+        [DispId(21)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Reverse([In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), Out] ref Array WavArray);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x16)]
+        [DispId(22)]
         void Invert([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x17)]
+        [DispId(23)]
         void Amplify([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float Amp);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x18)]
+        [DispId(24)]
         void Fade([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray, [In] float AmpLeft, [In] float AmpRight);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x19)]
+        [DispId(25)]
         void Normalize([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float Normalization, [In] bool DCBiasAdjust);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x1a)]
+        [DispId(26)]
         void Vibrato([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray, [In] float SweepDepth, [In] float SweepFrequency, [In] float SweepPhase);
         /// <summary>
         /// EnvelopeArray is input only. The same VARIANT SAFEARRAY marshalling applies to it as to
         /// WavArray.
         /// </summary>
-        [DispId(0x1b)]
+        [DispId(27)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Envelope([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array EnvelopeArray);
-        [DispId(0x1c)]
+        [DispId(28)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Compressor([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float dbThreshold, [In] float CompressionRate, [In] float RMSTime);
-        [DispId(0x1d)]
+        [DispId(29)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Expander([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float dbThreshold, [In] float ExpansionRate, [In] float RMSTime);
         [DispId(40)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Delay([In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), Out] ref Array WavArray, [In] float DelayTime, [In] float MixDepth, [In] float FeedBackGain);
-        [DispId(0x29)]
+        [DispId(41)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Flanger([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float DelayRate, [In] float MixDepth, [In] float FeedBackGain, [In] float SweepDepth, [In] float SweepRate, [In] float SweepPhase);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x2a)]
+        [DispId(42)]
         void Chorus([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float DelayRate, [In] float MixDepth, [In] float FeedBackGain, [In] float SweepDepth, [In] float SweepRate, [In] float SweepPhase);
-        [DispId(0x2b)]
+        [DispId(43)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Phaser([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), Out, In] ref Array WavArray, [In] float DelayTime, [In] float MixDepth, [In] float FeedBackGain);
-        [DispId(0x2c)]
+        [DispId(44)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Reverb([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float DelayTime, [In] float MixDepth, [In] float FeedBackGain, [In] float ReverbrationGain, [In] float ReverbrationFrequency, [In] int nTapDelay);
         [DispId(50)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void LowPassFilter([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray, [In] float Frequency, [In] float Steepness);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x33)]
+        [DispId(51)]
         void HighPassFilter([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float Frequency, [In] float Steepness);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x34)]
+        [DispId(52)]
         void BandPassFilter([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float Frequency, [In] float Steepness);
-        [DispId(0x35)]
+        [DispId(53)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void NotchFilter([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float Frequency, [In] float Steepness);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x36)]
+        [DispId(54)]
         void PeakEQFilter([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray, [In] float dbGain, [In] float Frequency, [In] float Steepness);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x37)]
+        [DispId(55)]
         void LowShelfFilter([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float dbGain, [In] float Frequency, [In] float Steepness);
-        [DispId(0x38)]
+        [DispId(56)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void HighShelfFilter([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float dbGain, [In] float Frequency, [In] float Steepness);
         /// <summary>
@@ -1047,13 +1047,13 @@ namespace PrireTec
         /// their lengths together.
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x39)]
+        [DispId(57)]
         void Equalizer([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array dbGainArray, [In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array FreqArray);
-        [DispId(0x3a)]
+        [DispId(58)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void FFTFilter([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In] ref Array FFTArray);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x3b)]
+        [DispId(59)]
         void FIRFilter([In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), Out] ref Array WavArray, [In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array FreqArray, [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In] ref Array dbGainArray, [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In] ref Array WeightArray, [In] int Quality);
         /// <summary>
         /// FFTPower and FFTPhase return a new array, yet WavArray is still declared In and Out, so
@@ -1064,7 +1064,7 @@ namespace PrireTec
         [return: MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)]
         Array FFTPower([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x3d)]
+        [DispId(61)]
         [return: MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)]
         Array FFTPhase([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray);
         /// <summary>
@@ -1074,11 +1074,11 @@ namespace PrireTec
         [DispId(70)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void CancelTransform();
-        [DispId(0x47)]
+        [DispId(71)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         float PercentToDB([In] float PercentValue);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x48)]
+        [DispId(72)]
         float DBToPercent([In] float dbValue);
         /// <summary>
         /// The strings are marshalled as BSTRs. A null managed string becomes a null BSTR.
