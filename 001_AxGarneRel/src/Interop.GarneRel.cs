@@ -8,7 +8,7 @@ namespace GarneRel
     /// Dual interface of the visualization control. Declaration order sets the vtable, so members
     /// must not be reordered.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1040), Guid("15074E4B-36FC-4F6E-8D77-6795EDCF4E83")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), Guid("15074E4B-36FC-4F6E-8D77-6795EDCF4E83")]
     public interface IAudioVisualizationEx2
     {
         [DispId(11)]
@@ -115,7 +115,7 @@ namespace GarneRel
     /// <summary>
     /// The control's outgoing dispinterface; it declares no events.
     /// </summary>
-    [ComImport, InterfaceType((short) 2), Guid("7937A7D0-007B-4AA4-B1C3-845EFA1532A2"), TypeLibType((short) 0x1000)]
+    [ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("7937A7D0-007B-4AA4-B1C3-845EFA1532A2"), TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _IAudioVisualizationEx2Events
     {
     }
