@@ -210,7 +210,7 @@ namespace AxGarneRel
         /// Named CtlAutoSize for the same reason: AxHost already defines AutoSize; this maps to the
         /// control's AutoSize.
         /// </summary>
-        [DispId(0x25), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [DispId(37), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual bool CtlAutoSize
         {
             get
