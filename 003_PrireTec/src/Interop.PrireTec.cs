@@ -28,35 +28,35 @@ namespace PrireTec
 		/// </summary>
 		public int m_dwCookie;
 
-		public void MouseMove(int a, int b)
+		public void MouseMove(int X, int Y)
 		{
 			if (m_MouseMoveDelegate != null)
 			{
-				m_MouseMoveDelegate(a, b);
+				m_MouseMoveDelegate(X, Y);
 			}
 		}
 
-		public void MouseUp(int a, int b)
+		public void MouseUp(int X, int Y)
 		{
 			if (m_MouseUpDelegate != null)
 			{
-				m_MouseUpDelegate(a, b);
+				m_MouseUpDelegate(X, Y);
 			}
 		}
 
-		public void MouseDown(int a, int b)
+		public void MouseDown(int X, int Y)
 		{
 			if (m_MouseDownDelegate != null)
 			{
-				m_MouseDownDelegate(a, b);
+				m_MouseDownDelegate(X, Y);
 			}
 		}
 
-		public void MouseClick(int a, int b)
+		public void MouseClick(int X, int Y)
 		{
 			if (m_MouseClickDelegate != null)
 			{
-				m_MouseClickDelegate(a, b);
+				m_MouseClickDelegate(X, Y);
 			}
 		}
 
@@ -71,11 +71,11 @@ namespace PrireTec
 			}
 		}
 
-		public void ResetPoint(int a)
+		public void ResetPoint(int TickIndex)
 		{
 			if (m_ResetPointDelegate != null)
 			{
-				m_ResetPointDelegate(a);
+				m_ResetPointDelegate(TickIndex);
 			}
 		}
 
@@ -108,7 +108,6 @@ namespace PrireTec
 
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint ppCP = null;
 			// These bytes form the id of the outgoing event interface requested from the
 			// container. They must match the id the component declares, or FindConnectionPoint
 			// fails with an exception.
@@ -117,8 +116,7 @@ namespace PrireTec
 				182, 139, 90, 36, 73, 125, 163, 74, 147, 20,
 				101, 15, 38, 115, 75, 122
 			});
-			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out ppCP);
-			m_ConnectionPoint = ppCP;
+			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out m_ConnectionPoint);
 			// A new empty list goes with each fresh connection point.
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
@@ -142,8 +140,7 @@ namespace PrireTec
 					// Each handler gets its own sink and its own Advise call, so the source calls
 					// every sink for every event. Only the delegate field set below forwards
 					// anything.
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					// The delegate is stored after Advise. If Advise throws, the helper is never
 					// added and no cookie is recorded.
 					sinkHelper.m_MouseMoveDelegate = value;
@@ -173,7 +170,7 @@ namespace PrireTec
 								// Only the first helper whose handler equals value is dropped, so
 								// a handler added twice needs two removals. A value that matches
 								// nothing leaves every subscription in place.
-								if (sinkHelper.m_MouseMoveDelegate != null && (sinkHelper.m_MouseMoveDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_MouseMoveDelegate != null && sinkHelper.m_MouseMoveDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									// The cookie from Advise is the only key the source accepts
@@ -220,8 +217,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransformDisplay2Events_SinkHelper sinkHelper = new _IAudioTransformDisplay2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_MouseUpDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -244,7 +240,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransformDisplay2Events_SinkHelper sinkHelper = (_IAudioTransformDisplay2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_MouseUpDelegate != null && (sinkHelper.m_MouseUpDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_MouseUpDelegate != null && sinkHelper.m_MouseUpDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -282,8 +278,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransformDisplay2Events_SinkHelper sinkHelper = new _IAudioTransformDisplay2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_MouseDownDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -306,7 +301,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransformDisplay2Events_SinkHelper sinkHelper = (_IAudioTransformDisplay2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_MouseDownDelegate != null && (sinkHelper.m_MouseDownDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_MouseDownDelegate != null && sinkHelper.m_MouseDownDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -344,8 +339,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransformDisplay2Events_SinkHelper sinkHelper = new _IAudioTransformDisplay2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_MouseClickDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -368,7 +362,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransformDisplay2Events_SinkHelper sinkHelper = (_IAudioTransformDisplay2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_MouseClickDelegate != null && (sinkHelper.m_MouseClickDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_MouseClickDelegate != null && sinkHelper.m_MouseClickDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -406,8 +400,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransformDisplay2Events_SinkHelper sinkHelper = new _IAudioTransformDisplay2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_MouseDblClickDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -430,7 +423,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransformDisplay2Events_SinkHelper sinkHelper = (_IAudioTransformDisplay2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_MouseDblClickDelegate != null && (sinkHelper.m_MouseDblClickDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_MouseDblClickDelegate != null && sinkHelper.m_MouseDblClickDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -468,8 +461,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransformDisplay2Events_SinkHelper sinkHelper = new _IAudioTransformDisplay2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_ResetPointDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -492,7 +484,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransformDisplay2Events_SinkHelper sinkHelper = (_IAudioTransformDisplay2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_ResetPointDelegate != null && (sinkHelper.m_ResetPointDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_ResetPointDelegate != null && sinkHelper.m_ResetPointDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -552,11 +544,11 @@ namespace PrireTec
 
 		public int m_dwCookie;
 
-		public void TransformBlock(int a)
+		public void TransformBlock(int Percent)
 		{
 			if (m_TransformBlockDelegate != null)
 			{
-				m_TransformBlockDelegate(a);
+				m_TransformBlockDelegate(Percent);
 			}
 		}
 
@@ -586,7 +578,6 @@ namespace PrireTec
 
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint ppCP = null;
 			// Id of the transform's event interface, looked up the same way as in the display
 			// provider.
 			Guid riid = new Guid(new byte[16]
@@ -594,8 +585,7 @@ namespace PrireTec
 				44, 80, 99, 163, 159, 184, 9, 79, 186, 105,
 				214, 129, 37, 10, 16, 118
 			});
-			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out ppCP);
-			m_ConnectionPoint = ppCP;
+			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out m_ConnectionPoint);
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 
@@ -611,8 +601,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransform2Events_SinkHelper sinkHelper = new _IAudioTransform2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_TransformBlockDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -639,7 +628,7 @@ namespace PrireTec
 								// removed. The connection point is released only when count was 1
 								// before removal, and that count includes both TransformBlock and
 								// EndTransform subscriptions.
-								if (sinkHelper.m_TransformBlockDelegate != null && (sinkHelper.m_TransformBlockDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_TransformBlockDelegate != null && sinkHelper.m_TransformBlockDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -677,8 +666,7 @@ namespace PrireTec
 						Init();
 					}
 					_IAudioTransform2Events_SinkHelper sinkHelper = new _IAudioTransform2Events_SinkHelper();
-					m_ConnectionPoint.Advise(sinkHelper, out var pdwCookie);
-					sinkHelper.m_dwCookie = pdwCookie;
+					m_ConnectionPoint.Advise(sinkHelper, out sinkHelper.m_dwCookie);
 					sinkHelper.m_EndTransformDelegate = value;
 					m_aEventSinkHelpers.Add(sinkHelper);
 				}
@@ -701,7 +689,7 @@ namespace PrireTec
 							do
 							{
 								_IAudioTransform2Events_SinkHelper sinkHelper = (_IAudioTransform2Events_SinkHelper)m_aEventSinkHelpers[index];
-								if (sinkHelper.m_EndTransformDelegate != null && (sinkHelper.m_EndTransformDelegate.Equals(value) ? true : false))
+								if (sinkHelper.m_EndTransformDelegate != null && sinkHelper.m_EndTransformDelegate.Equals(value))
 								{
 									m_aEventSinkHelpers.RemoveAt(index);
 									m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -746,8 +734,8 @@ namespace PrireTec
 
 namespace PrireTec {
     [System.Runtime.InteropServices.ComImportAttribute()]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(2)))]
-    [System.Runtime.InteropServices.ClassInterfaceAttribute(((short)(0)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
+    [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfacesAttribute("PrireTec._IAudioTransformDisplay2Events\0\0")]
     [System.Runtime.InteropServices.GuidAttribute("5F752827-675A-445A-B5F5-5A3BF9F49D06")]
     public class AudioTransformDisplay2Class : IAudioTransformDisplay2, AudioTransformDisplay2, _IAudioTransformDisplay2Events_Event {
@@ -899,11 +887,11 @@ namespace PrireTec
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// TypeLibType 0x1040 marks the interface dual and oleautomation-compatible, so every call can
+    /// TypeLibType FDual marks the interface dual and oleautomation-compatible, so every call can
     /// go through the vtable and every argument must be an automation type. Members must stay in
     /// this order, because the runtime binds vtable slots by position, not by DispId.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1040), Guid("E5DCCF94-0957-45ea-AD1C-87AE5763067D")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), Guid("E5DCCF94-0957-45ea-AD1C-87AE5763067D")]
     public interface IAudioTransform2
     {
         /// <summary>
@@ -979,79 +967,79 @@ namespace PrireTec
         [DispId(15)]
         void TrimRight([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float dbTrimLevel, [In] float FadeTime);
         /// <summary>
-        /// 0x10 is decimal 16. DispIds 17 to 19 are skipped before Silence takes 20.
+        /// DispIds 17 to 19 are skipped before Silence takes 20.
         /// </summary>
-        [DispId(0x10)]
+        [DispId(16)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void DeleteSilence([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray, [In] float dbThreshold, [In] float AttackTime, [In] float ReleaseTime);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(20)]
         void Silence([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray);
-        [DispId(0x15)]
+        [DispId(21)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Reverse([In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), Out] ref Array WavArray);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x16)]
+        [DispId(22)]
         void Invert([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x17)]
+        [DispId(23)]
         void Amplify([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float Amp);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x18)]
+        [DispId(24)]
         void Fade([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray, [In] float AmpLeft, [In] float AmpRight);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x19)]
+        [DispId(25)]
         void Normalize([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float Normalization, [In] bool DCBiasAdjust);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x1a)]
+        [DispId(26)]
         void Vibrato([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray, [In] float SweepDepth, [In] float SweepFrequency, [In] float SweepPhase);
         /// <summary>
         /// EnvelopeArray is input only. The same VARIANT SAFEARRAY marshalling applies to it as to
         /// WavArray.
         /// </summary>
-        [DispId(0x1b)]
+        [DispId(27)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Envelope([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array EnvelopeArray);
-        [DispId(0x1c)]
+        [DispId(28)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Compressor([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float dbThreshold, [In] float CompressionRate, [In] float RMSTime);
-        [DispId(0x1d)]
+        [DispId(29)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Expander([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float dbThreshold, [In] float ExpansionRate, [In] float RMSTime);
         [DispId(40)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Delay([In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), Out] ref Array WavArray, [In] float DelayTime, [In] float MixDepth, [In] float FeedBackGain);
-        [DispId(0x29)]
+        [DispId(41)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Flanger([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float DelayRate, [In] float MixDepth, [In] float FeedBackGain, [In] float SweepDepth, [In] float SweepRate, [In] float SweepPhase);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x2a)]
+        [DispId(42)]
         void Chorus([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float DelayRate, [In] float MixDepth, [In] float FeedBackGain, [In] float SweepDepth, [In] float SweepRate, [In] float SweepPhase);
-        [DispId(0x2b)]
+        [DispId(43)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Phaser([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), Out, In] ref Array WavArray, [In] float DelayTime, [In] float MixDepth, [In] float FeedBackGain);
-        [DispId(0x2c)]
+        [DispId(44)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Reverb([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float DelayTime, [In] float MixDepth, [In] float FeedBackGain, [In] float ReverbrationGain, [In] float ReverbrationFrequency, [In] int nTapDelay);
         [DispId(50)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void LowPassFilter([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray, [In] float Frequency, [In] float Steepness);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x33)]
+        [DispId(51)]
         void HighPassFilter([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float Frequency, [In] float Steepness);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x34)]
+        [DispId(52)]
         void BandPassFilter([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float Frequency, [In] float Steepness);
-        [DispId(0x35)]
+        [DispId(53)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void NotchFilter([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float Frequency, [In] float Steepness);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x36)]
+        [DispId(54)]
         void PeakEQFilter([MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In, Out] ref Array WavArray, [In] float dbGain, [In] float Frequency, [In] float Steepness);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x37)]
+        [DispId(55)]
         void LowShelfFilter([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float dbGain, [In] float Frequency, [In] float Steepness);
-        [DispId(0x38)]
+        [DispId(56)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void HighShelfFilter([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In] float dbGain, [In] float Frequency, [In] float Steepness);
         /// <summary>
@@ -1059,13 +1047,13 @@ namespace PrireTec
         /// their lengths together.
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x39)]
+        [DispId(57)]
         void Equalizer([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array dbGainArray, [In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array FreqArray);
-        [DispId(0x3a)]
+        [DispId(58)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void FFTFilter([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray, [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In] ref Array FFTArray);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x3b)]
+        [DispId(59)]
         void FIRFilter([In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), Out] ref Array WavArray, [In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array FreqArray, [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In] ref Array dbGainArray, [MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT), In] ref Array WeightArray, [In] int Quality);
         /// <summary>
         /// FFTPower and FFTPhase return a new array, yet WavArray is still declared In and Out, so
@@ -1076,7 +1064,7 @@ namespace PrireTec
         [return: MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)]
         Array FFTPower([In, Out, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x3d)]
+        [DispId(61)]
         [return: MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)]
         Array FFTPhase([Out, In, MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)] ref Array WavArray);
         /// <summary>
@@ -1086,11 +1074,11 @@ namespace PrireTec
         [DispId(70)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void CancelTransform();
-        [DispId(0x47)]
+        [DispId(71)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         float PercentToDB([In] float PercentValue);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [DispId(0x48)]
+        [DispId(72)]
         float DBToPercent([In] float dbValue);
         /// <summary>
         /// The strings are marshalled as BSTRs. A null managed string becomes a null BSTR.
@@ -1105,7 +1093,7 @@ namespace PrireTec
     /// IAudioTransform2: vtable order must match the component's, and DispIds must match its type
     /// library.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1040), Guid("BF01687F-1B86-4b60-846B-9493F43C9157")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), Guid("BF01687F-1B86-4b60-846B-9493F43C9157")]
     public interface IAudioTransformDisplay2
     {
         [return: MarshalAs(UnmanagedType.SafeArray, SafeArraySubType=VarEnum.VT_VARIANT)]
@@ -1161,11 +1149,11 @@ namespace PrireTec
     }
 
     /// <summary>
-    /// InterfaceType 2 makes this a dispinterface. Events come in through IDispatch.Invoke by
+    /// InterfaceIsIDispatch makes this a dispinterface. Events come in through IDispatch.Invoke by
     /// DispId, so the DispIds must match the component's outgoing interface, while member order
     /// does not matter.
     /// </summary>
-    [ComImport, InterfaceType((short) 2), Guid("A363502C-B89F-4f09-BA69-D681250A1076"), TypeLibType((short) 0x1000)]
+    [ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("A363502C-B89F-4f09-BA69-D681250A1076"), TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _IAudioTransform2Events
     {
         /// <summary>
@@ -1196,7 +1184,7 @@ namespace PrireTec
     /// Unlike the transform events, these members lack PreserveSig. Both sets are dispinterface
     /// methods, so they are still dispatched by DispId.
     /// </summary>
-    [InterfaceType((short) 2), Guid("245A8BB6-7D49-4aa3-9314-650F26734B7A"), TypeLibType((short) 0x1000), ComImport]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("245A8BB6-7D49-4aa3-9314-650F26734B7A"), TypeLibType(TypeLibTypeFlags.FDispatchable), ComImport]
     public interface _IAudioTransformDisplay2Events
     {
         /// <summary>
@@ -1258,14 +1246,14 @@ namespace PrireTec
     /// <summary>
     /// Managed view of the outgoing interface; the event provider connects each handler.
     /// </summary>
-    [ComVisible(false), TypeLibType((short) 0x10), ComEventInterface(typeof(_IAudioTransform2Events), typeof(_IAudioTransform2Events_EventProvider))]
+    [ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden), ComEventInterface(typeof(_IAudioTransform2Events), typeof(_IAudioTransform2Events_EventProvider))]
     public interface _IAudioTransform2Events_Event
     {
         event _IAudioTransform2Events_TransformBlockEventHandler TransformBlock;
         event _IAudioTransform2Events_EndTransformEventHandler EndTransform;
     }
 
-    [ComVisible(false), TypeLibType((short) 0x10), ComEventInterface(typeof(_IAudioTransformDisplay2Events), typeof(_IAudioTransformDisplay2Events_EventProvider))]
+    [ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden), ComEventInterface(typeof(_IAudioTransformDisplay2Events), typeof(_IAudioTransformDisplay2Events_EventProvider))]
     public interface _IAudioTransformDisplay2Events_Event
     {
         event _IAudioTransformDisplay2Events_MouseMoveEventHandler MouseMove;
